@@ -1,0 +1,53 @@
+Partial Class frmTree
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRecycle As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMainSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMainSimple As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMainEmail As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMainWebsite As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMainNote As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMainFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMainImage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuMainEditItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMainOrganize As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMainAddGroup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem31 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFastForms As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuForm1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuForm2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuForm3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuForm4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuForm5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuForm6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuForm7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuForm8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuForm9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuForm10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnaLists As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnaMainFavorites As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem20 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem21 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnaMainFrequent As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem26 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator33 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmbMainFrequent As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripSeparator34 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuMainLocateFrequent As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator35 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem28 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem29 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator36 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem30 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFavorites As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents mnaMainRecent As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sepAddons As System.Windows.Forms.ToolStripSeparator
+End Class

@@ -269,14 +269,14 @@ Public Class frmManageImages
                     If tPictureBox.Tag(1) = 1 Then
                         ' The result is MyDocuments\easyInfo\Images\ followed by the getNowID
                         ' value and .png.
-                        fDestination = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\easyInfo\Images\" & getNowID() & ".png"
+                        fDestination = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/Images/" & getNowID() & ".png"
                         insertImageDB(fDestination)
                         itemValue = fDestination
                         tPictureBox.Image.Save(fDestination, System.Drawing.Imaging.ImageFormat.Png)
                         itemName = txtName.Text
                         frmTree.addImagetoTree()
                     ElseIf tPictureBox.Tag(1) = 2 Then
-                        fDestination = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\easyInfo\Images\" & getNowID() & ".png"
+                        fDestination = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/Images/" & getNowID() & ".png"
                         fSouce = tPictureBox.Tag(0)
                         insertImageDB(fDestination)
                         itemValue = fDestination
@@ -291,7 +291,7 @@ Public Class frmManageImages
                     Call updateFavoriteLabel(txtName.Text, "Fil", selectedItemIndex)
                     ' Each edit saves the picture under a new name from getNowID and points
                     ' filValue at that file.
-                    fDestination = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\easyInfo\Images\" & getNowID() & ".png"
+                    fDestination = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/Images/" & getNowID() & ".png"
 
                     editImageDB(fDestination)
                     tPictureBox.Image.Save(fDestination, System.Drawing.Imaging.ImageFormat.Png)

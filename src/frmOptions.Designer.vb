@@ -1062,7 +1062,7 @@ Partial Class frmOptions
     Me.c22.Name = "c22"
     Me.c22.Size = New System.Drawing.Size(34, 24)
     Me.c22.TabIndex = 21
-    Me.c22.Tag = "82"
+    Me.c22.Tag = "92"
     Me.c22.Text = "\"
     Me.c22.UseVisualStyleBackColor = True
     '

@@ -26,7 +26,7 @@ Public Class frmOptions
   Private Sub btnBackupNow_Click(sender As Object, e As EventArgs) Handles btnBackupNow.Click
     Try
       ' Each backup overwrites the single previous backup file.
-      System.IO.File.Copy(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Easy Keep.mdb", My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\easyInfo\EasyAcess_Backup.mdb", True)
+      System.IO.File.Copy(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Easy Keep Lite.mdb", My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\easyInfo\EasyAcess_Backup.mdb", True)
       MessageBox.Show(Me, "Backup successful.", "Backup successful.", MessageBoxButtons.OK, MessageBoxIcon.Information)
     Catch ex As Exception
       MessageBox.Show(Me, "Backup not successful.", "Backup not successful.", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -49,7 +49,7 @@ Public Class frmOptions
   Private Sub btnRestoreBackup_Click(sender As Object, e As EventArgs) Handles btnRestoreBackup.Click
     Try
       ' Overwrites the live database file with the backup copy.
-      System.IO.File.Copy(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\easyInfo\EasyAcess_Backup.mdb", Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Easy Keep.mdb", True)
+      System.IO.File.Copy(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\easyInfo\EasyAcess_Backup.mdb", Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Easy Keep Lite.mdb", True)
       MessageBox.Show(Me, "Backup restored.", "Backup restored.", MessageBoxButtons.OK, MessageBoxIcon.Information)
     Catch ex As Exception
       MessageBox.Show(Me, "Backup not restored.", "Backup not restored.", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -198,7 +198,7 @@ Public Class frmOptions
   Private Sub btnFont_Click(sender As Object, e As EventArgs) Handles btnFont.Click
     Try
       If FontDialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then Return
-      fontChanged = True
+      modDatabase.fontChanged = True
       tFont = FontDialog.Font.Name
       ' The font size is rounded to an integer before it is stored, so 9.75 becomes 10.
       tFontSize = CInt(FontDialog.Font.Size)
@@ -457,7 +457,7 @@ Public Class frmOptions
     Try
       myConn.Close()
       Dim strExist As String, strSource As String, strDestination As String
-      strSource = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Easy Keep.mdb"
+      strSource = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Easy Keep Lite.mdb"
       strDestination = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\easyInfo\tmp1.mdb"
 
       Dim ldbfile As New IO.FileInfo(strSource.Replace(".mdb", ".ldb"))

@@ -8,12 +8,6 @@ Partial Public Class frmQuickInfo
     'Form Variables
 
     'API Calls to this programme
-    <DllImport("user32.dll", EntryPoint:="SetWindowPos", SetLastError:=True)>
-    Private Shared Function SetWindowPos(ByVal hWnd As IntPtr, ByVal hWndInsertAfter As IntPtr,
-                                          ByVal X As Integer, ByVal Y As Integer,
-                                          ByVal cx As Integer, ByVal cy As Integer,
-                                          ByVal uFlags As Integer) As Boolean
-    End Function
 
     Private Sub makeOnTop()
         ' Flags 3 are SWP_NOSIZE and SWP_NOMOVE together (1 + 2), so only the z-order is touched
@@ -35,7 +29,7 @@ Partial Public Class frmQuickInfo
                 ' every later slot.
                 tButton = CType(TableLayoutPanel1.Controls.Find("Button" & i, False)(0), Button)
                 theName = tButton.Text & Chr(187) & tButton.BackColor.ToArgb & Chr(187) & _
-                tButton.ForeColor.ToArgb & Chr(187) & tButton.Font.Name & Chr(187) & tButton.Font.Style
+                tButton.ForeColor.ToArgb & Chr(187) & tButton.Font.Name & Chr(187) & tButton.Font.Size & Chr(187) & tButton.Font.Style
                 ' Doubling single quotes stops the label from ending the SQL string literal. Each
                 ' slot gets its own UPDATE, so 25 run before the layout row.
                 tSQLStr1 = "UPDATE QuickInfo SET Slot" & i & "ID = " & CInt(getSplit(CStr(tButton.Tag), 0)) & ", Custom" & i & " = " & _
@@ -121,7 +115,7 @@ Partial Public Class frmQuickInfo
                 ' Split keeps at most 6 fields and drops empty ones. Entries 4 and 5 are read as
                 ' font size and style, and entry 3 as the font name; any that are missing fall
                 ' back below.
-                Dim tArray() As String = myRst.Fields("Custom" & i).Value.ToString().Split(Chr(187), 6, StringSplitOptions.RemoveEmptyEntries)
+                Dim tArray() As String = myRst.Fields("Custom" & i).Value.ToString().Split({Chr(187)}, 6, StringSplitOptions.RemoveEmptyEntries)
 
                 tButton.Text = tArray(0)
                 tButton.BackColor = Color.FromArgb(CInt(tArray(1)))

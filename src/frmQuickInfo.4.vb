@@ -107,7 +107,7 @@ Partial Public Class frmQuickInfo
                 End If
                 fromButton.Text = txtLabel.Text
                 tUpdate = True
-                mnuLabRen.DropDown.Close()
+                mnuLabel.DropDown.Close()
             End If
 
         Catch ex As Exception

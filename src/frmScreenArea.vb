@@ -106,7 +106,7 @@ Public Class frmScreenArea
             If boundsRect.Width > 0 AndAlso boundsRect.Height > 0 Then
                 ' Files are named by getNowID under Documents\easyInfo\Captures; the folder is not
                 ' created here.
-                captureFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\easyInfo\Captures\", getNowID() & ".png")
+                captureFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/Captures/", getNowID() & ".png")
                 sc.CaptureDeskTopRectangle(boundsRect).Save(captureFileName, System.Drawing.Imaging.ImageFormat.Png)
                 Application.DoEvents()
                 Me.Dispose()

@@ -33,7 +33,7 @@ Public Class frmScreenCapture
             Me.Cursor = Cursors.WaitCursor
             ' Files go to easyInfo\Captures under the documents folder, named by getNowID with a
             ' .png extension.
-            captureFileName = Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\easyInfo\Captures\", getNowID() & ".png")
+            captureFileName = Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "/easyInfo/Captures/", getNowID() & ".png")
             sc.CaptureScreen().Save(captureFileName, Imaging.ImageFormat.Png)
             frmViewCapture.Show()
             Me.Cursor = Cursors.Default
@@ -48,7 +48,7 @@ Public Class frmScreenCapture
             Me.Cursor = Cursors.WaitCursor
             ' The capture waits until this message box is dismissed.
             MsgBox("Choose window to capture")
-            captureFileName = Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\easyInfo\Captures\", getNowID() & ".png")
+            captureFileName = Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "/easyInfo/Captures/", getNowID() & ".png")
             sc.captureActiveWindow().Save(captureFileName, Imaging.ImageFormat.Png)
             frmViewCapture.Show()
             Me.Cursor = Cursors.Default

@@ -23,7 +23,7 @@ Partial Public Class frmTree
     Friend WithEvents cmbKeyWords As System.Windows.Forms.ToolStripComboBox
     Friend WithEvents lblFreezeStatus As System.Windows.Forms.ToolStripStatusLabel
 
-    Private Sub frmTree_Closing(sender As Object, e As CancelEventArgs)
+    Private Sub frmTree_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
         Try
             NotifyIcon.Dispose()
             myConn.Close()
@@ -248,7 +248,7 @@ Partial Public Class frmTree
     End Sub
 
 
-    Private Sub cmbCategory_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbCategory_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbCategory.SelectedIndexChanged
         Try
             ' formLoad stops the tree reloading while the combo is filled during startup.
             If formLoad = True Then Exit Sub
@@ -318,7 +318,7 @@ Partial Public Class frmTree
 
     End Sub
 
-    Private Sub cmbKeyWords_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbKeyWords_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbKeyWords.SelectedIndexChanged
         If formLoad = True Then Exit Sub
         Try
             Dim strItemType As String = ""
@@ -342,7 +342,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub trvMain_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub trvMain_MouseDown(sender As Object, e As MouseEventArgs) Handles trvMain.MouseDown
         Try
 
             ' This is Nothing when the click lands on an empty part of the tree.
@@ -355,7 +355,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnuCategories_Click(sender As Object, e As EventArgs)
+    Private Sub mnuCategories_Click(sender As Object, e As EventArgs) Handles mnuCategories.Click
         Try
             frmManageCategories.ShowDialog()
         Catch ex As Exception
@@ -375,7 +375,7 @@ Partial Public Class frmTree
         End If
 
     End Sub
-    Private Sub trvMain_NodeMouseClick(sender As Object, e As TreeNodeMouseClickEventArgs)
+    Private Sub trvMain_NodeMouseClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles trvMain.NodeMouseClick
 
         Try
             getToolTipData(e.Node)
@@ -514,7 +514,7 @@ Partial Public Class frmTree
 
         End Try
     End Sub
-    Private Sub frmTree_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub frmTree_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Me.Cursor = Cursors.WaitCursor
         Me.SuspendLayout()
 

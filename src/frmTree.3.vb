@@ -1,7 +1,6 @@
 Partial Public Class frmTree
     Inherits System.Windows.Forms.Form
 
-    Public Const VK_CONTROL As Integer = &H11
     Dim targetIndex As Integer
 
     Friend WithEvents ImageList As System.Windows.Forms.ImageList
@@ -77,7 +76,7 @@ Partial Public Class frmTree
         trvMain.TreeViewNodeSorter = Nothing
 
     End Sub
-    Private Sub ViewToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ViewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles mnuClipboard.Click
         Try
             trvMain.SuspendLayout()
             ' The Checked state of mnuClipboard records which view is showing, so it is flipped
@@ -354,7 +353,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub frmTree_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub frmTree_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Try
             ' PerformClick routes the shortcuts through the same handlers as the menu items.
             If e.Alt AndAlso e.KeyCode = Keys.C Then
@@ -391,7 +390,7 @@ Partial Public Class frmTree
             errLogFile.WriteLine(ex.ToString)
         End Try
     End Sub
-    Private Sub cmbType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbType.SelectedIndexChanged
         Try
             ' While formLoad is True, selection changes are ignored, including the one raised by
             ' SelectedIndex = 0 in loadType.

@@ -18,7 +18,7 @@ Partial Public Class frmTree
     Friend WithEvents mnaItemType As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents pctClipImage As System.Windows.Forms.PictureBox
 
-    Private Sub mnuFilterGroup_Click(sender As Object, e As EventArgs)
+    Private Sub mnuFilterGroup_Click(sender As Object, e As EventArgs) Handles mnuFilterClose.Click
         Try
             mnaGroup.DropDown.Close()
         Catch ex As Exception
@@ -28,7 +28,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnaKeyWord_DropDownOpened(sender As Object, e As EventArgs)
+    Private Sub mnaKeyWord_DropDownOpened(sender As Object, e As EventArgs) Handles mnaKeyWord.DropDownOpened
         Try
             ' formLoad stays True while the keyword list is reset to its first entry, so handlers
             ' that check it ignore this programmatic change.
@@ -65,7 +65,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnuFindTerm_Click(sender As Object, e As EventArgs)
+    Private Sub mnuFindTerm_Click(sender As Object, e As EventArgs) Handles mnuFindTerm.Click
         Try
             ' The same menu item opens the search box and, once it reads "Close", closes the
             ' search menu.
@@ -83,7 +83,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub PasswordsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub PasswordsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles mnuPasswordGenerator.Click
         Try
             frmPassword.Show()
         Catch ex As Exception
@@ -93,7 +93,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub trvMain_AfterSelect(sender As Object, e As TreeViewEventArgs)
+    Private Sub trvMain_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles trvMain.AfterSelect
         Try
             If mnuClipboard.Checked = False Then
                 Dim tid As Integer
@@ -205,7 +205,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnuArea_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuArea_Click(sender As System.Object, e As System.EventArgs) Handles mnuScreenCapture.Click
         Try
             frmScreenCapture.Show()
             Me.WindowState = FormWindowState.Minimized
@@ -216,7 +216,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnuOrganizeFavorites_Click(sender As Object, e As EventArgs)
+    Private Sub mnuOrganizeFavorites_Click(sender As Object, e As EventArgs) Handles mnuOrganizeFavorites.Click
         Try
             frmOrganizeFavorites.Show()
         Catch ex As Exception
@@ -226,7 +226,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnuAddtoFavorites_Click(sender As Object, e As EventArgs)
+    Private Sub mnuAddtoFavorites_Click(sender As Object, e As EventArgs) Handles mnuAddtoFavorites.Click
         Try
             Dim nodeNumber As Integer = 0
             Dim nodetype As String
@@ -355,7 +355,7 @@ Partial Public Class frmTree
             mnaLists.DropDown.Close()
         End If
     End Sub
-    Private Sub mnuProjectManager_Click(sender As Object, e As EventArgs)
+    Private Sub mnuProjectManager_Click(sender As Object, e As EventArgs) Handles mnuProjectManager.Click
         frmProject.Show()
     End Sub
     Private Sub mnuRecycle_Click(sender As Object, e As EventArgs) Handles mnuRecycle.Click
@@ -373,7 +373,7 @@ Partial Public Class frmTree
             Console.WriteLine("---------------------")
         End Try
     End Sub
-    Private Sub mnuMainPasteItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuMainPasteItem_Click(sender As System.Object, e As System.EventArgs) Handles mnuMainPasteItem.Click
         If getNodeType(trvMain.SelectedNode.Name) = "D" Then
             selectedGrpIndex = getNodeNumber(trvMain.SelectedNode.Name)
         Else
@@ -385,7 +385,7 @@ Partial Public Class frmTree
         frmPreDragDrop.tdata = Clipboard.GetDataObject
         frmPreDragDrop.ShowDialog()
     End Sub
-    Private Sub trvMain_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub trvMain_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles trvMain.MouseMove
         Try
             If tShowToolTip = False Then Exit Sub
             thisNode = trvMain.GetNodeAt(e.X, e.Y)
@@ -411,7 +411,7 @@ Partial Public Class frmTree
         Dim betterTooltip As Boolean = True
         Select Case mnuClipboard.Checked
             Case False
-                If thisNode.Tag(4).ToString <> itemTypes.image Then
+                If getNodeType(thisNode.Name) = "D" OrElse thisNode.Tag(4).ToString <> itemTypes.image Then
                     tooltipIsImage = False
                     If thisNode.Tag(4).ToString = itemTypes.note Then
                         tooltipText = thisNode.Tag(6).ToString
@@ -461,7 +461,7 @@ Partial Public Class frmTree
         ContextMenuStrip.Close()
     End Sub
 
-    Private Sub mnuCopy_Click(sender As Object, e As EventArgs)
+    Private Sub mnuCopy_Click(sender As Object, e As EventArgs) Handles mnuCopy.Click
         ' pasteToNode later receives this three-letter code to tell a copy from a cut.
         opType = "Cop"
         ' Show followed by Hide creates the form's window without leaving it on screen before its
@@ -480,7 +480,7 @@ Partial Public Class frmTree
         greyoutNode(trvMain.Nodes.Item(0))
     End Sub
 
-    Private Sub mnuCut_Click(sender As Object, e As EventArgs)
+    Private Sub mnuCut_Click(sender As Object, e As EventArgs) Handles mnuCut.Click
         opType = "Cut"
         frmCutPaste.Show()
         frmCutPaste.Hide()
@@ -493,7 +493,7 @@ Partial Public Class frmTree
         greyoutNode(trvMain.Nodes.Item(0))
     End Sub
 
-    Private Sub mnuPaste_Click(sender As Object, e As EventArgs)
+    Private Sub mnuPaste_Click(sender As Object, e As EventArgs) Handles mnuPaste.Click
         Dim tNode As TreeNode
         ' A node can belong to only one TreeView, so the prepared branch is cloned before being
         ' handed to the main tree.

@@ -6,7 +6,7 @@ Partial Public Class frmTree
     ''' Leaves cut/copy mode: grey-out and checks are removed, checkboxes are hidden, and the filter
     ''' label is restored.
     ''' </summary>
-    Private Sub mnuCancelCopyPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuCancelCopyPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCancelCopyPaste.Click
 
         If opType = "Cut" Then
             getCut(trvMain.Nodes(0)) ' rebuild cut nodes to copy
@@ -112,7 +112,7 @@ Partial Public Class frmTree
 
     End Sub
 
-    Private Sub mnuSelectItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSelectItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSelectItems.Click
         Try
             If mnuSelectItems.Checked = True Then
                 trvMain.CheckBoxes = True
@@ -127,7 +127,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub trvMain_AfterCheck(sender As Object, e As TreeViewEventArgs)
+    Private Sub trvMain_AfterCheck(sender As Object, e As TreeViewEventArgs) Handles trvMain.AfterCheck
         If e.Node.Checked = True Then
             setChecked(e.Node)
         Else
@@ -150,7 +150,7 @@ Partial Public Class frmTree
 
     End Sub
 
-    Private Sub mnuDeleteAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuDeleteAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDeleteAll.Click
         ' The checked nodes are collected first; deleteChecked then works on that list.
         getChecked(trvMain.Nodes(0))
         deleteChecked()
@@ -163,15 +163,15 @@ Partial Public Class frmTree
 
     End Sub
 
-    Private Sub mnuFilterType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuFilterType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFilterType.Click
         mnaItemType.DropDown.Close()
     End Sub
 
-    Private Sub mnuFindKeyword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuFindKeyword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuKeywordClose.Click
         mnaKeyWord.DropDown.Close()
     End Sub
 
-    Private Sub mnaGroup_DropDownOpened(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnaGroup_DropDownOpened(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnaGroup.DropDownOpened
         ' formLoad is true while the index is reset, so code that tests it can tell this reset
         ' from a user's choice.
         formLoad = True
@@ -191,11 +191,11 @@ Partial Public Class frmTree
         mnuMainPasteItem.PerformClick()
     End Sub
 
-    Private Sub mnuCloseLists_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuCloseLists_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseLists.Click
         mnaLists.DropDown.Close()
     End Sub
 
-    Private Sub btnOnTop_Click(sender As Object, e As EventArgs)
+    Private Sub btnOnTop_Click(sender As Object, e As EventArgs) Handles btnOnTop.Click
         ' The button Tag holds the state: 1 means on top, 0 means normal.
         If btnOnTop.Tag = 0 Then
             btnOnTop.Tag = 1
@@ -213,7 +213,13 @@ Partial Public Class frmTree
         ' NOMOVE and NOSIZE make SetWindowPos ignore the zero position and size, so only the
         ' Z-order changes.
         Dim wFlags As Integer = SWP_NOMOVE Or SWP_NOSIZE
-        ret = SetWindowPos(Me.Handle, HWND_TOPMOST, 0, 0, 0, 0, wFlags)
+        ' user32 is absent under Mono; TopMost alone then keeps the window on top.
+        Try
+            ret = SetWindowPos(Me.Handle, HWND_TOPMOST, 0, 0, 0, 0, wFlags)
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
+        End Try
         Me.TopMost = True
     End Sub
 
@@ -222,11 +228,16 @@ Partial Public Class frmTree
         Dim wFlags As Integer = SWP_NOMOVE Or SWP_NOSIZE
 
         Me.TopMost = False
-        ret = SetWindowPos(Me.Handle, HWND_NOTOPMOST, 0, 0, 0, 0, wFlags)
+        Try
+            ret = SetWindowPos(Me.Handle, HWND_NOTOPMOST, 0, 0, 0, 0, wFlags)
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
+        End Try
 
     End Sub
 
-    Private Sub frmTree_Activated(sender As Object, e As EventArgs)
+    Private Sub frmTree_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Applies topmost again on every activation while the button state is 1.
         If btnOnTop.Tag = 1 Then makeOnTop()
     End Sub
@@ -254,7 +265,7 @@ Partial Public Class frmTree
     End Sub
 
 
-    Private Sub mnuViewerView_Click(sender As Object, e As EventArgs)
+    Private Sub mnuViewerView_Click(sender As Object, e As EventArgs) Handles mnuViewerView.Click
 
         ' Records which tree the viewer was opened from.
         If mnuClipboard.Checked Then
@@ -275,7 +286,7 @@ Partial Public Class frmTree
 
     End Sub
 
-    Private Sub mnuViewerCopy_Click(sender As Object, e As EventArgs)
+    Private Sub mnuViewerCopy_Click(sender As Object, e As EventArgs) Handles mnuViewerCopy.Click
         Try
             If tooltipIsImage Then
                 ' For images tooltipText is a file path. A failed load is logged by the catch.
@@ -291,19 +302,19 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnuEditRClick_Click(sender As Object, e As EventArgs)
+    Private Sub mnuEditRClick_Click(sender As Object, e As EventArgs) Handles mnuEditRClick.Click
         mnuMainEditItem.PerformClick()
     End Sub
 
-    Private Sub mnuDeleteRClick_Click(sender As Object, e As EventArgs)
+    Private Sub mnuDeleteRClick_Click(sender As Object, e As EventArgs) Handles mnuDeleteRClick.Click
         mnuDeleteMain.PerformClick()
     End Sub
 
-    Private Sub mnuPasteRClick_Click(sender As Object, e As EventArgs)
+    Private Sub mnuPasteRClick_Click(sender As Object, e As EventArgs) Handles mnuPasteRClick.Click
         mnuMainPasteItem.PerformClick()
     End Sub
 
-    Private Sub mnuSave_Click(sender As Object, e As EventArgs)
+    Private Sub mnuSave_Click(sender As Object, e As EventArgs) Handles mnuSave.Click
         Dim mySQL As String
         Dim tval As String
 
@@ -350,7 +361,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnuSortByDate_Click(sender As Object, e As EventArgs)
+    Private Sub mnuSortByDate_Click(sender As Object, e As EventArgs) Handles mnuSortByDate.Click
         Try
             trvMain.Nodes.Clear()
             ' With no comparer, nodes keep the order in which they are added.
@@ -384,7 +395,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnuSortByValue_Click(sender As Object, e As EventArgs)
+    Private Sub mnuSortByValue_Click(sender As Object, e As EventArgs) Handles mnuSortByValue.Click
         Try
             trvMain.Nodes.Clear()
             trvMain.TreeViewNodeSorter = Nothing
@@ -412,7 +423,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnuSortByType_Click(sender As Object, e As EventArgs)
+    Private Sub mnuSortByType_Click(sender As Object, e As EventArgs) Handles mnuSortByType.Click
         Try
             trvMain.Nodes.Clear()
             trvMain.TreeViewNodeSorter = Nothing
@@ -440,7 +451,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub txtFindClipboard_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtFindClipboard_GotFocus(sender As Object, e As EventArgs) Handles txtFindClipboard.GotFocus
         Try
             txtFindClipboard.Text = ""
         Catch ex As Exception
@@ -450,7 +461,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub txtFindClipboard_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtFindClipboard_LostFocus(sender As Object, e As EventArgs) Handles txtFindClipboard.LostFocus
         Try
             ' Placeholder text. Getting focus clears the box, including any text typed before.
             txtFindClipboard.Text = "Type search term..."
@@ -461,7 +472,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub cmbClipboardResults_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbClipboardResults_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbClipboardResults.SelectedIndexChanged
         Try
             ' Every entry except the three fixed texts is a tDirEntries whose tID is a tree node
             ' key.
@@ -481,7 +492,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnuFindClipboardItem_Click(sender As Object, e As EventArgs)
+    Private Sub mnuFindClipboardItem_Click(sender As Object, e As EventArgs) Handles mnuFindClipboardItem.Click
         Try
             ' The menu text is the state. "Close" means the search box is already showing.
             If mnuFindClipboardItem.Text = "Close" Then
@@ -498,7 +509,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub txtFindClipboard_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtFindClipboard_KeyDown(sender As Object, e As KeyEventArgs) Handles txtFindClipboard.KeyDown
         Dim tCnt As Integer
 
         Try

@@ -17,7 +17,7 @@ Partial Public Class frmTree
     Friend WithEvents mnuResetFilter As ToolStripMenuItem
 
 
-    Private Sub mnuExitClipboard_Click(sender As Object, e As EventArgs)
+    Private Sub mnuExitClipboard_Click(sender As Object, e As EventArgs) Handles mnuExitClipboard.Click
 
 
         Dim mysql As String
@@ -31,7 +31,7 @@ Partial Public Class frmTree
 
     End Sub
 
-    Private Sub mnuSaveCliptoMain_Click(sender As Object, e As EventArgs)
+    Private Sub mnuSaveCliptoMain_Click(sender As Object, e As EventArgs) Handles mnuSaveCliptoMain.Click
 
 
         Dim theNode As TreeNode = trvMain.SelectedNode    ' get selected node that is clipboardtext or clipboardimage
@@ -93,26 +93,26 @@ Partial Public Class frmTree
 
     End Sub
 
-    Private Sub mnuByText_Click(sender As Object, e As EventArgs)
+    Private Sub mnuByText_Click(sender As Object, e As EventArgs) Handles mnuByText.Click
         tTreeSort = TreeSort.Name       ' name
         checkSortOptions(tTreeSort)  ' name
         trvMain.TreeViewNodeSorter = New NodeSorter()
 
     End Sub
 
-    Private Sub mnuType_Click(sender As Object, e As EventArgs)
+    Private Sub mnuType_Click(sender As Object, e As EventArgs) Handles mnuType.Click
         tTreeSort = TreeSort.Type ' type
         checkSortOptions(tTreeSort) 'type
         trvMain.TreeViewNodeSorter = New NodeSorter()
     End Sub
 
-    Private Sub mnuCustom_Click(sender As Object, e As EventArgs)
+    Private Sub mnuCustom_Click(sender As Object, e As EventArgs) Handles mnuCustom.Click
         tTreeSort = TreeSort.Custom 'custom
         checkSortOptions(tTreeSort) 'custom
         trvMain.TreeViewNodeSorter = New NodeSorter()
     End Sub
 
-    Private Sub mnuSortDirectories_Click(sender As Object, e As EventArgs)
+    Private Sub mnuSortDirectories_Click(sender As Object, e As EventArgs) Handles mnuSortDirectories.Click
 
         frmSortDirs.formSort = True
 
@@ -187,7 +187,7 @@ Partial Public Class frmTree
 
     End Sub
 
-    Private Sub mnuFilterSelected_Click(sender As Object, e As EventArgs)
+    Private Sub mnuFilterSelected_Click(sender As Object, e As EventArgs) Handles mnuFilterSelected.Click
         Filter()
         mnuSelectItems.PerformClick()   ' reset back to select display
         mnuResetFilter.Visible = True
@@ -195,7 +195,7 @@ Partial Public Class frmTree
 
     End Sub
 
-    Private Sub mnuResetFilter_Click(sender As Object, e As EventArgs)
+    Private Sub mnuResetFilter_Click(sender As Object, e As EventArgs) Handles mnuResetFilter.Click
         ' The tree is reloaded first, and then the filter flags are cleared in both Dirs and Fils.
         loadFullTree()
 
@@ -212,12 +212,12 @@ Partial Public Class frmTree
 
     End Sub
 
-    Private Sub frmTree_FormClosed(sender As Object, e As FormClosedEventArgs)
+    Private Sub frmTree_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Me.Cursor = Cursors.WaitCursor
 
     End Sub
 
-    Private Sub lblViewerUp_Click(sender As Object, e As EventArgs)
+    Private Sub lblViewerUp_Click(sender As Object, e As EventArgs) Handles lblViewerUp.Click
         ' scrolling up in preview (region up)
 
         If TableLayoutPanel1.RowStyles(1).Height <= 0.0 Then
@@ -229,7 +229,7 @@ Partial Public Class frmTree
 
     End Sub
 
-    Private Sub lblViewerDown_Click(sender As Object, e As EventArgs)
+    Private Sub lblViewerDown_Click(sender As Object, e As EventArgs) Handles lblViewerDown.Click
 
         ' Row 1 grows only while rows 0, 1 and 3 together still fit the panel. For example,
         ' 100+50+200 in a 400 panel passes and row 1 becomes 70, making the total 370.

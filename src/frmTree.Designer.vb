@@ -1,5 +1,21 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmTree
     Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -131,6 +147,7 @@ Partial Class frmTree
         Me.sepAddons = New System.Windows.Forms.ToolStripSeparator()
         Me.mnuOptions = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuRecycle = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuProjectManager = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHide = New System.Windows.Forms.ToolStripMenuItem()
         Me.Separator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.mnuAbout = New System.Windows.Forms.ToolStripMenuItem()
@@ -989,7 +1006,7 @@ Partial Class frmTree
         '
         'mnuMainTools
         '
-        Me.mnuMainTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFastForms, Me.mnuScreenCapture, Me.mnuPasswordGenerator, Me.mnuClipboard, Me.sepAddons, Me.mnuOptions, Me.mnuRecycle, Me.mnuHide, Me.Separator1, Me.mnuAbout})
+        Me.mnuMainTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFastForms, Me.mnuScreenCapture, Me.mnuPasswordGenerator, Me.mnuClipboard, Me.sepAddons, Me.mnuProjectManager, Me.mnuOptions, Me.mnuRecycle, Me.mnuHide, Me.Separator1, Me.mnuAbout})
         Me.mnuMainTools.Name = "mnuMainTools"
         Me.mnuMainTools.Size = New System.Drawing.Size(51, 21)
         Me.mnuMainTools.Text = "&Tools"
@@ -1118,6 +1135,13 @@ Partial Class frmTree
         Me.mnuOptions.Name = "mnuOptions"
         Me.mnuOptions.Size = New System.Drawing.Size(239, 22)
         Me.mnuOptions.Text = "Options"
+        '
+        'mnuProjectManager
+        '
+        Me.mnuProjectManager.Margin = New System.Windows.Forms.Padding(0, 3, 0, 3)
+        Me.mnuProjectManager.Name = "mnuProjectManager"
+        Me.mnuProjectManager.Size = New System.Drawing.Size(239, 22)
+        Me.mnuProjectManager.Text = "Project Manager"
         '
         'mnuRecycle
         '
@@ -1516,4 +1540,81 @@ Partial Class frmTree
         Me.ResumeLayout(False)
 
     End Sub
+    Friend WithEvents mnuPasteRClick As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEditRClick As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDeleteRClick As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator31 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuAddtoFavorites As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOrganizeFavorites As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Separator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents timerClipboard As System.Windows.Forms.Timer
+    Friend WithEvents mnuMain As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuMainPasteItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator28 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuDeleteMain As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCategories As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSort As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSortList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSortDirectories As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDeleteAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPaste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCancelCopyPaste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lblPinKeyWord As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuKeywordClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lblPinCategory As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Separator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuFilterClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lblPinType As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Separator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuFilterType As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCloseLists As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHide As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Separator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SortToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnaFindClipboardItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents txtFindClipboard As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents cmbClipboardResults As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuFindClipboardItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSaveCliptoMain As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuExitClipboard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnOnTop As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents btnOptions As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents mnuSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewerView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewerCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sep2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents sep3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblViewer As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblViewerUp As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblViewerDown As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents StatusStrip2 As System.Windows.Forms.StatusStrip
+    Friend WithEvents sep1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblItems As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents pctImage As System.Windows.Forms.PictureBox
+    Friend WithEvents mnuProjectManager As System.Windows.Forms.ToolStripMenuItem
 End Class

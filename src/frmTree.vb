@@ -195,7 +195,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnuDeleteMain_Click(sender As Object, e As EventArgs)
+    Private Sub mnuDeleteMain_Click(sender As Object, e As EventArgs) Handles mnuDeleteMain.Click
 
         Try
             If trvMain.SelectedNode Is Nothing Then
@@ -360,7 +360,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnuHide_Click(sender As Object, e As EventArgs)
+    Private Sub mnuHide_Click(sender As Object, e As EventArgs) Handles mnuHide.Click
         Try
             WindowState = FormWindowState.Minimized
         Catch ex As Exception
@@ -370,7 +370,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnuOptions_Click(sender As Object, e As EventArgs)
+    Private Sub mnuOptions_Click(sender As Object, e As EventArgs) Handles mnuOptions.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             ' The dialog is opened with Tag set to 0 each time, whatever value was left from an
@@ -386,7 +386,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnuAbout_Click(sender As Object, e As EventArgs)
+    Private Sub mnuAbout_Click(sender As Object, e As EventArgs) Handles mnuAbout.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             frmAbout.ShowDialog()
@@ -398,7 +398,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnuExit_Click(sender As Object, e As EventArgs)
+    Private Sub mnuExit_Click(sender As Object, e As EventArgs) Handles mnuExit.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             Me.Close()
@@ -411,7 +411,7 @@ Partial Public Class frmTree
     End Sub
 
 #Region "Search"
-    Private Sub mnuClearSearch_Click(sender As Object, e As EventArgs)
+    Private Sub mnuClearSearch_Click(sender As Object, e As EventArgs) Handles mnuClearSearch.Click
         Try
             ' The menu text tells which search filter is active, and so what clearing it must
             ' undo.
@@ -438,7 +438,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub NotifyIcon_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub NotifyIcon_DoubleClick(sender As Object, e As EventArgs) Handles NotifyIcon.DoubleClick
         Try
             showWindow()
         Catch ex As Exception
@@ -448,7 +448,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub cmbResults_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbResults_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbResults.SelectedIndexChanged
         Try
             ' These three texts are placeholder entries, not results; any other entry carries tID,
             ' the name of the node it points to.
@@ -470,7 +470,7 @@ Partial Public Class frmTree
     Private Sub trvMain_NodeMouseHover(sender As Object, e As TreeNodeMouseHoverEventArgs)
     End Sub
 
-    Private Sub trvMain_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs)
+    Private Sub trvMain_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles trvMain.NodeMouseDoubleClick
         nodeDoubleClick(e.Node)
     End Sub
 

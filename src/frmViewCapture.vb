@@ -39,7 +39,7 @@ Public Class frmViewCapture
             Else
 
                 tNode = frmTree.trvMain.SelectedNode.Parent
-                selectedGrpIndex = getNodeNumber(tNode.Parent.Name)
+                selectedGrpIndex = getNodeNumber(tNode.Name)
             End If
 
             mnuSelectedGroup.Text = tNode.Text

@@ -98,7 +98,7 @@ Public Class frmViewRecycle
             myRst = myCmd.Execute()
 
             Do While Not myRst.EOF
-                If trvRecycle.Nodes.ContainsKey("Dir" & myRst.Fields("parentID").Value) Then
+                If trvRecycle.Nodes.Find("Dir" & myRst.Fields("parentID").Value, True).Length > 0 Then
                     tParent = trvRecycle.Nodes.Find("Dir" & myRst.Fields("parentID").Value, True)(0)
                 Else
                     tParent = trvRecycle.Nodes(0)

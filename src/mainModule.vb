@@ -41,6 +41,8 @@ Module mainModule
                 End If
             End If
 
+            ' Start-up passed: run the main window, the frmTree instance checkLicense prepared.
+            If ntExit = 0 Then My.Application.Run(Environment.GetCommandLineArgs())
 
             Return ntExit
         Catch ex As Exception

@@ -176,9 +176,9 @@ Module modCutPaste
                 Dim tPath As String = tNode.Tag(3).ToString
                 Dim itemType As Integer = tNode.Tag(4).ToString
                 Dim longNote As String
-                ' Type 4 items store the value in longNote as well.
+                ' Type 4 items carry their note text (Tag(6)) into longNote.
                 If itemType = 4 Then
-                    longNote = tPath
+                    longNote = tNode.Tag(6).ToString
                 Else
                     longNote = ""
                 End If
@@ -236,7 +236,7 @@ Module modCutPaste
                 Dim itemType As Integer = n.Tag(4).ToString
                 Dim longNote As String
                 If itemType = 4 Then
-                    longNote = tPath
+                    longNote = n.Tag(6).ToString
                 Else
                     longNote = ""
                 End If
@@ -295,7 +295,7 @@ Module modCutPaste
                 Dim itemType As Integer = tNode.Tag(4).ToString()
                 Dim longNote As String
                 If itemType = 4 Then
-                    longNote = tPath
+                    longNote = tNode.Tag(6).ToString
                 Else
                     longNote = ""
                 End If
@@ -351,7 +351,7 @@ Module modCutPaste
                 Dim itemType As Integer = n.Tag(4).ToString
                 Dim longNote As String
                 If itemType = 4 Then
-                    longNote = tPath
+                    longNote = n.Tag(6).ToString
                 Else
                     longNote = ""
                 End If

@@ -75,7 +75,6 @@ Module modDatabase
     Public WithEvents hk2 As shortCut
     Public maxClipItems As Integer
     Public tShowToolTip As Boolean
-    Public oleDBConn As New OleDb.OleDbConnection
     Public myConn As New ADODB.Connection
     Public myCmd As New ADODB.Command
     Public myRst As New ADODB.Recordset

@@ -7,7 +7,7 @@ Module modSendLog
         Try
             ' The log writer is closed before the file is read and sent.
             errLogFile.Close()
-            Dim tPath As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\easyInfo\errLog.txt"
+            Dim tPath As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\easyInfo\errLogFile.txt"
             Dim contents As String
             ' If there is no log file, there is nothing to upload and the sub returns without a
             ' message.

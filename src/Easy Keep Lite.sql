@@ -1,0 +1,192 @@
+CREATE TABLE Dirs (
+    dirID INTEGER PRIMARY KEY,
+    dirName TEXT COLLATE NOCASE,
+    Category INTEGER,
+    ParentID INTEGER,
+    tLevel INTEGER,
+    customSort INTEGER DEFAULT 0,
+    filter YESNO DEFAULT 0,
+    tFavorite INTEGER DEFAULT 0,
+    qDELETED YESNO DEFAULT 0
+);
+
+CREATE TABLE Fils (
+    filID INTEGER PRIMARY KEY,
+    ParentID INTEGER,
+    filLabel TEXT COLLATE NOCASE,
+    filValue TEXT COLLATE NOCASE,
+    itemType INTEGER DEFAULT 0,
+    lastUsed DATETIME,
+    timesUsed INTEGER DEFAULT 0,
+    tPath TEXT COLLATE NOCASE,
+    customSort INTEGER DEFAULT 0,
+    longNote TEXT COLLATE NOCASE,
+    filter YESNO DEFAULT 0,
+    qDELETED YESNO DEFAULT 0
+);
+
+CREATE TABLE Categories (
+    catID INTEGER PRIMARY KEY,
+    CategoryName TEXT COLLATE NOCASE,
+    qArchive YESNO DEFAULT 0
+);
+
+INSERT INTO Categories (catID, CategoryName, qArchive) VALUES (13, 'General', 0);
+
+CREATE TABLE Options (
+    ID INTEGER PRIMARY KEY,
+    hotKey1 TEXT COLLATE NOCASE,
+    hotKey2 TEXT COLLATE NOCASE,
+    tPaste YESNO,
+    maxClipItems INTEGER,
+    fontName TEXT COLLATE NOCASE,
+    fontSize INTEGER,
+    showToolTip YESNO,
+    tBackup INTEGER,
+    nFavorite INTEGER,
+    bShowFavorite INTEGER,
+    screenClip INTEGER,
+    qBiWeek INTEGER,
+    qHideArchives INTEGER,
+    iniSortParameter INTEGER,
+    iniSortDirection INTEGER,
+    rctColorName TEXT COLLATE NOCASE,
+    rctBorder INTEGER,
+    viewerHeight INTEGER,
+    passwordSymbols TEXT COLLATE NOCASE,
+    tTreeSort INTEGER,
+    rootName TEXT COLLATE NOCASE,
+    qDividerHeight INTEGER,
+    fWidth INTEGER,
+    fHeight INTEGER,
+    qFormW INTEGER,
+    qFormH INTEGER,
+    prjWidth INTEGER,
+    prjHeight INTEGER
+);
+
+INSERT INTO Options VALUES (1, 'F8', 'F8', 0, 50, 'Microsoft Sans Serif', 8, -1, 0, 10, 0, 0, 0, 0, 0, 0, 'Black', 1, 1,
+    '33,123,125,40,41,91,93,35,58,59,94,44,46,63,124,96,126,64,36,37,47,82,43,45,61,42,34,39', 0, 'Items',
+    297, 300, 500, 400, 300, 800, 600);
+CREATE TABLE QuickInfo (
+    ID INTEGER PRIMARY KEY,
+    QuickName TEXT COLLATE NOCASE,
+    Slot1ID INTEGER DEFAULT 0,
+    Slot2ID INTEGER DEFAULT 0,
+    Slot3ID INTEGER DEFAULT 0,
+    Slot4ID INTEGER DEFAULT 0,
+    Slot5ID INTEGER DEFAULT 0,
+    Slot6ID INTEGER DEFAULT 0,
+    Slot7ID INTEGER DEFAULT 0,
+    Slot8ID INTEGER DEFAULT 0,
+    Slot9ID INTEGER DEFAULT 0,
+    Slot10ID INTEGER DEFAULT 0,
+    Slot11ID INTEGER DEFAULT 0,
+    Slot12ID INTEGER DEFAULT 0,
+    Slot13ID INTEGER DEFAULT 0,
+    Slot14ID INTEGER DEFAULT 0,
+    Slot15ID INTEGER DEFAULT 0,
+    Slot16ID INTEGER DEFAULT 0,
+    Slot17ID INTEGER DEFAULT 0,
+    Slot18ID INTEGER DEFAULT 0,
+    Slot19ID INTEGER DEFAULT 0,
+    Slot20ID INTEGER DEFAULT 0,
+    Slot21ID INTEGER DEFAULT 0,
+    Slot22ID INTEGER DEFAULT 0,
+    Slot23ID INTEGER DEFAULT 0,
+    Slot24ID INTEGER DEFAULT 0,
+    Slot25ID INTEGER DEFAULT 0,
+    Custom1 TEXT COLLATE NOCASE DEFAULT '1»-986896»-16777216»Arial»0',
+    Custom2 TEXT COLLATE NOCASE DEFAULT '2»-986896»-16777216»Arial»0',
+    Custom3 TEXT COLLATE NOCASE DEFAULT '3»-986896»-16777216»Arial»0',
+    Custom4 TEXT COLLATE NOCASE DEFAULT '4»-986896»-16777216»Arial»0',
+    Custom5 TEXT COLLATE NOCASE DEFAULT '5»-986896»-16777216»Arial»0',
+    Custom6 TEXT COLLATE NOCASE DEFAULT '6»-986896»-16777216»Arial»0',
+    Custom7 TEXT COLLATE NOCASE DEFAULT '7»-986896»-16777216»Arial»0',
+    Custom8 TEXT COLLATE NOCASE DEFAULT '8»-986896»-16777216»Arial»0',
+    Custom9 TEXT COLLATE NOCASE DEFAULT '9»-986896»-16777216»Arial»0',
+    Custom10 TEXT COLLATE NOCASE DEFAULT '10»-986896»-16777216»Arial»0',
+    Custom11 TEXT COLLATE NOCASE DEFAULT '11»-986896»-16777216»Arial»0',
+    Custom12 TEXT COLLATE NOCASE DEFAULT '12»-986896»-16777216»Arial»0',
+    Custom13 TEXT COLLATE NOCASE DEFAULT '13»-986896»-16777216»Arial»0',
+    Custom14 TEXT COLLATE NOCASE DEFAULT '14»-986896»-16777216»Arial»0',
+    Custom15 TEXT COLLATE NOCASE DEFAULT '15»-986896»-16777216»Arial»0',
+    Custom16 TEXT COLLATE NOCASE DEFAULT '16»-986896»-16777216»Arial»0',
+    Custom17 TEXT COLLATE NOCASE DEFAULT '17»-986896»-16777216»Arial»0',
+    Custom18 TEXT COLLATE NOCASE DEFAULT '18»-986896»-16777216»Arial»0',
+    Custom19 TEXT COLLATE NOCASE DEFAULT '19»-986896»-16777216»Arial»0',
+    Custom20 TEXT COLLATE NOCASE DEFAULT '20»-986896»-16777216»Arial»0',
+    Custom21 TEXT COLLATE NOCASE DEFAULT '21»-986896»-16777216»Arial»0',
+    Custom22 TEXT COLLATE NOCASE DEFAULT '22»-986896»-16777216»Arial»0',
+    Custom23 TEXT COLLATE NOCASE DEFAULT '23»-986896»-16777216»Arial»0',
+    Custom24 TEXT COLLATE NOCASE DEFAULT '24»-986896»-16777216»Arial»0',
+    Custom25 TEXT COLLATE NOCASE DEFAULT '25»-986896»-16777216»Arial»0',
+    tCols INTEGER,
+    tRows INTEGER,
+    tTop INTEGER,
+    tLeft INTEGER,
+    tHeight INTEGER,
+    tWidth INTEGER
+);
+INSERT INTO QuickInfo (ID, QuickName, tCols, tRows, tTop, tLeft, tHeight, tWidth) VALUES (1, 'Form 1', 5, 5, 100, 100, 300, 400);
+INSERT INTO QuickInfo (ID, QuickName, tCols, tRows, tTop, tLeft, tHeight, tWidth) VALUES (2, 'Form 2', 5, 5, 100, 100, 300, 400);
+INSERT INTO QuickInfo (ID, QuickName, tCols, tRows, tTop, tLeft, tHeight, tWidth) VALUES (3, 'Form 3', 5, 5, 100, 100, 300, 400);
+INSERT INTO QuickInfo (ID, QuickName, tCols, tRows, tTop, tLeft, tHeight, tWidth) VALUES (4, 'Form 4', 5, 5, 100, 100, 300, 400);
+INSERT INTO QuickInfo (ID, QuickName, tCols, tRows, tTop, tLeft, tHeight, tWidth) VALUES (5, 'Form 5', 5, 5, 100, 100, 300, 400);
+INSERT INTO QuickInfo (ID, QuickName, tCols, tRows, tTop, tLeft, tHeight, tWidth) VALUES (6, 'Form 6', 5, 5, 100, 100, 300, 400);
+INSERT INTO QuickInfo (ID, QuickName, tCols, tRows, tTop, tLeft, tHeight, tWidth) VALUES (7, 'Form 7', 5, 5, 100, 100, 300, 400);
+INSERT INTO QuickInfo (ID, QuickName, tCols, tRows, tTop, tLeft, tHeight, tWidth) VALUES (8, 'Form 8', 5, 5, 100, 100, 300, 400);
+INSERT INTO QuickInfo (ID, QuickName, tCols, tRows, tTop, tLeft, tHeight, tWidth) VALUES (9, 'Form 9', 5, 5, 100, 100, 300, 400);
+INSERT INTO QuickInfo (ID, QuickName, tCols, tRows, tTop, tLeft, tHeight, tWidth) VALUES (10, 'Form 10', 5, 5, 100, 100, 300, 400);
+
+CREATE TABLE Favorites (
+    tID INTEGER,
+    tType TEXT COLLATE NOCASE,
+    tFavorite INTEGER,
+    tLabel TEXT COLLATE NOCASE,
+    tItemType INTEGER,
+    tOrder INTEGER
+);
+
+CREATE TABLE Clipboard (
+    clipID INTEGER PRIMARY KEY,
+    clipName TEXT COLLATE NOCASE,
+    clipDate DATETIME,
+    clipValue TEXT COLLATE NOCASE,
+    clipType TEXT COLLATE NOCASE
+);
+
+CREATE TABLE APPOINTMENTS (
+    tDate DATETIME,
+    tTime DATETIME,
+    filID INTEGER,
+    tAlarm YESNO DEFAULT 0
+);
+
+CREATE TABLE TDList (
+    listID INTEGER PRIMARY KEY,
+    qDone INTEGER,
+    tName TEXT COLLATE NOCASE,
+    Value2 TEXT COLLATE NOCASE,
+    posX INTEGER,
+    posY INTEGER,
+    tWidth INTEGER,
+    tHeight INTEGER,
+    col1 INTEGER DEFAULT 0,
+    col2 INTEGER DEFAULT 160
+);
+
+CREATE TABLE TDItems (
+    itemID INTEGER PRIMARY KEY,
+    listID INTEGER,
+    tName TEXT COLLATE NOCASE,
+    qDone YESNO DEFAULT 0,
+    rowPosition INTEGER DEFAULT 0
+);
+
+CREATE TABLE TDAccess (
+    itemID INTEGER,
+    listID INTEGER,
+    tKey TEXT COLLATE NOCASE,
+    tName TEXT COLLATE NOCASE
+);

@@ -1,0 +1,250 @@
+Partial Public Class frmTree
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' When SWP_NOSIZE and SWP_NOMOVE are both set in uFlags, X, Y, cx and cy are ignored, so only
+    ''' the z-order changes.
+    ''' </summary>
+    Private Declare Function SetWindowPos Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal hWndInsertAfter As IntPtr, ByVal X As Integer, ByVal Y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal uFlags As Integer) As Boolean
+    Private Const SWP_NOSIZE As Integer = &H1
+    Private Const SWP_NOMOVE As Integer = &H2
+    Private Shared ReadOnly HWND_TOPMOST As New IntPtr(-1)
+    Private Shared ReadOnly HWND_NOTOPMOST As New IntPtr(-2)
+
+    Private Sub frmTree_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Try
+            ' formLoad keeps the SelectedIndexChanged and AfterSelect handlers quiet while the
+            ' lists and the tree are filled.
+            formLoad = True
+
+            Dim tPath As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\easyInfo"
+            My.Computer.FileSystem.CreateDirectory(tPath & "\Images")
+            My.Computer.FileSystem.CreateDirectory(tPath & "\Captures")
+            ' Every Catch writes to this log, so it is opened before anything else; FormClosing
+            ' closes and deletes it.
+            errLogFile = New IO.StreamWriter(tPath & "\errLogFile.txt", True)
+
+            dbInit()
+            getHotKey()
+            getCounters()
+
+            ' The settings getHotKey read, applied as the Options dialog applies them.
+            trvMain.Font = appFont
+            trvMain.ShowNodeToolTips = tShowToolTip
+            mnuFavorites.Visible = (bShowFavorites <> 0)
+            setViewerHeight(tViewerHeight)
+            checkSortOptions(tTreeSort)
+
+            ' Replaces the Designer's placeholder root.
+            loadFullTree()
+            trvMain.Nodes(0).Expand()
+
+            loadKeyWords()
+            loadCategories()
+            loadType()
+            For i As Integer = 1 To 10
+                loadQuickNames(i)
+            Next
+
+            formLoad = False
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
+            errLogFile.WriteLine(ex.ToString)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The whole tree: loadTreeByCategory without its category filter.
+    ''' </summary>
+    Public Sub loadFullTree()
+        Try
+            Dim strIgnoreArchives As String = ""
+            If qHideArchives <> 0 Then
+                strIgnoreArchives = " qArchive = False AND "
+            End If
+            Me.trvMain.Nodes.Clear()
+
+            Me.trvMain.Nodes.Add("Dir0", rootName, 0, 0)
+            Dim myStringArray() As String = {"0", rootName, "0", "0", "0", "0", "0"}
+            Me.trvMain.Nodes.Item(0).Tag = myStringArray
+
+            loadDirsCategory("Select * , CATEGORIES.qArchive FROM DIRS INNER Join CATEGORIES On DIRS.Category = CATEGORIES.catID  WHERE " & strIgnoreArchives & " (qDELETED = 0) ORDER BY tLevel")
+            ' Items whose group is not in the tree (deleted or hidden archive) find no parent and
+            ' are left out.
+            loadFilsCategory("SELECT Fils.filLabel, Fils.filValue, Fils.ParentID, Fils.filID, Fils.itemType, Fils.longNote, Fils.customSort FROM Fils WHERE (qDELETED = 0) ORDER BY parentID")
+            getFilNumber("SELECT COUNT(Fils.filID) FROM Fils WHERE (qDELETED = 0)")
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
+            errLogFile.WriteLine(ex.ToString)
+        End Try
+    End Sub
+
+    Private Sub getFilNumber(tSQL As String)
+        Try
+            myCmd.CommandText = tSQL
+            myRst = myCmd.Execute
+            lblItemsNumber.Text = CStr(myRst.Fields(0).Value)
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
+            errLogFile.WriteLine(ex.ToString)
+        End Try
+    End Sub
+
+    Public Sub loadCategories()
+        Try
+            cmbCategory.Items.Clear()
+            ' tID -1 is the unfiltered entry cmbCategory_SelectedIndexChanged looks for.
+            cmbCategory.Items.Add(New tDirEntries("All Categories", CStr(-1)))
+            myCmd.CommandText = "SELECT CategoryName, catID FROM Categories ORDER BY CategoryName"
+            myRst = myCmd.Execute
+            Do Until myRst.EOF
+                cmbCategory.Items.Add(New tDirEntries(CStr(myRst.Fields(0).Value), CStr(myRst.Fields(1).Value)))
+                myRst.MoveNext()
+            Loop
+            ' Callers set formLoad, so this does not reload the tree.
+            cmbCategory.SelectedIndex = 0
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
+            errLogFile.WriteLine(ex.ToString)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Called by the item and group dialogs opened from the recycle bin; tGroup is the group the
+    ''' restored entry belongs to.
+    ''' </summary>
+    Public Sub restoreItem(tGroup As Integer)
+        Try
+            Dim tNode As TreeNode = frmViewRecycle.trvRecycle.SelectedNode
+            recycleNode(tNode)
+            loadFullTree()
+            trvMain.Nodes(0).Expand()
+            ' The entry shows again only if its group is in the tree.
+            If trvMain.Nodes.Find(tNode.Name, True).Count > 0 Then
+                trvMain.Nodes.Find(tNode.Name, True)(0).EnsureVisible()
+            End If
+            If Application.OpenForms.OfType(Of frmViewRecycle).Any Then
+                frmViewRecycle.loadFullTree()
+            End If
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
+            errLogFile.WriteLine(ex.ToString)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sets the caption of the Fast Forms entry whose Tag is tID to QuickInfo.QuickName.
+    ''' </summary>
+    Public Sub loadQuickNames(tID As Integer)
+        Try
+            Dim tCmd As New ADODB.Command
+            tCmd.ActiveConnection = myConn
+            tCmd.CommandType = ADODB.CommandTypeEnum.adCmdText
+            tCmd.CommandText = "SELECT QuickName FROM QuickInfo WHERE ID = ?"
+            tCmd.Parameters.Append(tCmd.CreateParameter("ID", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, 4, tID))
+            myRst = tCmd.Execute
+            If myRst.EOF Then Exit Sub
+            For Each tItem As ToolStripItem In mnuFastForms.DropDownItems
+                If CStr(tItem.Tag) = CStr(tID) Then tItem.Text = CStr(myRst.Fields(0).Value)
+            Next
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
+            errLogFile.WriteLine(ex.ToString)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Checking a child raises AfterCheck for it, which checks its own children in turn.
+    ''' </summary>
+    Private Sub setChecked(tNode As TreeNode)
+        For Each n As TreeNode In tNode.Nodes
+            If Not n.Checked Then n.Checked = True
+        Next
+    End Sub
+
+    Private Sub unCheck(tNode As TreeNode)
+        For Each n As TreeNode In tNode.Nodes
+            If n.Checked Then n.Checked = False
+        Next
+    End Sub
+
+    Private Sub txtFind_KeyDown(sender As Object, e As KeyEventArgs) Handles txtFind.KeyDown
+        Dim tCnt As Integer
+
+        Try
+            If e.KeyCode = Keys.Enter Then
+                cmbResults.Items.Clear()
+                cmbResults.Visible = True
+                Dim searchText As String = "%" & txtFind.Text & "%"
+
+                ' Each result carries the node name as tID, which cmbResults_SelectedIndexChanged
+                ' looks up in the tree.
+                Dim tCmd As New ADODB.Command
+                tCmd.ActiveConnection = myConn
+                tCmd.CommandType = ADODB.CommandTypeEnum.adCmdText
+                tCmd.CommandText = "SELECT dirID, dirName FROM Dirs WHERE (qDELETED = 0) AND (dirName LIKE ?) ORDER BY dirName"
+                tCmd.Parameters.Append(tCmd.CreateParameter("dirName", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Len(searchText), searchText))
+                myRst = tCmd.Execute
+                Do Until myRst.EOF
+                    cmbResults.Items.Add(New tDirEntries(CStr(myRst.Fields("dirName").Value), "Dir" & myRst.Fields("dirID").Value))
+                    myRst.MoveNext()
+                Loop
+
+                tCmd = New ADODB.Command
+                tCmd.ActiveConnection = myConn
+                tCmd.CommandType = ADODB.CommandTypeEnum.adCmdText
+                tCmd.CommandText = "SELECT filID, filLabel FROM Fils WHERE (qDELETED = 0) AND ((filLabel LIKE ?) OR (filValue LIKE ?)) ORDER BY filLabel"
+                tCmd.Parameters.Append(tCmd.CreateParameter("filLabel", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Len(searchText), searchText))
+                tCmd.Parameters.Append(tCmd.CreateParameter("filValue", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Len(searchText), searchText))
+                myRst = tCmd.Execute
+                Do Until myRst.EOF
+                    cmbResults.Items.Add(New tDirEntries(CStr(myRst.Fields("filLabel").Value), "Fil" & myRst.Fields("filID").Value))
+                    myRst.MoveNext()
+                Loop
+
+                If cmbResults.Items.Count = 0 Then
+                    cmbResults.Items.Add("No Items Found")
+                    cmbResults.Items.Add("Clear Results")
+                    cmbResults.SelectedIndex = 0
+                Else
+                    cmbResults.Items.Add("View Items Found")
+                    cmbResults.Items.Add("Clear Results")
+                    tCnt = cmbResults.FindString("View Items Found")
+                    cmbResults.SelectedIndex = tCnt
+                End If
+                txtFind.Visible = False
+                mnuClearSearch.Text = "Clear Results"
+                mnuClearSep.Visible = True
+                mnuClearSearch.Visible = True
+            End If
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
+            errLogFile.WriteLine(ex.ToString)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Minimizing moves the window to the tray; showWindow undoes exactly this.
+    ''' </summary>
+    Private Sub frmTree_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+        Try
+            If WindowState = FormWindowState.Minimized Then
+                NotifyIcon.Visible = True
+                ShowInTaskbar = False
+                Me.Hide()
+            End If
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
+            errLogFile.WriteLine(ex.ToString)
+        End Try
+    End Sub
+
+End Class

@@ -92,7 +92,7 @@ Public Class frmManageAppItems
                 ' The form is disposed only after a successful action. If validation fails, the
                 ' dialog stays open for correction.
                 backToPlace()
-                Me.Dispose()
+                Me.Close()
             End If
 
         Catch ex As Exception

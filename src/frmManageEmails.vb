@@ -60,7 +60,7 @@ Public Class frmManageEmails
 
                 ' This runs only when validation passed, so a failed check leaves the dialog open
                 ' with the user's input.
-                backToPlace() : Me.Dispose()
+                backToPlace() : Me.Close()
             End If
         Catch ex As Exception
             System.Console.WriteLine(ex.ToString, "Error")
@@ -199,7 +199,7 @@ Public Class frmManageEmails
     Private Function IsEmail(ByVal email As String) As Boolean
         ' As a Static local, the Regex is built once per form instance and reused on later calls.
         Static emailExpression As Regex = _
-                New Regex("^[_a-z0-9-]+(.[a-z0-9-]+)@[a-z0-9-]+(.[a-z0-9-]+)*(.[a-z]{2,4})$")
+                New Regex("^[_a-z0-9-]+(\.[a-z0-9-]+)*@[a-z0-9-]+(\.[a-z0-9-]+)*(\.[a-z]{2,4})$")
         Return emailExpression.IsMatch(email)
     End Function
 

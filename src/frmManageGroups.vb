@@ -51,7 +51,7 @@ Public Class frmManageGroups
                 End Select
 
                 backToPlace()
-                MyBase.Dispose()
+                Me.Close()
             End If
 
         Catch ex As Exception

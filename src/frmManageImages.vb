@@ -27,8 +27,7 @@ Public Class frmManageImages
                     ' Upper-casing makes the extension check case-insensitive. When several files
                     ' are dropped, each match replaces the previous one, so the last match is the
                     ' one shown.
-                    file = UCase(file)
-                    If file.EndsWith(".GIF") Or file.EndsWith(".JPG") Or file.EndsWith(".BMP") Or file.EndsWith(".PNG") Then
+                    If UCase(file).EndsWith(".GIF") Or UCase(file).EndsWith(".JPG") Or UCase(file).EndsWith(".BMP") Or UCase(file).EndsWith(".PNG") Then
                         tImagePath = file
                         Dim tImage As Image = New Bitmap(tImagePath)
                         setPictureBoxMode(tImage)
@@ -313,7 +312,7 @@ Public Class frmManageImages
                 frmTree.restoreItem(selectedGrpIndex)
             End If
             backToPlace()
-            Me.Dispose()
+            Me.Close()
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")

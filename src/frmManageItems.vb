@@ -60,7 +60,7 @@ Public Class frmManageItems
                 ' This runs only after a successful validation; a failed one leaves the dialog
                 ' open for correction.
                 backToPlace()
-                MyBase.Dispose()
+                Me.Close()
             End If
 
         Catch ex As Exception

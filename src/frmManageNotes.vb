@@ -43,7 +43,7 @@ Public Class frmManageNotes
                 End Select
 
                 backToPlace()
-                MyBase.Dispose()
+                Me.Close()
             End If
 
         Catch ex As Exception

@@ -55,7 +55,7 @@ Public Class frmManageWebItems
                 backToPlace()
                 ' The form is disposed only after the tree update and backToPlace have run, and
                 ' only when validation passed.
-                Me.Dispose()
+                Me.Close()
             End If
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")

@@ -12,7 +12,7 @@ Public Class frmMessage
                         "Register the program to go on using it. The program will now close."
                 Case tMessages.screenCapture
                     Me.Text = "Screen Capture"
-                    lblMessage.Text = "Drag the frame to move it and drag its edges to resize it; the arrow keys move it one pixel at a time." & vbCrLf & vbCrLf &
+                    lblMessage.Text = "Drag a corner of the frame to move it and drag its sides to resize it; the arrow keys move it one pixel at a time." & vbCrLf & vbCrLf &
                         "Right-click the frame for the menu: Capture (Alt+C) keeps the area inside the frame, Cancel or Esc closes without a capture. The menu also sets the frame color."
                 Case tMessages.fileName
                     Me.Text = "File Name"

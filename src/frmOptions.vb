@@ -38,7 +38,7 @@ Public Class frmOptions
 
   Private Sub btnViewBackup_Click(sender As Object, e As EventArgs) Handles btnViewBackup.Click
     Try
-      System.Diagnostics.Process.Start(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\easyInfo\EasyAcess_Backup.mdb")
+      System.Diagnostics.Process.Start(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/EasyAcess_Backup.mdb")
     Catch ex As Exception
       Console.WriteLine(ex.ToString, "Error")
       Console.WriteLine("---------------------")
@@ -71,8 +71,8 @@ Public Class frmOptions
     strFile = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\easyInfo\EasyAccess_Backup.csv"
     objWriter = My.Computer.FileSystem.OpenTextFileWriter(strFile, False)
     Try
-      ' The inner join leaves out notes whose ParentID has no matching folder.
-      szSQLDir = "SELECT Dirs.dirName, Fils.filLabel, Fils.filValue, Fils.longNote FROM Fils INNER JOIN Dirs ON Fils.ParentID = Dirs.dirID"
+      ' Items in the root (ParentID 0) have no Dirs row; the left join keeps them with no group name.
+      szSQLDir = "SELECT Dirs.dirName, Fils.filLabel, Fils.filValue, Fils.longNote FROM Fils LEFT JOIN Dirs ON Fils.ParentID = Dirs.dirID"
       myCmd.CommandText = szSQLDir
       myRst = myCmd.Execute
       While (Not myRst.EOF())
@@ -124,7 +124,7 @@ Public Class frmOptions
 
   Private Sub btnViewExport_Click(sender As Object, e As EventArgs) Handles btnViewExport.Click
     Try
-      System.Diagnostics.Process.Start(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\easyInfo\EasyAccess_Backup.csv")
+      System.Diagnostics.Process.Start(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/EasyAccess_Backup.csv")
     Catch ex As Exception
       Console.WriteLine(ex.ToString, "Error")
       Console.WriteLine("---------------------")
@@ -135,7 +135,7 @@ Public Class frmOptions
   Private Sub btnOpenImageLocation_Click(sender As Object, e As EventArgs) Handles btnOpenImageLocation.Click
     Try
       Me.Cursor = Cursors.WaitCursor
-      System.Diagnostics.Process.Start(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\easyInfo\Images\")
+      System.Diagnostics.Process.Start(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/Images/")
       Me.Cursor = Cursors.Default
     Catch ex As Exception
       Console.WriteLine(ex.ToString, "Error")
@@ -146,7 +146,7 @@ Public Class frmOptions
 
   Private Sub btnOpenScreenCaptures_Click(sender As Object, e As EventArgs) Handles btnOpenScreenCaptures.Click
     Try
-      System.Diagnostics.Process.Start(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\easyInfo\Captures\")
+      System.Diagnostics.Process.Start(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/Captures/")
     Catch ex As Exception
       Console.WriteLine(ex.ToString, "Error")
       Console.WriteLine("---------------------")

@@ -64,10 +64,11 @@ Public Class frmOrganizeFavorites
     End Sub
 
     Private Sub btnSeparator_Click(sender As Object, e As EventArgs) Handles btnSeparator.Click
-        ' A separator is a "Sep" row with tID -1, placed below the selected row or at the end.
+        ' A separator is a "Sep" row with tID -1, placed below the selected row or at the end. Its
+        ' label "-" makes the lists that add tLabel as an item (Easy Access > Favorites) show a line.
         Dim i As Integer = lstFavorites.SelectedIndex + 1
         If i = 0 Then i = lstFavorites.Items.Count
-        lstFavorites.Items.Insert(i, New favRow With {.tID = -1, .tType = "Sep", .tFavorite = lstFavorites.Items.Count + 1, .tLabel = "", .tItemType = 0})
+        lstFavorites.Items.Insert(i, New favRow With {.tID = -1, .tType = "Sep", .tFavorite = lstFavorites.Items.Count + 1, .tLabel = "-", .tItemType = 0})
         lstFavorites.SelectedIndex = i
     End Sub
 

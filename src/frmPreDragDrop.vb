@@ -41,10 +41,8 @@ Public Class frmPreDragDrop
                         ' Each matching file overwrites the previous one, so the last image file
                         ' in the drop is used.
                         For Each filename As String In filenames
-                            ' Uppercasing makes the extension test case-insensitive; the
-                            ' uppercased path is what gets stored.
-                            filename = UCase(filename)
-                            If filename.EndsWith(".GIF") Or filename.EndsWith(".JPG") Or filename.EndsWith(".BMP") Or filename.EndsWith(".PNG") Then
+                            ' Uppercasing makes the extension test case-insensitive.
+                            If UCase(filename).EndsWith(".GIF") Or UCase(filename).EndsWith(".JPG") Or UCase(filename).EndsWith(".BMP") Or UCase(filename).EndsWith(".PNG") Then
                                 tImagePath = filename
                                 generalDragDropImage = New Bitmap(tImagePath)
                             End If
@@ -89,5 +87,6 @@ Public Class frmPreDragDrop
         ' Clearing the shared values keeps the next drop from reusing this one's text or image.
         generalDragDroptext = ""
         generalDragDropImage = Nothing
+        draggedFrom = tDragSource.None
     End Sub
 End Class

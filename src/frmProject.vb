@@ -182,8 +182,8 @@ Public Class frmProject
             ' Box and grid menus act on tGroupbox, so until another box is clicked they target the
             ' box added last.
             tGroupbox = nGroupbox
-            ' A new list starts with one blank row that has no itemID.
-            If qNew = True Then nDataGrid.Rows.Add()
+            ' A new list starts with one row, stored by Add Item so that Save finds its itemID.
+            If qNew = True Then activeBox = tName : AddListItem()
 
             pnlContainer.ResumeLayout()
 
@@ -409,6 +409,7 @@ Public Class frmProject
                     ' Rows are addressed by index within each grid, so the counter restarts for
                     ' every list.
                     dataCount = 0
+                    tempGrid.Rows.Clear() ' The first row addBox stored for a new list comes back from TDItems.
 
                     Do While myRst1.EOF = False
                         tempGrid.Rows.Add()

@@ -151,10 +151,10 @@ Partial Public Class frmQuickInfo
             fromButton.Font = New Font("Arial", 10, FontStyle.Regular)
 
             Dim index As Integer = CInt(Mid(fromButton.Name, 7))
-            ' This record has six fields (caption "Empty", colours, font name, size 10, 0), one
-            ' more than the cleared record. Quotes in the font name are doubled to keep the SQL
-            ' literal intact.
-            Dim iCust As String = "Empty" & Chr(187) & CStr(-986896) & Chr(187) & CStr(-16777216) & Chr(187) & Replace(tFont, "'", "''") & Chr(187) & CStr(10) & Chr(187) & CStr(0)
+            ' This record has six fields (the button's caption, colours, font name, size 10, 0),
+            ' one more than the cleared record. Quotes in the caption and the font name are doubled
+            ' to keep the SQL literal intact.
+            Dim iCust As String = Replace(fromButton.Text, "'", "''") & Chr(187) & CStr(-986896) & Chr(187) & CStr(-16777216) & Chr(187) & Replace(tFont, "'", "''") & Chr(187) & CStr(10) & Chr(187) & CStr(0)
             Dim mySQL As String
             ' Only the Custom column changes, so the slot stays linked, unlike a clear.
             mySQL = "Update QuickInfo Set QuickInfo.Custom" & index & " = '" & iCust & "' WHERE(((QuickInfo.ID) = " & tQuickForm & "))"

@@ -317,7 +317,9 @@ Partial Public Class frmTree
         Try
             ' Restoring only applies to a minimized window, which also moves the app from the tray
             ' back to the taskbar.
-            If WindowState = FormWindowState.Minimized Then
+            ' Under Mono a hidden window no longer reads as minimized, so a window hidden in the
+            ' tray (frmTree_Resize) is recognised by Visible.
+            If WindowState = FormWindowState.Minimized Or Not Visible Then
                 Me.Show()
                 WindowState = FormWindowState.Normal
                 ShowInTaskbar = True

@@ -213,7 +213,8 @@ Partial Public Class frmTree
         ' NOMOVE and NOSIZE make SetWindowPos ignore the zero position and size, so only the
         ' Z-order changes.
         Dim wFlags As Integer = SWP_NOMOVE Or SWP_NOSIZE
-        ' user32 is absent under Mono; TopMost alone then keeps the window on top.
+        ' Where user32 or its entry point is missing the call throws; TopMost alone then keeps
+        ' the window on top.
         Try
             ret = SetWindowPos(Me.Handle, HWND_TOPMOST, 0, 0, 0, 0, wFlags)
         Catch ex As Exception

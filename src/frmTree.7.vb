@@ -45,6 +45,12 @@ Partial Public Class frmTree
             For i As Integer = 1 To 10
                 loadQuickNames(i)
             Next
+            ' Under Mono the open menu sees the search boxes' keys before they do, so the menus
+            ' and the boxes are both hooked (findBox_PreviewKeyDown).
+            AddHandler mnaTerm.DropDown.PreviewKeyDown, AddressOf findBox_PreviewKeyDown
+            AddHandler txtFind.TextBox.PreviewKeyDown, AddressOf findBox_PreviewKeyDown
+            AddHandler mnaFindClipboardItem.DropDown.PreviewKeyDown, AddressOf findBox_PreviewKeyDown
+            AddHandler txtFindClipboard.TextBox.PreviewKeyDown, AddressOf findBox_PreviewKeyDown
 
             formLoad = False
         Catch ex As Exception
@@ -69,10 +75,10 @@ Partial Public Class frmTree
             Dim myStringArray() As String = {"0", rootName, "0", "0", "0", "0", "0"}
             Me.trvMain.Nodes.Item(0).Tag = myStringArray
 
-            loadDirsCategory("Select * , CATEGORIES.qArchive FROM DIRS INNER Join CATEGORIES On DIRS.Category = CATEGORIES.catID  WHERE " & strIgnoreArchives & " (qDELETED = 0) ORDER BY tLevel")
+            loadDirsCategory("Select * , CATEGORIES.qArchive FROM DIRS INNER Join CATEGORIES On DIRS.Category = CATEGORIES.catID  WHERE " & strIgnoreArchives & " (qDELETED = 0) ORDER BY tLevel, customSort")
             ' Items whose group is not in the tree (deleted or hidden archive) find no parent and
             ' are left out.
-            loadFilsCategory("SELECT Fils.filLabel, Fils.filValue, Fils.ParentID, Fils.filID, Fils.itemType, Fils.longNote, Fils.customSort FROM Fils WHERE (qDELETED = 0) ORDER BY parentID")
+            loadFilsCategory("SELECT Fils.filLabel, Fils.filValue, Fils.ParentID, Fils.filID, Fils.itemType, Fils.longNote, Fils.customSort FROM Fils WHERE (qDELETED = 0) ORDER BY parentID, customSort")
             getFilNumber("SELECT COUNT(Fils.filID) FROM Fils WHERE (qDELETED = 0)")
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
@@ -228,6 +234,15 @@ Partial Public Class frmTree
             Console.WriteLine("---------------------")
             errLogFile.WriteLine(ex.ToString)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono an open drop-down menu pre-processes the keys, and the box does again, and both
+    ''' take Enter as a click on the box that closes the menu. Marked as an input key at both,
+    ''' Enter reaches the box's KeyDown handler.
+    ''' </summary>
+    Private Sub findBox_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs)
+        If e.KeyCode = Keys.Enter And (txtFind.Focused Or txtFindClipboard.Focused) Then e.IsInputKey = True
     End Sub
 
     ''' <summary>

@@ -81,36 +81,45 @@ Partial Public Class frmTree
     End Sub
 
     ''' <summary>
-    ''' Stores a new text or image from the system clipboard in table Clipboard; images go to
-    ''' Documents\easyInfo\Images\clipID.png, which numberofClips deletes with the row.
+    ''' Stores a new text or image from the system clipboard in table Clipboard.
     ''' </summary>
     Private Sub timerClipboard_Tick(sender As Object, e As EventArgs) Handles timerClipboard.Tick
         Try
             ' The timer runs from InitializeComponent; nothing is stored before frmTree_Load has
             ' opened the log and the database.
             If donotProcess Or formLoad Or errLogFile Is Nothing Then Exit Sub
-            Dim tName As String, tValue As String = "", tType As String
-            Dim tImage As Image = Nothing
-            Dim tNow As Date = Now
             If Clipboard.ContainsText Then
-                tValue = Clipboard.GetText
-                If tValue = lastClipText Then Exit Sub
-                lastClipText = tValue
-                tType = "Text"
-                tName = Strings.Left(Replace(Replace(tValue, vbCr, " "), vbLf, " "), 50)
+                Dim tText As String = Clipboard.GetText
+                If tText = lastClipText Then Exit Sub
+                lastClipText = tText
+                saveClip(tText, "Text", Nothing)
             ElseIf Clipboard.ContainsImage Then
-                tImage = Clipboard.GetImage
+                Dim tImage As Image = Clipboard.GetImage
+                ' Mono gives Nothing for an image another process owns.
+                If tImage Is Nothing Then Exit Sub
                 Dim ms As New IO.MemoryStream
                 tImage.Save(ms, Imaging.ImageFormat.Bmp)
                 Dim tHash As String = Convert.ToBase64String(Security.Cryptography.MD5.Create.ComputeHash(ms.ToArray))
                 If tHash = lastClipImage Then Exit Sub
                 lastClipImage = tHash
-                tType = "Bitmap"
-                tName = "Image " & Format(tNow, "yyyy-MM-dd HH:mm:ss")
-            Else
-                Exit Sub
+                saveClip("", "Bitmap", tImage)
             End If
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
+            errLogFile.WriteLine(ex.ToString)
+        End Try
+    End Sub
 
+    ''' <summary>
+    ''' Writes one clip row; an image goes to Documents\easyInfo\Images\clipID.png (the name
+    ''' numberofClips deletes with the row) and its path is the clipValue.
+    ''' </summary>
+    Private Sub saveClip(tValue As String, tType As String, tImage As Image)
+        Try
+            Dim tNow As Date = Now
+            Dim tName As String = Strings.Left(Replace(Replace(tValue, vbCr, " "), vbLf, " "), 50)
+            If tType = "Bitmap" Then tName = "Image " & Format(tNow, "yyyy-MM-dd HH:mm:ss")
             Dim tCmd As New ADODB.Command
             tCmd.ActiveConnection = myConn
             tCmd.CommandText = "INSERT INTO Clipboard (clipName, clipDate, clipValue, clipType) VALUES (?, ?, ?, ?)"

@@ -16,6 +16,8 @@ Module modSendLog
             End If
 
             contents = File.ReadAllText(tPath, System.Text.Encoding.UTF8)
+            ' Every Catch goes on writing to the log, so it is opened again once it has been read.
+            errLogFile = New StreamWriter(tPath, True)
             Dim encoder As New UTF8Encoding()
             Dim data() As Byte = encoder.GetBytes(contents)
 

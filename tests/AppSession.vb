@@ -20,6 +20,8 @@ Public Module AppSession
                     uiThread.IsBackground = True
                     uiThread.Start()
                     mainWindow = WaitForm("frmTree", 60)
+                    ' Under Mono, Invoke runs on the caller's thread until frmTree_Load has ended.
+                    Do Until mainWindow.InvokeRequired : Thread.Sleep(50) : Loop
                 End If
             End SyncLock
             Return CType(mainWindow, braleLix.frmTree)

@@ -176,7 +176,9 @@ Public Class frmManageAppItems
         Try
             ' Disposing on Closing means this instance is never shown again. Cancel's Close also
             ' ends here.
-            Me.Dispose()
+            ' Disposed once the dialog's message loop has ended: Mono never leaves the loop of a
+            ' form disposed while it closes.
+            BeginInvoke(New MethodInvoker(AddressOf Dispose))
 
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")

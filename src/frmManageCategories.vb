@@ -85,7 +85,9 @@ Public Class frmManageCategories
             If qChanged Then
                 frmTree.loadFullTree()
             End If
-            Me.Dispose()
+            ' Disposed once the dialog's message loop has ended: Mono never leaves the loop of a
+            ' form disposed while it closes.
+            BeginInvoke(New MethodInvoker(AddressOf Dispose))
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
@@ -94,7 +96,7 @@ Public Class frmManageCategories
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         Try
-            Me.Dispose()
+            Me.Close()
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
@@ -125,7 +127,7 @@ Public Class frmManageCategories
                 frmTree.formLoad = True
                 frmTree.loadCategories()
                 frmTree.formLoad = False
-                Me.Dispose()
+                Me.Close()
             End If
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")

@@ -141,7 +141,9 @@ Public Class frmManageEmails
     ''' </summary>
     Private Sub frmManageItems_Closing( sender As Object,  e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Try
-            Me.Dispose()
+            ' Disposed once the dialog's message loop has ended: Mono never leaves the loop of a
+            ' form disposed while it closes.
+            BeginInvoke(New MethodInvoker(AddressOf Dispose))
         Catch ex As Exception
             System.Console.WriteLine(ex.ToString, "Error")
             System.Console.WriteLine("---------------------")

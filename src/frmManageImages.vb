@@ -333,7 +333,9 @@ Public Class frmManageImages
 
     Private Sub frmManageImages_Closing(sender As Object, e As EventArgs) Handles MyBase.Closing
         Try
-            Me.Dispose()
+            ' Disposed once the dialog's message loop has ended: Mono never leaves the loop of a
+            ' form disposed while it closes.
+            BeginInvoke(New MethodInvoker(AddressOf Dispose))
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
@@ -370,7 +372,7 @@ Public Class frmManageImages
 
             ' The file is opened only when a path is known; pasted or dropped pictures have none.
             If Len(tPictureBox.Tag(0)) > 0 Then
-                Process.Start(tPictureBox.Tag(0))
+                startDocument(tPictureBox.Tag(0))
             End If
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")

@@ -135,7 +135,9 @@ Public Class frmManageItems
 
     Private Sub frmManageItems_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
         Try
-            MyBase.Dispose()
+            ' Disposed once the dialog's message loop has ended: Mono never leaves the loop of a
+            ' form disposed while it closes.
+            BeginInvoke(New MethodInvoker(AddressOf Dispose))
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")

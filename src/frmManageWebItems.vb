@@ -127,7 +127,9 @@ Public Class frmManageWebItems
     Private Sub frmManageItems_Closing(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
         Try
             ' Closing the form disposes it, so a closed instance cannot be shown again.
-            Me.Dispose()
+            ' Disposed once the dialog's message loop has ended: Mono never leaves the loop of a
+            ' form disposed while it closes.
+            BeginInvoke(New MethodInvoker(AddressOf Dispose))
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")

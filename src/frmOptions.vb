@@ -38,7 +38,7 @@ Public Class frmOptions
 
   Private Sub btnViewBackup_Click(sender As Object, e As EventArgs) Handles btnViewBackup.Click
     Try
-      System.Diagnostics.Process.Start(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/EasyAcess_Backup.mdb")
+      startDocument(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/EasyAcess_Backup.mdb")
     Catch ex As Exception
       Console.WriteLine(ex.ToString, "Error")
       Console.WriteLine("---------------------")
@@ -124,7 +124,7 @@ Public Class frmOptions
 
   Private Sub btnViewExport_Click(sender As Object, e As EventArgs) Handles btnViewExport.Click
     Try
-      System.Diagnostics.Process.Start(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/EasyAccess_Backup.csv")
+      startDocument(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/EasyAccess_Backup.csv")
     Catch ex As Exception
       Console.WriteLine(ex.ToString, "Error")
       Console.WriteLine("---------------------")
@@ -135,7 +135,7 @@ Public Class frmOptions
   Private Sub btnOpenImageLocation_Click(sender As Object, e As EventArgs) Handles btnOpenImageLocation.Click
     Try
       Me.Cursor = Cursors.WaitCursor
-      System.Diagnostics.Process.Start(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/Images/")
+      startDocument(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/Images/")
       Me.Cursor = Cursors.Default
     Catch ex As Exception
       Console.WriteLine(ex.ToString, "Error")
@@ -146,7 +146,7 @@ Public Class frmOptions
 
   Private Sub btnOpenScreenCaptures_Click(sender As Object, e As EventArgs) Handles btnOpenScreenCaptures.Click
     Try
-      System.Diagnostics.Process.Start(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/Captures/")
+      startDocument(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/Captures/")
     Catch ex As Exception
       Console.WriteLine(ex.ToString, "Error")
       Console.WriteLine("---------------------")
@@ -478,6 +478,8 @@ Public Class frmOptions
       Console.WriteLine("---------------------")
       errLogFile.WriteLineAsync(ex.ToString)
     End Try
+    ' The shared connection closed above is opened again, so the program goes on working.
+    dbInit()
   End Sub
 
   Private Sub c1_CheckStateChanged(sender As Object, e As EventArgs) Handles c1.CheckStateChanged, c2.CheckStateChanged, c3.CheckStateChanged, c4.CheckStateChanged, c5.CheckStateChanged, c6.CheckStateChanged, c7.CheckStateChanged, c8.CheckStateChanged, c9.CheckStateChanged, c10.CheckStateChanged, c11.CheckStateChanged, c12.CheckStateChanged, c13.CheckStateChanged, c14.CheckStateChanged, c15.CheckStateChanged, c16.CheckStateChanged, c17.CheckStateChanged, c18.CheckStateChanged, c19.CheckStateChanged, c20.CheckStateChanged, c21.CheckStateChanged, c22.CheckStateChanged, c23.CheckStateChanged, c24.CheckStateChanged, c25.CheckStateChanged, c26.CheckStateChanged, c27.CheckStateChanged, c28.CheckStateChanged

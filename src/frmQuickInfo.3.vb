@@ -165,7 +165,7 @@ Partial Public Class frmQuickInfo
                 Dim tLink As String = getSplit(sTag, 3)
                 ' Codes 1 and 3 both go to the shell, which opens the value with its default
                 ' handler.
-                Process.Start(tLink)
+                startDocument(tLink)
             ElseIf t = "2" Then
                 inputAction = tAction.editItem
                 ' The group and item indexes must be set before ShowDialog, because the dialog
@@ -180,7 +180,7 @@ Partial Public Class frmQuickInfo
                 frmManageNotes.ShowDialog()
             ElseIf t = "7" Then
                 Dim tLink As String = getSplit(sTag, 3)
-                Process.Start(String.Format("mailto:{0}", tLink))
+                startDocument(String.Format("mailto:{0}", tLink))
             End If
 
             ' Statistics are updated for every type, keyed by the item number.

@@ -109,11 +109,11 @@ Public Class frmScreenArea
                 captureFileName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/easyInfo/Captures/", getNowID() & ".png")
                 sc.CaptureDeskTopRectangle(boundsRect).Save(captureFileName, System.Drawing.Imaging.ImageFormat.Png)
                 Application.DoEvents()
-                Me.Dispose()
+                Me.Close()
                 frmTree.showWindow()
                 frmViewCapture.Show()
             Else
-                Me.Dispose()
+                Me.Close()
                 frmScreenCapture.Show()
 
             End If
@@ -415,8 +415,11 @@ Public Class frmScreenArea
             ' a 147x135 frame at (66,109) and an inset b, the image is (147-2b)x(135-2b) starting
             ' at (66+b,109+b).
             Dim captureRect As Rectangle = New Rectangle(rctCutOut.Left + rctBorder, rctCutOut.Top + rctBorder, rctCutOut.ClientRectangle.Width - (rctBorder * 2), rctCutOut.ClientRectangle.Height - (rctBorder * 2))
+            ' Under X11 the menu stays on the screen until the form paints over it.
+            ContextMenuStrip1.Hide()
+            Application.DoEvents()
             screenCapture(captureRect)
-            Me.Dispose()
+            Me.Close()
 
         Catch ex As Exception
             Console.WriteLine(ex.ToString(), "Error")
@@ -430,7 +433,7 @@ Public Class frmScreenArea
         Try
             ' An empty rectangle sends screenCapture down its cancel path.
             Dim captureRect As Rectangle = New Rectangle(0, 0, 0, 0)
-            Me.Dispose()
+            Me.Close()
             screenCapture(captureRect)
 
         Catch ex As Exception

@@ -124,6 +124,7 @@ Partial Public Class frmTree
                 '-----------------------------
                 If titemtype = itemTypes.image Then
                     tooltipIsImage = True
+                    tooltipText = e.Node.Tag(3).ToString
                     tooltipImage = Image.FromFile(e.Node.Tag(3).ToString)
                 ElseIf titemtype = itemTypes.note Then
                     tooltipIsImage = False
@@ -146,6 +147,7 @@ Partial Public Class frmTree
                     tooltipText = e.Node.Tag(3).ToString()
                 Else
                     tooltipIsImage = True
+                    tooltipText = e.Node.Tag(3).ToString
                     tooltipImage = Image.FromFile(e.Node.Tag(3).ToString)
                 End If
             End If
@@ -174,7 +176,7 @@ Partial Public Class frmTree
     Private Sub mnuOpenLocation_Click(sender As Object, e As EventArgs)
         Try
             Me.Cursor = Cursors.WaitCursor
-            Process.Start(My.Computer.FileSystem.SpecialDirectories.MyDocuments _
+            startDocument(My.Computer.FileSystem.SpecialDirectories.MyDocuments _
                           & "\easyInfo\Captures\")
             Me.Cursor = Cursors.Default
         Catch ex As Exception

@@ -337,19 +337,19 @@ Partial Public Class frmTree
                     mySQL = "UPDATE Fils SET longNote = '" & tval & "' WHERE filID = " & nodeID
                     myCmd.CommandText = mySQL
                     myRst = myCmd.Execute
-                    trvMain.SelectedNode.Tag(6) = tval
+                    trvMain.SelectedNode.Tag(6) = rtbText.Text
                 ElseIf nodeType <> itemTypes.image Then
                     mySQL = "UPDATE Fils SET filValue = '" & tval & "' WHERE filID = " & nodeID
                     myCmd.CommandText = mySQL
                     myRst = myCmd.Execute
-                    trvMain.SelectedNode.Tag(3) = tval
+                    trvMain.SelectedNode.Tag(3) = rtbText.Text
                 End If
             Else
                 nodeID = CInt(trvMain.SelectedNode.Name)
                 mySQL = "UPDATE Clipboard SET clipValue = '" & tval & "' WHERE clipID = " & nodeID
                 myCmd.CommandText = mySQL
                 myRst = myCmd.Execute
-                trvMain.SelectedNode.Tag(3) = tval
+                trvMain.SelectedNode.Tag(3) = rtbText.Text
             End If
             ' Reached only when the update did not throw. With no selected node, the exception
             ' skips the save.

@@ -124,8 +124,15 @@ Partial Public Class frmTree
     ''' restored entry belongs to.
     ''' </summary>
     Public Sub restoreItem(tGroup As Integer)
+        restoreNode(frmViewRecycle.trvRecycle.SelectedNode)
+    End Sub
+
+    ''' <summary>
+    ''' Puts a node of the recycle bin back: the dialogs restore the bin's selected node, a drop
+    ''' from the bin the dragged one.
+    ''' </summary>
+    Private Sub restoreNode(tNode As TreeNode)
         Try
-            Dim tNode As TreeNode = frmViewRecycle.trvRecycle.SelectedNode
             recycleNode(tNode)
             loadFullTree()
             trvMain.Nodes(0).Expand()
@@ -260,6 +267,145 @@ Partial Public Class frmTree
             Console.WriteLine("---------------------")
             errLogFile.WriteLine(ex.ToString)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' A group or item is dragged as its node (Copy for the Fast Forms buttons and the Project
+    ''' manager rows, Move within this tree); the buttons read mySelectedNode.
+    ''' </summary>
+    Private Sub trvMain_ItemDrag(sender As Object, e As ItemDragEventArgs) Handles trvMain.ItemDrag
+        Try
+            ' The clipboard view holds clips, not groups and items.
+            If mnuClipboard.Checked Then Exit Sub
+            draggedFrom = tDragSource.Tree
+            mySelectedNode = CType(e.Item, TreeNode)
+            ' DoDragDrop returns when the drop is over, so a later drop from outside is not taken
+            ' for this one.
+            DoDragDrop(e.Item, DragDropEffects.Copy Or DragDropEffects.Move)
+            draggedFrom = tDragSource.None
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
+            errLogFile.WriteLine(ex.ToString)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Takes a node (from this tree or the recycle bin) as a move, and text, an image or files as
+    ''' a copy.
+    ''' </summary>
+    Private Sub trvMain_DragOver(sender As Object, e As DragEventArgs) Handles trvMain.DragEnter, trvMain.DragOver
+        Try
+            If mnuClipboard.Checked Then
+                e.Effect = DragDropEffects.None
+            ElseIf e.Data.GetDataPresent(GetType(TreeNode)) Then
+                e.Effect = e.AllowedEffect And DragDropEffects.Move
+            ElseIf e.Data.GetDataPresent(DataFormats.Text) Or e.Data.GetDataPresent(DataFormats.Bitmap) Or e.Data.GetDataPresent(DataFormats.FileDrop) Then
+                e.Effect = e.AllowedEffect And DragDropEffects.Copy
+            End If
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
+            errLogFile.WriteLine(ex.ToString)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A node from the bin is restored, a node of this tree moved to the target; anything else
+    ''' becomes a new item of the target group through frmPreDragDrop, as a paste does.
+    ''' </summary>
+    Private Sub trvMain_DragDrop(sender As Object, e As DragEventArgs) Handles trvMain.DragDrop
+        Try
+            ' DragEventArgs carries screen coordinates. Below the last node the root is the target.
+            Dim tTarget As TreeNode = trvMain.GetNodeAt(trvMain.PointToClient(New Point(e.X, e.Y)))
+            If tTarget Is Nothing Then tTarget = trvMain.Nodes(0)
+
+            If e.Data.GetDataPresent(GetType(TreeNode)) Then
+                Dim tNode As TreeNode = CType(e.Data.GetData(GetType(TreeNode)), TreeNode)
+                If draggedFrom = tDragSource.Bin Then
+                    restoreNode(tNode)
+                ElseIf draggedFrom = tDragSource.Tree Then
+                    moveNode(tNode, tTarget)
+                End If
+            Else
+                ' A drop on an item goes into that item's group.
+                If getNodeType(tTarget.Name) <> "D" Then tTarget = tTarget.Parent
+                selectedGrpIndex = CStr(getNodeNumber(tTarget.Name))
+                inputAction = tAction.addClip
+                frmPreDragDrop.tdata = e.Data
+                If e.Data.GetDataPresent(DataFormats.Bitmap) Or e.Data.GetDataPresent(DataFormats.FileDrop) Then
+                    frmPreDragDrop.tPreSet = frmPreDragDrop.preSet.Image
+                Else
+                    frmPreDragDrop.tPreSet = frmPreDragDrop.preSet.Basic
+                End If
+                frmPreDragDrop.ShowDialog()
+            End If
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
+            errLogFile.WriteLine(ex.ToString)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Dropped on a group, the node goes to the end of that group; dropped on an item, it takes
+    ''' that item's place among its siblings. Stored: ParentID, tLevel of every group it carries,
+    ''' and customSort of its new siblings (updateCustomSort), which loadFullTree orders by.
+    ''' </summary>
+    Private Sub moveNode(tNode As TreeNode, tTarget As TreeNode)
+        Try
+            ' A group does not go into itself or below itself, and the root stays.
+            Dim cNode As TreeNode = tTarget
+            Do While cNode IsNot Nothing
+                If cNode Is tNode Then Exit Sub
+                cNode = cNode.Parent
+            Loop
+            If tNode.Parent Is Nothing Then Exit Sub
+
+            tNode.Remove()
+            If getNodeType(tTarget.Name) = "D" Then
+                tTarget.Nodes.Add(tNode)
+            Else
+                tTarget.Parent.Nodes.Insert(tTarget.Index, tNode)
+            End If
+
+            Dim tCmd As New ADODB.Command
+            tCmd.ActiveConnection = myConn
+            tCmd.CommandType = ADODB.CommandTypeEnum.adCmdText
+            If getNodeType(tNode.Name) = "D" Then
+                tCmd.CommandText = "UPDATE Dirs SET ParentID = ? WHERE dirID = ?"
+            Else
+                tCmd.CommandText = "UPDATE Fils SET ParentID = ? WHERE filID = ?"
+            End If
+            tCmd.Parameters.Append(tCmd.CreateParameter("ParentID", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, 4, getNodeNumber(tNode.Parent.Name)))
+            tCmd.Parameters.Append(tCmd.CreateParameter("ID", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, 4, getNodeNumber(tNode.Name)))
+            tCmd.Execute()
+            storeLevel(tNode)
+            updateCustomSort(tNode.Parent.FirstNode)
+            tNode.EnsureVisible()
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
+            errLogFile.WriteLine(ex.ToString)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' tLevel is a group's depth (top groups 1, as frmManageGroups stores it); loadFullTree adds
+    ''' groups in tLevel order, so a moved group and the groups inside it need their new depth.
+    ''' </summary>
+    Private Sub storeLevel(tNode As TreeNode)
+        If getNodeType(tNode.Name) <> "D" Then Exit Sub
+        Dim tCmd As New ADODB.Command
+        tCmd.ActiveConnection = myConn
+        tCmd.CommandType = ADODB.CommandTypeEnum.adCmdText
+        tCmd.CommandText = "UPDATE Dirs SET tLevel = ? WHERE dirID = ?"
+        tCmd.Parameters.Append(tCmd.CreateParameter("tLevel", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, 4, tNode.Level))
+        tCmd.Parameters.Append(tCmd.CreateParameter("dirID", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, 4, getNodeNumber(tNode.Name)))
+        tCmd.Execute()
+        For Each n As TreeNode In tNode.Nodes
+            storeLevel(n)
+        Next
     End Sub
 
 End Class

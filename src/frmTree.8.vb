@@ -5,7 +5,8 @@ Partial Public Class frmTree
     ' ("clipDate", "clipValue" or "clipType"); sortASC is 1 for ascending and -1 for descending.
     Public groupBy As String = "clipDate"
     Public sortASC As Integer = 1
-    ' The last text and image (hash) seen on the system clipboard, so the same content is stored once.
+    ' The last text or image (hash) seen on the system clipboard, so content that stays there is
+    ' stored once; the same text copied again after an image is a new clip.
     Dim lastClipText As String = ""
     Dim lastClipImage As String = ""
 
@@ -67,11 +68,14 @@ Partial Public Class frmTree
             Loop
             ' Callers attach a sorter made before groupBy changed, or none at all, and a TreeView that
             ' was sorted once inserts later nodes by text; sorting once here gives the chosen order.
+            ' Sorted is cleared after, or the main tree, loaded on leaving the view, comes back in
+            ' text order instead of its own.
             Dim tSorter As New clipNodeSorter
             tSorter.groupBy = groupBy
             tSorter.sortASC = sortASC
             trvMain.TreeViewNodeSorter = tSorter
             trvMain.TreeViewNodeSorter = Nothing
+            trvMain.Sorted = False
             trvMain.ExpandAll()
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
@@ -87,22 +91,29 @@ Partial Public Class frmTree
         Try
             ' The timer runs from InitializeComponent; nothing is stored before frmTree_Load has
             ' opened the log and the database.
-            If donotProcess Or formLoad Or errLogFile Is Nothing Then Exit Sub
+            If formLoad Or errLogFile Is Nothing Then Exit Sub
+            ' donotProcess marks what the program has just put on the clipboard itself (say, a
+            ' clip handed to Save to Main List): the next tick takes it as seen, does not store
+            ' it, and clears the mark.
+            Dim tOwnWrite As Boolean = donotProcess
+            donotProcess = False
             If Clipboard.ContainsText Then
                 Dim tText As String = Clipboard.GetText
                 If tText = lastClipText Then Exit Sub
                 lastClipText = tText
-                saveClip(tText, "Text", Nothing)
+                lastClipImage = ""
+                If Not tOwnWrite Then saveClip(tText, "Text", Nothing)
             ElseIf Clipboard.ContainsImage Then
                 Dim tImage As Image = Clipboard.GetImage
-                ' Mono gives Nothing for an image another process owns.
+                ' Mono gives Nothing for any image on the X clipboard, even one this program set.
                 If tImage Is Nothing Then Exit Sub
                 Dim ms As New IO.MemoryStream
                 tImage.Save(ms, Imaging.ImageFormat.Bmp)
                 Dim tHash As String = Convert.ToBase64String(Security.Cryptography.MD5.Create.ComputeHash(ms.ToArray))
                 If tHash = lastClipImage Then Exit Sub
                 lastClipImage = tHash
-                saveClip("", "Bitmap", tImage)
+                lastClipText = ""
+                If Not tOwnWrite Then saveClip("", "Bitmap", tImage)
             End If
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
@@ -157,7 +168,7 @@ Partial Public Class frmTree
 
     ''' <summary>
     ''' Orders the clipboard view: group nodes by their text, clip nodes by the groupBy column
-    ''' (then by clipID), both in the direction of sortASC.
+    ''' ignoring case as the database does (then by clipID), both in the direction of sortASC.
     ''' </summary>
     Public Class clipNodeSorter
         Implements IComparer
@@ -172,7 +183,7 @@ Partial Public Class frmTree
             If tx.Tag Is Nothing Or ty.Tag Is Nothing Then
                 result = String.CompareOrdinal(tx.Text, ty.Text)
             Else
-                result = String.CompareOrdinal(sortKey(tx), sortKey(ty))
+                result = String.Compare(sortKey(tx), sortKey(ty), StringComparison.OrdinalIgnoreCase)
                 If result = 0 Then result = CInt(tx.Tag(0)).CompareTo(CInt(ty.Tag(0)))
             End If
             Return Math.Sign(result) * sortASC

@@ -499,14 +499,14 @@ Partial Public Class frmTree
                     Case 5, 9 'web, apps
                         ' Tag(3) holds the URL or program path; the shell opens it with the
                         ' associated handler.
-                        Process.Start(tNode.Tag(3).ToString)
+                        startDocument(tNode.Tag(3).ToString)
                     Case 7 'image
                         frmManageImages.Show()
                     Case 11 'notes
                         frmManageNotes.ShowDialog()
                     Case 17   'email
                         ' The mailto: prefix hands the address to the default mail program.
-                        Process.Start(String.Format("mailto:{0}", tNode.Tag(3).ToString))
+                        startDocument(String.Format("mailto:{0}", tNode.Tag(3).ToString))
                     Case Else
 
                 End Select

@@ -70,11 +70,12 @@ Public Class frmViewCapture
             inputAction = tAction.addClip
 
             tImage = pctCapture.Image
-            ' The image goes to frmPreDragDrop as a clipboard data object, the same way a paste
-            ' would. This replaces whatever the user had on the clipboard.
+            ' The image goes on the clipboard, replacing whatever the user had there, and to
+            ' frmPreDragDrop as the data object a paste would give (Mono's X11 clipboard gives no
+            ' image back).
             Clipboard.SetData(DataFormats.Bitmap, tImage)
 
-            frmPreDragDrop.tdata = Clipboard.GetDataObject()
+            frmPreDragDrop.tdata = New DataObject(DataFormats.Bitmap, tImage)
             frmPreDragDrop.tPreSet = frmPreDragDrop.preSet.Image
             ' ShowDialog blocks, so this window closes only after the dialog returns.
             frmPreDragDrop.ShowDialog()
@@ -122,7 +123,7 @@ Public Class frmViewCapture
             Cursor = Cursors.WaitCursor
             ' The quotes keep a path with spaces as one name, and the file opens in its associated
             ' viewer.
-            System.Diagnostics.Process.Start("""" & captureFileName & """")
+            startDocument("""" & captureFileName & """")
             Cursor = Cursors.Default
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
@@ -214,7 +215,8 @@ Public Class frmViewCapture
         ' Set before DoDragDrop because drop targets read it, and DoDragDrop blocks until the drop
         ' ends.
         draggedFrom = tDragSource.CaptureViewer
-        pctCapture.DoDragDrop(pctCapture.Image, DragDropEffects.Copy Or DragDropEffects.Move)
+        ' Under the Bitmap format by name: Mono lists a bare image only under its type name.
+        pctCapture.DoDragDrop(New DataObject(DataFormats.Bitmap, pctCapture.Image), DragDropEffects.Copy Or DragDropEffects.Move)
 
 
     End Sub

@@ -835,6 +835,18 @@ Module modDatabase
             errLogFile.WriteLine(ex.ToString())
         End Try
     End Sub
+    ''' <summary>
+    ''' Hands a web address, mail link, folder or document to the desktop, as Process.Start does.
+    ''' Mono's shell execute does not go on to xdg-open when the target cannot be run, so that is
+    ''' done here.
+    ''' </summary>
+    Public Function startDocument(ByVal tTarget As String) As Process
+        Try
+            Return Process.Start(tTarget)
+        Catch ex As ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
+            Return Process.Start("xdg-open", """" & tTarget.Trim(""""c).Replace("\", "/") & """")
+        End Try
+    End Function
     Public Sub CallSortRecursive(ByVal tNode As TreeNode)
         Try
             ' The starting node's own customSort is not written, only those of its descendants.

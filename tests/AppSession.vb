@@ -22,6 +22,11 @@ Public Module AppSession
                     mainWindow = WaitForm("frmTree", 60)
                     ' Under Mono, Invoke runs on the caller's thread until frmTree_Load has ended.
                     Do Until mainWindow.InvokeRequired : Thread.Sleep(50) : Loop
+                    ' Xvfb has no window manager to activate the main window again when a dialog
+                    ' closes; Mono would then make new drop-downs for the disposed dialog.
+                    mainWindow.Invoke(Sub() AddHandler Application.Idle, Sub()
+                                                                            If Form.ActiveForm IsNot Nothing AndAlso Form.ActiveForm.IsDisposed Then mainWindow.Activate()
+                                                                        End Sub)
                 End If
             End SyncLock
             Return CType(mainWindow, braleLix.frmTree)

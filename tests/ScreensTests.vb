@@ -7,18 +7,6 @@ Imports braleLix
 ''' </summary>
 Public Class ScreensTests
 
-    ''' <summary>
-    ''' Waits until frmTree_Load has finished (the root node carries its Tag array): under Mono the
-    ''' window shows before that, and code run on its thread could meet the database half made.
-    ''' </summary>
-    Public Sub New()
-        Dim t = AppSession.MainForm
-        Dim until As Date = Now.AddSeconds(60)
-        Do Until (t.IsHandleCreated AndAlso Not t.formLoad AndAlso t.trvMain.Nodes.Count > 0 AndAlso TypeOf t.trvMain.Nodes(0).Tag Is String()) OrElse Now > until
-            Threading.Thread.Sleep(100)
-        Loop
-    End Sub
-
 #Region "Fast Forms"
 
     <Fact>

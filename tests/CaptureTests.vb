@@ -1,0 +1,202 @@
+Imports System.Reflection
+Imports braleLix
+Imports braleLix.modDatabase
+
+''' <summary>
+''' Screen Capture (its toolbar, the area frame and the capture viewer), the global hot key and the
+''' file item's "..." button, driven as a user drives them.
+''' </summary>
+Public Class CaptureTests
+    Private ReadOnly T As frmTree = AppSession.MainForm
+    Private ReadOnly captures As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "easyInfo", "Captures")
+
+    <Fact>
+    Public Sub DesktopCaptureIsSavedAsPngAndShown()
+        Dim before As String() = Directory.GetFiles(captures)
+        Dim bar As frmScreenCapture = OpenCaptureBar(1)
+        Run(Sub() bar.btnTakeCapture.PerformClick())
+        Dim view = CType(WaitForm("frmViewCapture"), frmViewCapture)
+        Dim saved As String = Directory.GetFiles(captures).Except(before).Single()
+        Assert.Equal(".png", Path.GetExtension(saved))
+        Using img As Image = Image.FromFile(saved)
+            Assert.Equal(Screen.PrimaryScreen.Bounds.Size, img.Size)
+        End Using
+        Assert.Equal(Screen.PrimaryScreen.Bounds.Size, Run(Function() view.pctCapture.Image.Size))
+        Run(Sub() view.mnuExit.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub AreaCaptureSavesTheInsideOfTheFrameTheUserSized()
+        Dim before As String() = Directory.GetFiles(captures)
+        Dim area As frmScreenArea = OpenAreaFrame(OpenCaptureBar(0))
+        ' Drag the right edge 100 px further right, then right-click inside the frame.
+        Dim frame As Rectangle = Run(Function()
+                                         Dim r = area.rctCutOut
+                                         Dim y As Integer = r.Top + r.Height \ 2
+                                         Mouse(area.ShapeContainer1, "OnMouseMove", MouseButtons.None, r.Right - 2, y)
+                                         Mouse(area.ShapeContainer1, "OnMouseDown", MouseButtons.Left, r.Right - 2, y)
+                                         Mouse(area.ShapeContainer1, "OnMouseMove", MouseButtons.Left, r.Right + 100, y)
+                                         Mouse(area.ShapeContainer1, "OnMouseUp", MouseButtons.Left, r.Right + 100, y)
+                                         Mouse(area.ShapeContainer1, "OnMouseMove", MouseButtons.None, r.Left + 30, y)
+                                         Mouse(area.ShapeContainer1, "OnMouseUp", MouseButtons.Right, r.Left + 30, y)
+                                         Return New Rectangle(r.Left, r.Top, r.Width, r.Height)
+                                     End Function)
+        Assert.Equal(147 + 100, frame.Width)
+        Assert.True(Run(Function() area.ContextMenuStrip1.Visible))
+        Dim frozen = CType(Run(Function() area.BackgroundImage), Bitmap)
+        Run(Sub() area.mnuCaptureArea.PerformClick())
+        Dim view = CType(WaitForm("frmViewCapture"), frmViewCapture)
+        Dim saved As String = Directory.GetFiles(captures).Except(before).Single()
+        ' What lies inside the border, as the frozen screen shows it: no menu, no edge highlight.
+        Dim inside As Rectangle = Rectangle.Inflate(frame, -rctBorder, -rctBorder)
+        Using img As New Bitmap(saved)
+            Assert.Equal(inside.Size, img.Size)
+            For x As Integer = 0 To img.Width - 1
+                For y As Integer = 0 To img.Height - 1
+                    If img.GetPixel(x, y) <> frozen.GetPixel(inside.X + x, inside.Y + y) Then Assert.Fail("differs at " & x & "," & y)
+                Next
+            Next
+        End Using
+        Assert.Equal(inside.Size, Run(Function() view.pctCapture.Image.Size))
+        Settle()
+        Run(Sub()
+                Assert.False(area.Visible)
+                Assert.True(T.Enabled)
+                view.mnuExit.PerformClick()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AreaCancelTakesNoCaptureAndBringsTheToolbarBack()
+        Dim before As String() = Directory.GetFiles(captures)
+        Dim bar As frmScreenCapture = OpenCaptureBar(0)
+        Dim area As frmScreenArea = OpenAreaFrame(bar)
+        Run(Sub()
+                Mouse(area.ShapeContainer1, "OnMouseUp", MouseButtons.Right, area.rctCutOut.Left + 30, area.rctCutOut.Top + 30)
+                area.mnuCancel.PerformClick()
+            End Sub)
+        Settle()
+        Run(Sub()
+                Assert.False(area.Visible)
+                Assert.True(bar.Visible)
+                Assert.True(bar.Enabled)
+                Assert.True(T.Enabled)
+                bar.btnCancel.PerformClick()
+            End Sub)
+        Assert.Equal(before, Directory.GetFiles(captures))
+    End Sub
+
+    <Fact>
+    Public Sub ViewerSavesTheCaptureAsAnImageItemInTheSelectedItemsGroup()
+        Dim groupName As String = GroupNoteTests.Unique("capgroup")
+        Dim group As Integer = GroupNoteTests.AddGroup("Dir0", groupName)
+        Dim note As Integer = GroupNoteTests.AddNote("Dir" & group, GroupNoteTests.Unique("capnote"), "t")
+        Run(Sub() T.trvMain.SelectedNode = T.trvMain.Nodes.Find("Fil" & note, True)(0))
+        Dim bar As frmScreenCapture = OpenCaptureBar(1)
+        Run(Sub() bar.btnTakeCapture.PerformClick())
+        Dim view = CType(WaitForm("frmViewCapture"), frmViewCapture)
+        ' New > Save.
+        Run(Sub() view.mnaSave.ShowDropDown())
+        Assert.Equal(groupName, Run(Function() view.mnuSelectedGroup.Text))
+        Post(Sub() view.mnuSave.PerformClick())
+        Dim pre = CType(WaitForm("frmPreDragDrop"), frmPreDragDrop)
+        Post(Sub() pre.btnOK.PerformClick())
+        Dim editor = CType(WaitForm("frmManageImages"), frmManageImages)
+        Dim name As String = GroupNoteTests.Unique("captured")
+        Run(Sub()
+                Assert.Equal(Screen.PrimaryScreen.Bounds.Size, editor.tPictureBox.Image.Size)
+                editor.txtName.Text = name
+                editor.btnOK.PerformClick()
+            End Sub)
+        GroupNoteTests.Done()
+        Assert.False(Run(Function() view.Visible))
+        Assert.Equal(group, CInt(GroupNoteTests.Q("SELECT ParentID FROM Fils WHERE itemType = 2 AND filLabel = '" & name & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub HotKeyMadeByOptionsShowsTheHiddenWindow()
+        Dim oldKey As String = Run(Function() thotKey1)
+        Dim oldHotKey As shortCut = Run(Function() hk1)
+        Try
+            SetHotKeyInOptions(If(oldKey = "F6", "F7", "F6"))
+            Assert.NotSame(oldHotKey, Run(Function() hk1))
+            Run(Sub() T.mnuHide.PerformClick())
+            Settle()
+            Assert.False(Run(Function() T.Visible))
+            ' Alt+key: the system sends WM_HOTKEY to the hot key's window.
+            Run(Sub()
+                    Dim swf As Assembly = GetType(Control).Assembly
+                    Dim msg As Type = swf.GetType("System.Windows.Forms.Msg")
+                    swf.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", BindingFlags.NonPublic Or BindingFlags.Static, Nothing, {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing).
+                        Invoke(Nothing, {hk1.Handle, [Enum].ToObject(msg, &H312), New IntPtr(1), IntPtr.Zero})
+                End Sub)
+            Settle()
+            Run(Sub()
+                    Assert.True(T.Visible)
+                    Assert.Equal(FormWindowState.Normal, T.WindowState)
+                End Sub)
+        Finally
+            SetHotKeyInOptions(oldKey)
+        End Try
+    End Sub
+
+    Private Sub SetHotKeyInOptions(key As String)
+        Settle()
+        Post(Sub() T.mnuOptions.PerformClick())
+        Dim o = CType(WaitForm("frmOptions"), frmOptions)
+        Run(Sub()
+                o.cmbKey1.SelectedIndex = o.cmbKey1.FindStringExact(key)
+                o.btnApply.PerformClick()
+                Assert.False(o.Visible)
+                Assert.Equal(key, thotKey1)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExploreDialog()
+        Post(Sub()
+                 T.trvMain.SelectedNode = T.trvMain.Nodes(0)
+                 T.mnuMainFile.PerformClick()
+             End Sub)
+        Dim ed = CType(WaitForm("frmManageAppItems"), frmManageAppItems)
+        Post(Sub() ed.btnLocation.PerformClick())
+        Threading.Thread.Sleep(2000)
+        Run(Sub()
+                For Each f As Form In Application.OpenForms
+                    Console.WriteLine("FORM " & f.Name & " " & f.GetType().FullName & " " & f.Visible & " " & f.Text)
+                    Dump(f, "  ")
+                Next
+            End Sub)
+        Process.Start("import", "-window root /tmp/cap9.png").WaitForExit()
+    End Sub
+
+    Private Sub Dump(c As Control, ind As String)
+        For Each k As Control In c.Controls
+            Console.WriteLine(ind & k.Name & " " & k.GetType().Name & " '" & k.Text & "'")
+            Dump(k, ind & "  ")
+        Next
+    End Sub
+
+    ''' <summary>Opens the toolbar as Tools > Screen Capture does, in the given capture mode.</summary>
+    Private Function OpenCaptureBar(mode As Integer) As frmScreenCapture
+        Run(Sub()
+                screenClipMode = mode
+                Global.braleLix.My.MyProject.Forms.frmScreenCapture.Show()
+                T.WindowState = FormWindowState.Minimized
+            End Sub)
+        Return CType(WaitForm("frmScreenCapture"), frmScreenCapture)
+    End Function
+
+    ''' <summary>Takes an area capture from the toolbar and reads the instructions shown first.</summary>
+    Private Function OpenAreaFrame(bar As frmScreenCapture) As frmScreenArea
+        Run(Sub() bar.btnTakeCapture.PerformClick())
+        Dim msg = CType(WaitForm("frmMessage"), frmMessage)
+        Assert.Equal("Screen Capture", Run(Function() msg.Text))
+        Run(Sub() msg.btnOK.PerformClick())
+        Return CType(WaitForm("frmScreenArea"), frmScreenArea)
+    End Function
+
+    Private Shared Sub Mouse(c As Control, method As String, button As MouseButtons, x As Integer, y As Integer)
+        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(button, 1, x, y, 0)})
+    End Sub
+End Class

@@ -421,7 +421,7 @@ Partial Public Class frmTree
             If Me.trvMain.SelectedNode Is Nothing Then
                 Me.trvMain.SelectedNode = Me.trvMain.Nodes(0)
             End If
-            selectedGrpIndex = getNodeNumber(Me.trvMain.SelectedNode.Name)
+            selectedGrpIndex = getNodeNumber(If(getNodeType(Me.trvMain.SelectedNode.Name) = "D", Me.trvMain.SelectedNode, Me.trvMain.SelectedNode.Parent).Name)
             frmManageNotes.Show()
 
         Catch ex As Exception

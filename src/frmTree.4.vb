@@ -370,7 +370,7 @@ Partial Public Class frmTree
             inputAction = tAction.addItem
             ' With nothing selected, the first top-level node is used as the target group.
             If trvMain.SelectedNode Is Nothing Then trvMain.SelectedNode = trvMain.Nodes.Item(0)
-            selectedGrpIndex = CStr(getNodeNumber(trvMain.SelectedNode.Name))
+            selectedGrpIndex = CStr(getNodeNumber(If(getNodeType(trvMain.SelectedNode.Name) = "D", trvMain.SelectedNode, trvMain.SelectedNode.Parent).Name))
             frmManageEmails.Show()
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")

@@ -41,6 +41,8 @@ Partial Public Class frmTree
         End If
         ' Tag(2) holds the item type and Tag(3) its content: a file path that is loaded as an
         ' image for "Bitmap", otherwise the text itself.
+        ' The clip is already in the Clipboard table: the capture timer passes this write over.
+        donotProcess = True
         If theNode.Tag(2) = "Bitmap" Then     ' .NET Clipboard for image
             Clipboard.SetImage(Image.FromFile(theNode.Tag(3).ToString))
             draggedFrom = tDragSource.ClipboardImage

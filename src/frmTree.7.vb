@@ -12,6 +12,10 @@ Partial Public Class frmTree
     Private Shared ReadOnly HWND_NOTOPMOST As New IntPtr(-2)
 
     Private Sub frmTree_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Mono raises Load again each time ShowInTaskbar changes (tray and back); it runs once.
+        Static loaded As Boolean
+        If loaded Then Exit Sub
+        loaded = True
         Try
             ' formLoad keeps the SelectedIndexChanged and AfterSelect handlers quiet while the
             ' lists and the tree are filled.

@@ -269,7 +269,7 @@ Partial Public Class frmTree
                 trvMain.SelectedNode = trvMain.Nodes(0)
             End If
             ' With nothing selected, the new item goes into the root group.
-            selectedGrpIndex = getNodeNumber(trvMain.SelectedNode.Name)
+            selectedGrpIndex = getNodeNumber(If(getNodeType(trvMain.SelectedNode.Name) = "D", trvMain.SelectedNode, trvMain.SelectedNode.Parent).Name)
             frmManageItems.ShowDialog()
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
@@ -296,7 +296,7 @@ Partial Public Class frmTree
             If trvMain.SelectedNode Is Nothing Then
                 trvMain.SelectedNode = trvMain.Nodes(0)
             End If
-            selectedGrpIndex = getNodeNumber(trvMain.SelectedNode.Name)
+            selectedGrpIndex = getNodeNumber(If(getNodeType(trvMain.SelectedNode.Name) = "D", trvMain.SelectedNode, trvMain.SelectedNode.Parent).Name)
             frmManageWebItems.Show()
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
@@ -310,7 +310,7 @@ Partial Public Class frmTree
             If trvMain.SelectedNode Is Nothing Then
                 trvMain.SelectedNode = trvMain.Nodes(0)
             End If
-            selectedGrpIndex = getNodeNumber(trvMain.SelectedNode.Name)
+            selectedGrpIndex = getNodeNumber(If(getNodeType(trvMain.SelectedNode.Name) = "D", trvMain.SelectedNode, trvMain.SelectedNode.Parent).Name)
             frmManageImages.Show()
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
@@ -324,7 +324,7 @@ Partial Public Class frmTree
             If trvMain.SelectedNode Is Nothing Then
                 trvMain.SelectedNode = trvMain.Nodes(0)
             End If
-            selectedGrpIndex = getNodeNumber(trvMain.SelectedNode.Name)
+            selectedGrpIndex = getNodeNumber(If(getNodeType(trvMain.SelectedNode.Name) = "D", trvMain.SelectedNode, trvMain.SelectedNode.Parent).Name)
             frmManageAppItems.Show()
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")

@@ -415,7 +415,7 @@ Module modCutPaste
         Dim tNode As TreeNode = Nothing
         For Each tNode In listofChecked
 
-            frmTree.trvMain.Nodes.Remove(tNode)
+            tNode.Remove()
         Next
 
     End Sub
@@ -447,7 +447,7 @@ Module modCutPaste
             End If
             myCmd.CommandText = tstring
             myRst = myCmd.Execute
-            frmTree.trvMain.Nodes.Remove(tNode)
+            tNode.Remove()
         Next
         listofChecked.clear()
     End Sub

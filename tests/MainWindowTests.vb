@@ -50,6 +50,17 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub NewItemWithAnItemSelectedGoesIntoThatItemsFolder()
+        Dim group As Integer = AddGroup("Dir0", Unique("new"))
+        Dim item As Integer = AddBasic("Dir" & group, Unique("sibling"), "v")
+        If item = group Then item = AddBasic("Dir" & group, Unique("sibling"), "v")
+        Dim name As String = Unique("added")
+        AddBasic("Fil" & item, name, "v")
+        Assert.Equal(group, CInt(Q("SELECT ParentID FROM Fils WHERE filLabel = '" & name & "'")))
+        Assert.Equal(name, Run(Function() Node("Dir" & group).LastNode.Text))
+    End Sub
+
+    <Fact>
     Public Sub SelectedItemIsShownInTheViewerAndItsUseCounted()
         Dim item As Integer = AddBasic("Dir0", Unique("shown"), "shown value")
         Dim png As String = Path.Combine(Path.GetTempPath(), Unique("viewer") & ".png")
@@ -198,7 +209,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub SortByNameOrdersTheItemsAndTheChoiceIsStoredAtExit()
+    Public Sub SortMenuOrdersTheItemsAndChecksTheChoice()
         Dim group As Integer = AddGroup("Dir0", Unique("sort"))
         Dim b As Integer = AddBasic("Dir" & group, Unique("b "), "v")
         Dim a As Integer = AddBasic("Dir" & group, Unique("a "), "v")
@@ -216,6 +227,7 @@ Public Class MainWindowTests
             ' The other tests expect the stored order.
             Run(Sub()
                     f.trvMain.TreeViewNodeSorter = Nothing
+                    f.trvMain.Sorted = False
                     f.loadFullTree()
                     f.trvMain.Nodes(0).Expand()
                 End Sub)
@@ -311,9 +323,10 @@ Public Class MainWindowTests
                     Assert.True(f.ShowInTaskbar)
                     f.trvMain.SelectedNode = Node("Fil" & item)
                 End Sub)
-            ' Under Mono each change of ShowInTaskbar raises Load again.
+            ' Selecting still counts a use: under Mono each change of ShowInTaskbar raises Load again.
             Assert.Equal(1, CInt(Q("SELECT timesUsed FROM Fils WHERE filID = " & item)))
         Finally
+            ' A failure here is kept from spreading to the other tests.
             Run(Sub() f.formLoad = False)
         End Try
     End Sub

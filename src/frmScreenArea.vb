@@ -415,7 +415,8 @@ Public Class frmScreenArea
             ' a 147x135 frame at (66,109) and an inset b, the image is (147-2b)x(135-2b) starting
             ' at (66+b,109+b).
             Dim captureRect As Rectangle = New Rectangle(rctCutOut.Left + rctBorder, rctCutOut.Top + rctBorder, rctCutOut.ClientRectangle.Width - (rctBorder * 2), rctCutOut.ClientRectangle.Height - (rctBorder * 2))
-            ' Under X11 the menu stays on the screen until the form paints over it.
+            ' Under X11 the menu stays on the screen, and would be in the capture, until the form
+            ' has painted over it.
             ContextMenuStrip1.Hide()
             Application.DoEvents()
             screenCapture(captureRect)

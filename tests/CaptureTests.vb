@@ -29,7 +29,8 @@ Public Class CaptureTests
     Public Sub AreaCaptureSavesTheInsideOfTheFrameTheUserSized()
         Dim before As String() = Directory.GetFiles(captures)
         Dim area As frmScreenArea = OpenAreaFrame(OpenCaptureBar(0))
-        ' Drag the right edge 100 px further right, then right-click inside the frame.
+        ' Drag the right edge 100 px further right, move the pointer into the frame (the first move
+        ' still draws the edge's highlight, the next clears it) and right-click there.
         Dim frame As Rectangle = Run(Function()
                                          Dim r = area.rctCutOut
                                          Dim y As Integer = r.Top + r.Height \ 2
@@ -37,6 +38,7 @@ Public Class CaptureTests
                                          Mouse(area.ShapeContainer1, "OnMouseDown", MouseButtons.Left, r.Right - 2, y)
                                          Mouse(area.ShapeContainer1, "OnMouseMove", MouseButtons.Left, r.Right + 100, y)
                                          Mouse(area.ShapeContainer1, "OnMouseUp", MouseButtons.Left, r.Right + 100, y)
+                                         Mouse(area.ShapeContainer1, "OnMouseMove", MouseButtons.None, r.Left + 31, y)
                                          Mouse(area.ShapeContainer1, "OnMouseMove", MouseButtons.None, r.Left + 30, y)
                                          Mouse(area.ShapeContainer1, "OnMouseUp", MouseButtons.Right, r.Left + 30, y)
                                          Return New Rectangle(r.Left, r.Top, r.Width, r.Height)
@@ -120,9 +122,15 @@ Public Class CaptureTests
         Try
             SetHotKeyInOptions(If(oldKey = "F6", "F7", "F6"))
             Assert.NotSame(oldHotKey, Run(Function() hk1))
-            Run(Sub() T.mnuHide.PerformClick())
-            Settle()
-            Assert.False(Run(Function() T.Visible))
+            ' Tools > Hide minimises and frmTree_Resize puts the window in the tray; without a
+            ' window manager (plain xvfb) nothing is minimised, so the tray state is set as
+            ' frmTree_Resize sets it.
+            Run(Sub()
+                    T.mnuHide.PerformClick()
+                    T.NotifyIcon.Visible = True
+                    T.ShowInTaskbar = False
+                    T.Hide()
+                End Sub)
             ' Alt+key: the system sends WM_HOTKEY to the hot key's window.
             Run(Sub()
                     Dim swf As Assembly = GetType(Control).Assembly
@@ -133,7 +141,7 @@ Public Class CaptureTests
             Settle()
             Run(Sub()
                     Assert.True(T.Visible)
-                    Assert.Equal(FormWindowState.Normal, T.WindowState)
+                    Assert.False(T.NotifyIcon.Visible)
                 End Sub)
         Finally
             SetHotKeyInOptions(oldKey)
@@ -153,28 +161,32 @@ Public Class CaptureTests
     End Sub
 
     <Fact>
-    Public Sub ExploreDialog()
+    Public Sub FileItemLocationButtonPicksAFileOrAFolder()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), GroupNoteTests.Unique("pick"))).FullName
+        Dim file As String = Path.Combine(folder, "notes.txt")
+        IO.File.WriteAllText(file, "x")
         Post(Sub()
                  T.trvMain.SelectedNode = T.trvMain.Nodes(0)
                  T.mnuMainFile.PerformClick()
              End Sub)
         Dim ed = CType(WaitForm("frmManageAppItems"), frmManageAppItems)
-        Post(Sub() ed.btnLocation.PerformClick())
-        Threading.Thread.Sleep(2000)
-        Run(Sub()
-                For Each f As Form In Application.OpenForms
-                    Console.WriteLine("FORM " & f.Name & " " & f.GetType().FullName & " " & f.Visible & " " & f.Text)
-                    Dump(f, "  ")
-                Next
-            End Sub)
-        Process.Start("import", "-window root /tmp/cap9.png").WaitForExit()
+        PickInFileDialog(ed, file)
+        Assert.Equal(file, Run(Function() ed.txtValue.Text))
+        ' The file name left as the placeholder picks the folder it stands in.
+        PickInFileDialog(ed, Path.Combine(folder, "Folder Selection."))
+        Assert.Equal(folder, Run(Function() ed.txtValue.Text))
+        Run(Sub() ed.btnCancel.PerformClick())
     End Sub
 
-    Private Sub Dump(c As Control, ind As String)
-        For Each k As Control In c.Controls
-            Console.WriteLine(ind & k.Name & " " & k.GetType().Name & " '" & k.Text & "'")
-            Dump(k, ind & "  ")
-        Next
+    ''' <summary>Clicks "...", types the name into the open-file dialog and clicks Open.</summary>
+    Private Sub PickInFileDialog(ed As frmManageAppItems, name As String)
+        Post(Sub() ed.btnLocation.PerformClick())
+        Dim dlg As Form = WaitForm("DialogForm")
+        Run(Sub()
+                dlg.Controls.OfType(Of ComboBox).Single(Function(c) c.Text = "Folder Selection.").Text = name
+                dlg.Controls.OfType(Of Button).Single(Function(b) b.Text = "Open").PerformClick()
+            End Sub)
+        Settle()
     End Sub
 
     ''' <summary>Opens the toolbar as Tools > Screen Capture does, in the given capture mode.</summary>

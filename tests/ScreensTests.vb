@@ -461,11 +461,13 @@ Public Class ScreensTests
         Dim images As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "easyInfo", "Images")
         File.WriteAllBytes(Path.Combine(images, "size-" & Guid.NewGuid().ToString("N") & ".png"), New Byte(1572863) {})
         Dim expected As String = Math.Round(Directory.GetFiles(images).Sum(Function(f) New FileInfo(f).Length) / 1024 ^ 2, 2) & " MB"
+        Dim captures As String = Path.Combine(Path.GetDirectoryName(images), "Captures")
+        Dim expectedCaptures As String = Math.Round(Directory.GetFiles(captures).Sum(Function(f) New FileInfo(f).Length) / 1024 ^ 2, 2) & " MB"
         Dim o As frmOptions = OpenOptions()
         Run(Sub()
                 o.tbpOptions.SelectedTab = o.tbpImages
                 Assert.Equal(expected, o.lblCopiedSize.Text)
-                Assert.Equal("0 MB", o.lblCaptureSize.Text)
+                Assert.Equal(expectedCaptures, o.lblCaptureSize.Text)
                 o.btnCancel.PerformClick()
             End Sub)
     End Sub

@@ -50,9 +50,6 @@ Public Class SmallFormsTests
         Dim capture As Form = WaitForm("frmScreenCapture")
         Run(Sub() capture.Close())
         Settle()
-        ' frmScreenArea disposes itself inside its ShowDialog, which under Mono leaves the windows
-        ' it disabled disabled; enabled again so the other tests can use the main window.
-        Run(Sub() f.Enabled = True)
         Assert.True(Run(Function() f.Visible))
     End Sub
 

@@ -341,6 +341,8 @@ Public Class ScreensTests
                 Raise(c, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, at.X + by.Width, at.Y + by.Height, 0))
                 Raise(c, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, at.X + by.Width, at.Y + by.Height, 0))
             End Sub)
+        ' The pointer moves on the X server too; its own events are let through before going on.
+        Settle()
     End Sub
 
 #End Region

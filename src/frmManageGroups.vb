@@ -61,16 +61,6 @@ Public Class frmManageGroups
         End Try
     End Sub
 
-    ''' <summary>
-    ''' A Command of its own, so the shared myCmd never carries these parameters.
-    ''' </summary>
-    Private Function newCommand(ByVal tSQL As String) As ADODB.Command
-        newCommand = New ADODB.Command
-        newCommand.ActiveConnection = myConn
-        newCommand.CommandType = ADODB.CommandTypeEnum.adCmdText
-        newCommand.CommandText = tSQL
-    End Function
-
     Private Function selectedCategory() As Integer
         selectedCategory = CInt(CType(cmbCategory.SelectedItem, tDirEntries).tID)
     End Function

@@ -76,14 +76,6 @@ Public Class frmOrganizeFavorites
         Me.Close()
     End Sub
 
-    Private Function newCommand(tSQL As String) As ADODB.Command
-        Dim tCmd As New ADODB.Command
-        tCmd.ActiveConnection = myConn
-        tCmd.CommandType = ADODB.CommandTypeEnum.adCmdText
-        tCmd.CommandText = tSQL
-        Return tCmd
-    End Function
-
     ''' <summary>
     ''' Favorites has no key of its own, so the table is written again from the list: the rows
     ''' in list order, tOrder 0, 1, 2 ...

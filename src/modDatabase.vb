@@ -847,6 +847,16 @@ Module modDatabase
             Return Process.Start("xdg-open", """" & tTarget.Trim(""""c).Replace("\", "/") & """")
         End Try
     End Function
+    ''' <summary>
+    ''' A Command of its own, so the shared myCmd never carries these parameters.
+    ''' </summary>
+    Public Function newCommand(ByVal tSQL As String) As ADODB.Command
+        newCommand = New ADODB.Command
+        newCommand.ActiveConnection = myConn
+        newCommand.CommandType = ADODB.CommandTypeEnum.adCmdText
+        newCommand.CommandText = tSQL
+    End Function
+
     Public Sub CallSortRecursive(ByVal tNode As TreeNode)
         Try
             ' The starting node's own customSort is not written, only those of its descendants.

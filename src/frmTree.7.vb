@@ -159,10 +159,7 @@ Partial Public Class frmTree
     ''' </summary>
     Public Sub loadQuickNames(tID As Integer)
         Try
-            Dim tCmd As New ADODB.Command
-            tCmd.ActiveConnection = myConn
-            tCmd.CommandType = ADODB.CommandTypeEnum.adCmdText
-            tCmd.CommandText = "SELECT QuickName FROM QuickInfo WHERE ID = ?"
+            Dim tCmd As ADODB.Command = newCommand("SELECT QuickName FROM QuickInfo WHERE ID = ?")
             tCmd.Parameters.Append(tCmd.CreateParameter("ID", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, 4, tID))
             myRst = tCmd.Execute
             If myRst.EOF Then Exit Sub
@@ -202,10 +199,7 @@ Partial Public Class frmTree
 
                 ' Each result carries the node name as tID, which cmbResults_SelectedIndexChanged
                 ' looks up in the tree.
-                Dim tCmd As New ADODB.Command
-                tCmd.ActiveConnection = myConn
-                tCmd.CommandType = ADODB.CommandTypeEnum.adCmdText
-                tCmd.CommandText = "SELECT dirID, dirName FROM Dirs WHERE (qDELETED = 0) AND (dirName LIKE ?) ORDER BY dirName"
+                Dim tCmd As ADODB.Command = newCommand("SELECT dirID, dirName FROM Dirs WHERE (qDELETED = 0) AND (dirName LIKE ?) ORDER BY dirName")
                 tCmd.Parameters.Append(tCmd.CreateParameter("dirName", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Len(searchText), searchText))
                 myRst = tCmd.Execute
                 Do Until myRst.EOF
@@ -213,10 +207,7 @@ Partial Public Class frmTree
                     myRst.MoveNext()
                 Loop
 
-                tCmd = New ADODB.Command
-                tCmd.ActiveConnection = myConn
-                tCmd.CommandType = ADODB.CommandTypeEnum.adCmdText
-                tCmd.CommandText = "SELECT filID, filLabel FROM Fils WHERE (qDELETED = 0) AND ((filLabel LIKE ?) OR (filValue LIKE ?)) ORDER BY filLabel"
+                tCmd = newCommand("SELECT filID, filLabel FROM Fils WHERE (qDELETED = 0) AND ((filLabel LIKE ?) OR (filValue LIKE ?)) ORDER BY filLabel")
                 tCmd.Parameters.Append(tCmd.CreateParameter("filLabel", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Len(searchText), searchText))
                 tCmd.Parameters.Append(tCmd.CreateParameter("filValue", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Len(searchText), searchText))
                 myRst = tCmd.Execute
@@ -400,10 +391,7 @@ Partial Public Class frmTree
     ''' </summary>
     Private Sub storeLevel(tNode As TreeNode)
         If getNodeType(tNode.Name) <> "D" Then Exit Sub
-        Dim tCmd As New ADODB.Command
-        tCmd.ActiveConnection = myConn
-        tCmd.CommandType = ADODB.CommandTypeEnum.adCmdText
-        tCmd.CommandText = "UPDATE Dirs SET tLevel = ? WHERE dirID = ?"
+        Dim tCmd As ADODB.Command = newCommand("UPDATE Dirs SET tLevel = ? WHERE dirID = ?")
         tCmd.Parameters.Append(tCmd.CreateParameter("tLevel", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, 4, tNode.Level))
         tCmd.Parameters.Append(tCmd.CreateParameter("dirID", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, 4, getNodeNumber(tNode.Name)))
         tCmd.Execute()

@@ -27,9 +27,7 @@ Partial Public Class frmTree
     ' carry no Tag.
     Private Sub loadGroup()
         Try
-            Dim tCmd As New ADODB.Command
-            tCmd.ActiveConnection = myConn
-            tCmd.CommandText = "SELECT clipDate, clipValue, clipType FROM Clipboard ORDER BY clipID"
+            Dim tCmd As ADODB.Command = newCommand("SELECT clipDate, clipValue, clipType FROM Clipboard ORDER BY clipID")
             Dim tRst As ADODB.Recordset = tCmd.Execute
             Do Until tRst.EOF
                 Dim tGroup As String = clipGroup(Format(CDate(tRst.Fields("clipDate").Value), "yyyy-MM-dd HH:mm:ss"), CStr(tRst.Fields("clipValue").Value), CStr(tRst.Fields("clipType").Value))
@@ -49,9 +47,7 @@ Partial Public Class frmTree
     ' 0 clipID, 1 clipName, 2 clipType ("Text"/"Bitmap"), 3 clipValue (text or image path), 4 clipDate.
     Private Sub loadItems()
         Try
-            Dim tCmd As New ADODB.Command
-            tCmd.ActiveConnection = myConn
-            tCmd.CommandText = "SELECT clipID, clipName, clipDate, clipValue, clipType FROM Clipboard ORDER BY clipID"
+            Dim tCmd As ADODB.Command = newCommand("SELECT clipID, clipName, clipDate, clipValue, clipType FROM Clipboard ORDER BY clipID")
             Dim tRst As ADODB.Recordset = tCmd.Execute
             Do Until tRst.EOF
                 Dim myStringArray(4) As String
@@ -131,9 +127,7 @@ Partial Public Class frmTree
             Dim tNow As Date = Now
             Dim tName As String = Strings.Left(Replace(Replace(tValue, vbCr, " "), vbLf, " "), 50)
             If tType = "Bitmap" Then tName = "Image " & Format(tNow, "yyyy-MM-dd HH:mm:ss")
-            Dim tCmd As New ADODB.Command
-            tCmd.ActiveConnection = myConn
-            tCmd.CommandText = "INSERT INTO Clipboard (clipName, clipDate, clipValue, clipType) VALUES (?, ?, ?, ?)"
+            Dim tCmd As ADODB.Command = newCommand("INSERT INTO Clipboard (clipName, clipDate, clipValue, clipType) VALUES (?, ?, ?, ?)")
             tCmd.Parameters.Append(tCmd.CreateParameter("clipName", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, tName))
             tCmd.Parameters.Append(tCmd.CreateParameter("clipDate", ADODB.DataTypeEnum.adDate, ADODB.ParameterDirectionEnum.adParamInput, 0, tNow))
             tCmd.Parameters.Append(tCmd.CreateParameter("clipValue", ADODB.DataTypeEnum.adLongVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Len(tValue) + 1, tValue))
@@ -142,17 +136,13 @@ Partial Public Class frmTree
 
             If tType = "Bitmap" Then
                 ' The file name needs the new clipID, so the row is written first and its value after.
-                Dim iCmd As New ADODB.Command
-                iCmd.ActiveConnection = myConn
-                iCmd.CommandText = "SELECT TOP 1 clipID FROM Clipboard ORDER BY clipID DESC"
+                Dim iCmd As ADODB.Command = newCommand("SELECT TOP 1 clipID FROM Clipboard ORDER BY clipID DESC")
                 Dim tRst As ADODB.Recordset = iCmd.Execute
                 Dim tID As Integer = CInt(tRst.Fields("clipID").Value)
                 ' Path.Combine, not "\": GDI+ does not map backslashes outside Windows.
                 tValue = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "easyInfo", "Images", tID & ".png")
                 tImage.Save(tValue, Imaging.ImageFormat.Png)
-                Dim uCmd As New ADODB.Command
-                uCmd.ActiveConnection = myConn
-                uCmd.CommandText = "UPDATE Clipboard SET clipValue = ? WHERE clipID = ?"
+                Dim uCmd As ADODB.Command = newCommand("UPDATE Clipboard SET clipValue = ? WHERE clipID = ?")
                 uCmd.Parameters.Append(uCmd.CreateParameter("clipValue", ADODB.DataTypeEnum.adLongVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Len(tValue) + 1, tValue))
                 uCmd.Parameters.Append(uCmd.CreateParameter("clipID", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, 0, tID))
                 uCmd.Execute()

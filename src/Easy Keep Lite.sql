@@ -67,7 +67,7 @@ CREATE TABLE Options (
 
 INSERT INTO Options VALUES (1, 'F8', 'F8', 0, 50, 'Microsoft Sans Serif', 8, -1, 0, 10, 0, 0, 0, 0, 0, 0, 'Black', 1, 1,
     '33,123,125,40,41,91,93,35,58,59,94,44,46,63,124,96,126,64,36,37,47,92,43,45,61,42,34,39', 0, 'Items',
-    297, 300, 500, 400, 300, 800, 600);
+    297, 513, 639, 400, 300, 800, 600);
 CREATE TABLE QuickInfo (
     ID INTEGER PRIMARY KEY,
     QuickName TEXT COLLATE NOCASE,

@@ -413,7 +413,7 @@ Public Class frmProject
 
                     Do While myRst1.EOF = False
                         tempGrid.Rows.Add()
-                        tempGrid.Rows(dataCount).Cells(0).Value = CInt(myRst1(3).Value)
+                        tempGrid.Rows(dataCount).Cells(0).Value = (CInt(myRst1(3).Value) <> 0)
 
                         Dim currentStyle As System.Drawing.FontStyle
                         ' A done flag of 0 shows the name in regular type. Any other value shows

@@ -32,6 +32,12 @@ Partial Public Class frmTree
             getHotKey()
             getCounters()
 
+            ' The window size frmTree_FormClosing stored.
+            myCmd.CommandText = "SELECT fWidth, fHeight FROM Options"
+            myRst = myCmd.Execute()
+            Me.Width = myRst(0).Value
+            Me.Height = myRst(1).Value
+
             ' The settings getHotKey read, applied as the Options dialog applies them.
             trvMain.Font = appFont
             trvMain.ShowNodeToolTips = tShowToolTip

@@ -142,6 +142,8 @@ Module modDatabase
         If Not frmTree.mnuClipboard.Checked Then
             ' The Tag layout matches getFilTag: Tag(3) is the value, Tag(4) the item type and
             ' Tag(6) the long note. This handler has no Try, so it assumes a node is selected.
+            ' Folders and the root ("Dir" names) hold a level in Tag(4), not a type: they type nothing.
+            If Mid(frmTree.trvMain.SelectedNode.Name, 1, 1) = "D" Then Exit Sub
             Select Case CType(frmTree.trvMain.SelectedNode.Tag(4).ToString(), Integer)
                 Case 5, 6
                     'do nothing for groups
@@ -666,8 +668,9 @@ Module modDatabase
             tSQL = "DELETE FROM ClipBoard WHERE clipID < " & CType(i, String)
             myCmd.CommandText = tSQL
             myRst = myCmd.Execute
-            ' Clip images are named by number, so every number from 1 to i is checked for a file.
-            For j = 1 To i
+            ' Clip images are named by number, so every number from 1 to i - 1 (the deleted rows) is
+            ' checked for a file.
+            For j = 1 To i - 1
                 imagepath = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\easyInfo\Images\" &
                                 CType(j, String) & ".png"
                 If File.Exists(imagepath) Then File.Delete(imagepath)

@@ -165,13 +165,14 @@ Public Class ClipboardTests
     End Sub
 
     <Fact>
-    Public Sub ClosingTheProgramKeepsOnlyTheNewestMaxClipItemsClips()
-        Dim imageID As Integer = CopyImage(4, 4)
-        Dim png As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "easyInfo", "Images", imageID & ".png")
-        Dim kept As String() = {Unique("kept one "), Unique("kept two ")}
-        Copy(kept(0))
-        Copy(kept(1))
-        Assert.True(File.Exists(png))
+    Public Sub ClosingTheProgramKeepsOnlyTheNewestMaxClipItemsClipsWithTheirImages()
+        Dim images As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "easyInfo", "Images")
+        Dim dropped As Integer = CopyImage(4, 4)
+        ' The oldest clip kept is an image: its file stays with it.
+        Dim keptImage As Integer = CopyImage(4, 4)
+        Dim keptText As String = Unique("kept ")
+        Copy(keptText)
+        Assert.True(File.Exists(Path.Combine(images, dropped & ".png")))
         Dim saved As Integer = Run(Function() modDatabase.maxClipItems)
         Run(Sub()
                 modDatabase.maxClipItems = 2
@@ -183,13 +184,10 @@ Public Class ClipboardTests
                 modDatabase.maxClipItems = saved
             End Sub)
 
-        Assert.Equal(kept, Run(Function()
-                                   modDatabase.myCmd.CommandText = "SELECT clipValue FROM Clipboard ORDER BY clipID"
-                                   Dim r = modDatabase.myCmd.Execute()
-                                   Dim rows As New List(Of String)
-                                   Do Until r.EOF : rows.Add(CStr(r.Fields(0).Value)) : r.MoveNext() : Loop
-                                   Return rows.ToArray()
-                               End Function))
-        Assert.False(File.Exists(png))
+        Assert.Equal(2, CInt(Q("SELECT COUNT(*) FROM Clipboard")))
+        Assert.Equal(keptImage, CInt(Q("SELECT MIN(clipID) FROM Clipboard")))
+        Assert.Equal(keptText, CStr(Q("SELECT clipValue FROM Clipboard WHERE clipID > " & keptImage)))
+        Assert.False(File.Exists(Path.Combine(images, dropped & ".png")))
+        Assert.True(File.Exists(Path.Combine(images, keptImage & ".png")))
     End Sub
 End Class

@@ -239,10 +239,11 @@ Public Class ScreensTests
                 Assert.Equal(after, box2.Bounds)
                 Assert.Equal(2, grid2.Rows.Count)
                 Assert.Equal("second " & id, grid2.Rows(0).Cells(1).Value)
-                Assert.Equal(1, Math.Abs(CInt(grid2.Rows(0).Cells(0).Value)))
+                ' Done comes back ticked: the column's TrueValue, as a tick puts it there.
+                Assert.Equal(True, grid2.Rows(0).Cells(0).Value)
                 Assert.True(grid2.Rows(0).Cells(1).Style.Font.Strikeout)
                 Assert.Equal("first " & id, grid2.Rows(1).Cells(1).Value)
-                Assert.Equal(0, CInt(grid2.Rows(1).Cells(0).Value))
+                Assert.Equal(False, grid2.Rows(1).Cells(0).Value)
                 p2.mnuExit.PerformClick()
             End Sub)
     End Sub

@@ -283,6 +283,9 @@ Public Class frmManageImages
                         itemName = txtName.Text
                         frmTree.addImagetoTree()
                     End If
+                Else
+                    ' A failed check leaves the dialog open for correction.
+                    Exit Sub
                 End If
 
             ElseIf inputAction = tAction.editItem Or inputAction = tAction.addClipEdit Then
@@ -300,6 +303,8 @@ Public Class frmManageImages
                     ' with addClipEdit.
                     inputAction = tAction.editItem
                     frmTree.editTree()
+                Else
+                    Exit Sub
                 End If
             ElseIf inputAction = tAction.removeItem Then
                 ' This is a soft delete: the row stays in the table and qDELETED is set to -1,

@@ -19,6 +19,8 @@ Partial Class frmTree
     Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripMenuItem31 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem32 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem33 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuFastForms As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuForm1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuForm2 As System.Windows.Forms.ToolStripMenuItem

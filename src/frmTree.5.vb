@@ -329,6 +329,9 @@ Partial Public Class frmTree
             ' In the item tree, Tag(4) is the type and Tag(0) the id. In the clipboard tree, the
             ' node Name is the clipID.
             If mnuClipboard.Checked = False Then
+                ' Folders and the root ("Dir" names, as trvMain_AfterSelect tells them) hold a dirID
+                ' and a level there: nothing is written.
+                If Mid(trvMain.SelectedNode.Name, 1, 1) = "D" Then Exit Sub
                 nodeType = CInt(trvMain.SelectedNode.Tag(4))
                 nodeID = CInt(trvMain.SelectedNode.Tag(0))
                 ' Notes are stored in longNote and Tag(6), other text in filValue and Tag(3).
@@ -338,11 +341,13 @@ Partial Public Class frmTree
                     myCmd.CommandText = mySQL
                     myRst = myCmd.Execute
                     trvMain.SelectedNode.Tag(6) = rtbText.Text
+                    tooltipText = rtbText.Text
                 ElseIf nodeType <> itemTypes.image Then
                     mySQL = "UPDATE Fils SET filValue = '" & tval & "' WHERE filID = " & nodeID
                     myCmd.CommandText = mySQL
                     myRst = myCmd.Execute
                     trvMain.SelectedNode.Tag(3) = rtbText.Text
+                    tooltipText = rtbText.Text
                 End If
             Else
                 nodeID = CInt(trvMain.SelectedNode.Name)

@@ -129,6 +129,8 @@ Partial Class frmTree
         Me.ToolStripMenuItem30 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem31 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem32 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem33 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuMainTools = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuFastForms = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuForm1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -868,11 +870,18 @@ Partial Class frmTree
         '
         'mnaMainFavorites
         '
+        Me.mnaMainFavorites.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem32})
         Me.mnaMainFavorites.Image = CType(resources.GetObject("mnaMainFavorites.Image"), System.Drawing.Image)
         Me.mnaMainFavorites.Margin = New System.Windows.Forms.Padding(0, 5, 0, 5)
         Me.mnaMainFavorites.Name = "mnaMainFavorites"
         Me.mnaMainFavorites.Size = New System.Drawing.Size(201, 22)
         Me.mnaMainFavorites.Text = "Favorites"
+        '
+        'ToolStripMenuItem32
+        '
+        Me.ToolStripMenuItem32.Name = "ToolStripMenuItem32"
+        Me.ToolStripMenuItem32.Size = New System.Drawing.Size(180, 22)
+        Me.ToolStripMenuItem32.Text = "Favorites"
         '
         'ToolStripMenuItem20
         '
@@ -898,11 +907,18 @@ Partial Class frmTree
         '
         'mnaMainRecent
         '
+        Me.mnaMainRecent.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem33})
         Me.mnaMainRecent.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.mnaMainRecent.Margin = New System.Windows.Forms.Padding(0, 0, 0, 5)
         Me.mnaMainRecent.Name = "mnaMainRecent"
         Me.mnaMainRecent.Size = New System.Drawing.Size(201, 22)
         Me.mnaMainRecent.Text = "Most Recent"
+        '
+        'ToolStripMenuItem33
+        '
+        Me.ToolStripMenuItem33.Name = "ToolStripMenuItem33"
+        Me.ToolStripMenuItem33.Size = New System.Drawing.Size(180, 22)
+        Me.ToolStripMenuItem33.Text = "Most Recent"
         '
         'mnaMainFrequent
         '

@@ -113,11 +113,11 @@ Module modCutPaste
                     copyToDB(tpNode)
                     tpNode = tpNode.NextNode
                 End While
-                tpNode = thePasteNode.FirstNode
-                While tpNode IsNot Nothing
-                    frmTree.trvMain.SelectedNode.Nodes.Add(tpNode.Clone)
-                    tpNode = tpNode.NextNode
-                End While
+                ' The copies are new rows: the tree is loaded again so that their nodes carry the new
+                ' ids, and the folder pasted into stays selected.
+                frmTree.loadFullTree()
+                frmTree.trvMain.Nodes(0).Expand()
+                frmTree.trvMain.SelectedNode = frmTree.trvMain.Nodes.Find(tNode.Name, True)(0)
                 getChecked(frmTree.trvMain.Nodes(0))
                 uncheckChecked()
             End If

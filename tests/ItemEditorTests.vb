@@ -171,7 +171,7 @@ Public Class ItemEditorTests
     End Sub
 
     <Fact>
-    Public Sub ImageFileDroppedOnTheEditorIsStored()
+    Public Sub ImageFileDroppedOnTheEditorIsStoredOnceItHasAName()
         Dim source As String = SavePicture(Color.Blue)
         Dim name As String = "dropped " & Guid.NewGuid().ToString("N")
         Dim ed = CType(Open("frmManageImages", Sub()
@@ -179,8 +179,12 @@ Public Class ItemEditorTests
                                                    T.mnuMainImage.PerformClick()
                                                End Sub), frmManageImages)
         NextSecond()
+        Run(Sub() Drop(ed.tPictureBox, New DataObject(DataFormats.FileDrop, New String() {source})))
+        ' Without a name the dialog stays open with its picture.
+        Refused(ed.btnOK)
         Run(Sub()
-                Drop(ed.tPictureBox, New DataObject(DataFormats.FileDrop, New String() {source}))
+                Assert.True(ed.Visible)
+                Assert.NotNull(ed.tPictureBox.Image)
                 ed.txtName.Text = name
                 ed.btnOK.PerformClick()
             End Sub)

@@ -25,10 +25,15 @@ Public Class MainWindowTests
         target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
     End Sub
 
-    ''' <summary>Opens a drop-down menu as a click on it does and returns its entries (text, tag).</summary>
+    ''' <summary>
+    ''' Opens a list of Find > Lists as the pointer resting on it does and returns its entries (text, tag).
+    ''' </summary>
     Private Shared Function Entries(menu As ToolStripMenuItem) As String()
         Return Run(Function()
-                       Raise(menu, "OnDropDownShow", EventArgs.Empty)
+                       f.mnuMainFind.ShowDropDown()
+                       f.mnaLists.ShowDropDown()
+                       Raise(menu, "OnMouseEnter", EventArgs.Empty)
+                       Assert.True(menu.DropDown.Visible)
                        Return menu.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text & "|" & CStr(i.Tag)).ToArray()
                    End Function)
     End Function
@@ -89,7 +94,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub ViewerSaveStoresTheEditedTextAndCopyCopiesIt()
+    Public Sub ViewerSaveStoresTheEditedTextForViewAndCopyButNotForAFolder()
         Dim item As Integer = AddBasic("Dir0", Unique("save"), "before")
         Dim note As Integer = AddNote("Dir0", Unique("saveNote"), "note before")
         Run(Sub()
@@ -104,10 +109,26 @@ Public Class MainWindowTests
             End Sub)
         Assert.Equal("it's after", Q("SELECT filValue FROM Fils WHERE filID = " & item))
         Assert.Equal("note after", Q("SELECT longNote FROM Fils WHERE filID = " & note))
+        ' View right after Save shows the saved text.
+        Post(Sub() f.mnuViewerView.PerformClick())
+        Dim viewer = CType(WaitForm("frmClipViewer"), frmClipViewer)
+        Assert.Equal("note after", Run(Function() viewer.txtValue.Text))
+        Run(Sub() viewer.Close())
+        Done()
         Run(Sub()
                 f.trvMain.SelectedNode = Node("Fil" & item)
                 Assert.Equal("it's after", f.rtbText.Text)
             End Sub)
+        ' A folder's Tag holds its dirID and level, not an item's id and type: Save writes nothing.
+        Dim group As Integer = AddGroup("Dir0", Unique("saveGroup"))
+        Dim oops As String = Unique("oops")
+        Run(Sub()
+                f.trvMain.SelectedNode = Node("Dir" & group)
+                f.rtbText.Text = oops
+                f.mnuSave.PerformClick()
+                Assert.NotEqual(oops, CStr(Node("Dir" & group).Tag(3)))
+            End Sub)
+        Assert.Equal(0, CInt(Q("SELECT COUNT(*) FROM Fils WHERE filValue = '" & oops & "'")))
     End Sub
 
     <Fact>
@@ -203,6 +224,8 @@ Public Class MainWindowTests
                     f.trvMain.SelectedNode = f.trvMain.Nodes(0)
                     list.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = name).PerformClick()
                     list.HideDropDown()
+                    f.mnaLists.HideDropDown()
+                    f.mnuMainFind.HideDropDown()
                 End Sub)
             Assert.Equal("Fil" & item, Run(Function() f.trvMain.SelectedNode.Name))
         Next
@@ -290,6 +313,9 @@ Public Class MainWindowTests
         Assert.Equal(target, CInt(Q("SELECT ParentID FROM Fils WHERE filID = " & movedID)))
         Assert.Equal({"Fil" & copiedID}, Children("Dir" & source))
         Assert.Equal({copied, moved}, Run(Function() Node("Dir" & target).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()))
+        ' The pasted copy stands for its new row.
+        Dim copyID As Integer = CInt(Q("SELECT MAX(filID) FROM Fils WHERE filLabel = '" & copied & "'"))
+        Assert.Equal({"Fil" & copyID, "Fil" & movedID}, Children("Dir" & target))
     End Sub
 
     <Fact>
@@ -392,15 +418,17 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub ExitStoresTheWindowSizeAndTheSortChoice()
+    Public Sub ExitStoresTheWindowSizeAndTheSortChoiceAndTheNextStartOpensAtThatSize()
         Dim size As Size = Run(Function() f.Size)
         Run(Sub()
                 f.Size = New Size(640, 480)
-                ' What closing the main window runs; the connection and the log it closes are
-                ' opened again, as frmTree_Load opens them, for the other tests.
+                ' What closing the main window runs, then the next start's Load in a new window: it
+                ' opens the connection and the log again, for the other tests.
                 Raise(f, "OnFormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False))
-                dbInit()
-                errLogFile = New StreamWriter(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "easyInfo", "errLogFile.txt"), True)
+                Using nextStart As New frmTree()
+                    Raise(nextStart, "OnLoad", EventArgs.Empty)
+                    Assert.Equal(New Size(640, 480), nextStart.Size)
+                End Using
                 f.Size = size
             End Sub)
         Assert.Equal("640|480|" & CInt(Run(Function() tTreeSort)), Q("SELECT fWidth & '|' & fHeight & '|' & tTreeSort FROM Options"))

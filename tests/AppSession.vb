@@ -5,11 +5,38 @@ Imports System.Threading
 ''' <summary>
 ''' Starts the program once, as a user starts it (mainModule.Main on a thread of its own), and runs
 ''' test code on that thread: the forms' default instances belong to the thread that made them.
+''' Test code reaches that thread as a window message, as a user's click does, so the message loop
+''' that dispatches it (a dialog's too) sees what it did: a dialog closed ends its loop. Mono runs
+''' Invoke's calls inside its wait for the next message instead, where a dialog that is closed and
+''' then disposed leaves its loop running for good.
 ''' </summary>
 Public Module AppSession
     Private uiThread As Thread
     Private mainWindow As Form
+    Private calls As CallBox
     Public ExitCode As Integer = -1
+
+    ''' <summary>A window of the program's thread that runs the calls posted to it.</summary>
+    Private Class CallBox
+        Inherits NativeWindow
+        Public ReadOnly Queue As New Concurrent.ConcurrentQueue(Of Action)
+        Public ReadOnly PostMessage As Action
+
+        Public Sub New()
+            ' Mono will not make a window without a caption.
+            CreateHandle(New CreateParams With {.Caption = ""})
+            Dim swf As Reflection.Assembly = GetType(Control).Assembly
+            Dim msg As Type = swf.GetType("System.Windows.Forms.Msg")
+            Dim post As Reflection.MethodInfo = swf.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static, Nothing, {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing)
+            Dim args As Object() = {Handle, [Enum].ToObject(msg, &H400), IntPtr.Zero, IntPtr.Zero}
+            PostMessage = Sub() post.Invoke(Nothing, args)
+        End Sub
+
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            Dim a As Action = Nothing
+            If m.Msg = &H400 AndAlso Queue.TryDequeue(a) Then a() Else MyBase.WndProc(m)
+        End Sub
+    End Class
 
     Public ReadOnly Property MainForm As braleLix.frmTree
         Get
@@ -24,27 +51,50 @@ Public Module AppSession
                     Do Until mainWindow.InvokeRequired : Thread.Sleep(50) : Loop
                     ' Xvfb has no window manager to activate the main window again when a dialog
                     ' closes; Mono would then make new drop-downs for the disposed dialog.
-                    mainWindow.Invoke(Sub() AddHandler Application.Idle, Sub()
-                                                                            If Form.ActiveForm IsNot Nothing AndAlso Form.ActiveForm.IsDisposed Then mainWindow.Activate()
-                                                                        End Sub)
+                    Dim started As IAsyncResult = mainWindow.BeginInvoke(Sub()
+                                                                              calls = New CallBox()
+                                                                              AddHandler Application.Idle, Sub()
+                                                                                                               If Form.ActiveForm IsNot Nothing AndAlso Form.ActiveForm.IsDisposed Then mainWindow.Activate()
+                                                                                                           End Sub
+                                                                          End Sub)
+                    If Not started.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(1)) Then Throw New TimeoutException("the program's thread does not answer")
                 End If
             End SyncLock
             Return CType(mainWindow, braleLix.frmTree)
         End Get
     End Property
 
-    ''' <summary>Runs a on the program's thread and waits for it.</summary>
+    ''' <summary>Runs a on the program's thread and waits for it (a minute at most).</summary>
     Public Sub Run(a As Action)
-        MainForm.Invoke(a)
+        If Thread.CurrentThread Is uiThread Then
+            a()
+            Return
+        End If
+        Dim done As New ManualResetEventSlim()
+        Dim failure As Exception = Nothing
+        Post(Sub()
+                 Try
+                     a()
+                 Catch ex As Exception
+                     failure = ex
+                 End Try
+                 done.Set()
+             End Sub)
+        If Not done.Wait(TimeSpan.FromMinutes(1)) Then Throw New TimeoutException("the program's thread does not answer")
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
     Public Function Run(Of T)(f As Func(Of T)) As T
-        Return CType(MainForm.Invoke(f), T)
+        Dim result As T
+        Run(Sub() result = f())
+        Return result
     End Function
 
     ''' <summary>Starts a on the program's thread without waiting (a modal dialog blocks there).</summary>
     Public Sub Post(a As Action)
-        MainForm.BeginInvoke(a)
+        Dim program As braleLix.frmTree = MainForm ' started on first use
+        calls.Queue.Enqueue(a)
+        calls.PostMessage()
     End Sub
 
     ''' <summary>Waits until an open form of that name (or type name) is shown.</summary>
@@ -57,7 +107,7 @@ Public Module AppSession
                                          If (f.Name = name OrElse f.GetType().Name = name) AndAlso f.Visible Then found = f
                                      Next
                                  End Sub
-            If mainWindow Is Nothing Then look() Else mainWindow.Invoke(look)
+            If calls Is Nothing Then look() Else Run(look)
             If found IsNot Nothing Then Return found
             If Now > until Then Throw New TimeoutException("no form " & name)
             Thread.Sleep(100)
@@ -69,4 +119,28 @@ Public Module AppSession
         Thread.Sleep(ms)
         Run(Sub() Application.DoEvents())
     End Sub
+
+    ''' <summary>
+    ''' When the tests end, the program ends as Exit ends it, so no window, drop-down or loop of it is
+    ''' left to the test host's own end.
+    ''' </summary>
+    Public Sub EndProgram()
+        If uiThread Is Nothing Then Return
+        Post(Sub() CType(mainWindow, braleLix.frmTree).mnuExit.PerformClick())
+        If Not uiThread.Join(TimeSpan.FromSeconds(30)) Then Throw New TimeoutException("the program did not end on Exit: a window or loop a test opened is still open")
+    End Sub
 End Module
+
+''' <summary>Every test class is in this collection, which ends the program after the last test.</summary>
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramEnd)
+End Class
+
+Public Class ProgramEnd
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        EndProgram()
+    End Sub
+End Class

@@ -6,6 +6,7 @@ Imports braleLix.modDatabase
 ''' Screen Capture (its toolbar, the area frame and the capture viewer), the global hot key and the
 ''' file item's "..." button, driven as a user drives them.
 ''' </summary>
+<Collection("Program")>
 Public Class CaptureTests
     Private ReadOnly T As frmTree = AppSession.MainForm
     Private ReadOnly captures As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "easyInfo", "Captures")
@@ -100,7 +101,11 @@ Public Class CaptureTests
         ' New > Save.
         Run(Sub() view.mnaSave.ShowDropDown())
         Assert.Equal(groupName, Run(Function() view.mnuSelectedGroup.Text))
-        Post(Sub() view.mnuSave.PerformClick())
+        ' A click on Save closes the menu, then saves.
+        Post(Sub()
+                 view.mnaSave.HideDropDown()
+                 view.mnuSave.PerformClick()
+             End Sub)
         Dim pre = CType(WaitForm("frmPreDragDrop"), frmPreDragDrop)
         Post(Sub() pre.btnOK.PerformClick())
         Dim editor = CType(WaitForm("frmManageImages"), frmManageImages)

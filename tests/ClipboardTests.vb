@@ -6,6 +6,7 @@ Imports braleLix.Tests.GroupNoteTests
 ''' The Clipboard view (Tools > Clipboard): texts copied to the system clipboard are stored by
 ''' timerClipboard and listed, sorted, found and trimmed as a user meets them.
 ''' </summary>
+<Collection("Program")>
 Public Class ClipboardTests
 
     ''' <summary>Copies the text to the system clipboard and lets timerClipboard store it.</summary>

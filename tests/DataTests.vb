@@ -6,6 +6,7 @@ Imports braleLix.Tests.GroupNoteTests
 ''' The data routines of modDatabase and Jet statements as the code sends them, run through the
 ''' program's own routines against the database its SQL script builds.
 ''' </summary>
+<Collection("Program")>
 Public Class DataTests
 
     <Fact>

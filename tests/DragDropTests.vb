@@ -8,6 +8,7 @@ Imports braleLix.Tests.GroupNoteTests
 ''' what the drag carries and the screen point of the target, and Escape ends the loop as it ends a
 ''' user's drag.
 ''' </summary>
+<Collection("Program")>
 Public Class DragDropTests
 
     Private Shared Sub Raise(c As Control, method As String, e As EventArgs)

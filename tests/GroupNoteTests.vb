@@ -4,6 +4,7 @@ Imports braleLix
 ''' Folders and notes as a user keeps them: the main window's menus, the recycle bin, Paste New in
 ''' Place and a Fast Forms button, checked against Dirs/Fils and the tree.
 ''' </summary>
+<Collection("Program")>
 Public Class GroupNoteTests
     Friend Shared ReadOnly Property f As frmTree
         Get

@@ -6,6 +6,7 @@ Imports braleLix.modDatabase
 ''' The item editors (basic, website, file, image, e-mail) and Paste New in Place, opened from the
 ''' main window's menus as a user opens them.
 ''' </summary>
+<Collection("Program")>
 Public Class ItemEditorTests
     Private ReadOnly T As frmTree = AppSession.MainForm
 

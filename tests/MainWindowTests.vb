@@ -8,6 +8,7 @@ Imports braleLix.Tests.GroupNoteTests
 ''' filters and searches, the lists, sorting, Select Items, pin on top, the tray, Options' OK,
 ''' the tools it opens and what Exit stores.
 ''' </summary>
+<Collection("Program")>
 Public Class MainWindowTests
 
     Private Shared Function AddBasic(parent As String, name As String, value As String) As Integer

@@ -5,6 +5,7 @@ Imports braleLix
 ''' Fast Forms (frmQuickInfo), the Project manager (frmProject) and Options (frmOptions), driven as a
 ''' user drives them. Each Fast Forms test uses a form number of its own.
 ''' </summary>
+<Collection("Program")>
 Public Class ScreensTests
 
 #Region "Fast Forms"

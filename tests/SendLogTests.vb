@@ -1,5 +1,6 @@
 Imports System.Net.Sockets
 
+<Collection("Program")>
 Public Class SendLogTests
     <Fact>
     Public Sub SendLogUploadsTheErrorLogWithTheMessage()
@@ -7,11 +8,12 @@ Public Class SendLogTests
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FtpReceiver.exe")
         Dim receiver As Process = Process.Start("mono", """" & exe & """ """ & folder & """ 21")
         Dim marker As String = "logged error " & Guid.NewGuid().ToString("N")
+        Dim options As braleLix.frmOptions = Nothing
         Try
             WaitForPort(21)
             Run(Sub() braleLix.modDatabase.errLogFile.WriteLine(marker))
             Post(Sub() AppSession.MainForm.mnuOptions.PerformClick())
-            Dim options = CType(WaitForm("frmOptions"), braleLix.frmOptions)
+            options = CType(WaitForm("frmOptions"), braleLix.frmOptions)
             Run(Sub()
                     options.tbpOptions.SelectedTab = options.tbpErrors
                     options.txtMessage.Text = "message from the user"
@@ -21,7 +23,6 @@ Public Class SendLogTests
             Run(Sub() box.Close())
             ' The log stays open for the Catch blocks that write to it after the send.
             Run(Sub() braleLix.modDatabase.errLogFile.WriteLine("after the send"))
-            Run(Sub() options.btnCancel.PerformClick())
 
             Dim files As String() = Directory.GetFiles(folder, "errlog*.txt")
             Assert.Single(files)
@@ -29,6 +30,7 @@ Public Class SendLogTests
             Assert.Contains(marker, text)
             Assert.Contains("message from the user", text)
         Finally
+            If options IsNot Nothing Then Run(Sub() options.btnCancel.PerformClick())
             receiver.Kill()
         End Try
     End Sub

@@ -6,6 +6,7 @@ Imports braleLix.Tests.GroupNoteTests
 ''' Jobs that plain slips of the first commit broke: Repair, cut/copy and paste of notes, the
 ''' recycle bin's groups, a clicked folder, the "\" password symbol and a saved capture.
 ''' </summary>
+<Collection("Program")>
 Public Class SlipTests
 
     <Fact>

@@ -5,6 +5,7 @@ Imports braleLix.Tests.GroupNoteTests
 ''' About, the capture message, the password generator, Organize Favorites, Sort Folders, the
 ''' destination folder of a saved clip and the viewer, each reached as the user reaches it.
 ''' </summary>
+<Collection("Program")>
 Public Class SmallFormsTests
 
     Private Shared ReadOnly Property Forms As Global.braleLix.My.MyProject.MyForms

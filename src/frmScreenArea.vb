@@ -418,6 +418,7 @@ Public Class frmScreenArea
             ' Under X11 the menu stays on the screen, and would be in the capture, until the form
             ' has painted over it.
             ContextMenuStrip1.Hide()
+            Me.Refresh()
             Application.DoEvents()
             screenCapture(captureRect)
             Me.Close()

@@ -370,13 +370,11 @@ Partial Public Class frmTree
                 tTarget.Parent.Nodes.Insert(tTarget.Index, tNode)
             End If
 
-            Dim tCmd As New ADODB.Command
-            tCmd.ActiveConnection = myConn
-            tCmd.CommandType = ADODB.CommandTypeEnum.adCmdText
+            Dim tCmd As ADODB.Command
             If getNodeType(tNode.Name) = "D" Then
-                tCmd.CommandText = "UPDATE Dirs SET ParentID = ? WHERE dirID = ?"
+                tCmd = newCommand("UPDATE Dirs SET ParentID = ? WHERE dirID = ?")
             Else
-                tCmd.CommandText = "UPDATE Fils SET ParentID = ? WHERE filID = ?"
+                tCmd = newCommand("UPDATE Fils SET ParentID = ? WHERE filID = ?")
             End If
             tCmd.Parameters.Append(tCmd.CreateParameter("ParentID", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, 4, getNodeNumber(tNode.Parent.Name)))
             tCmd.Parameters.Append(tCmd.CreateParameter("ID", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, 4, getNodeNumber(tNode.Name)))

@@ -20,16 +20,10 @@ Public Module AppSession
     Private Class CallBox
         Inherits NativeWindow
         Public ReadOnly Queue As New Concurrent.ConcurrentQueue(Of Action)
-        Public ReadOnly PostMessage As Action
 
         Public Sub New()
             ' Mono will not make a window without a caption.
             CreateHandle(New CreateParams With {.Caption = ""})
-            Dim swf As Reflection.Assembly = GetType(Control).Assembly
-            Dim msg As Type = swf.GetType("System.Windows.Forms.Msg")
-            Dim post As Reflection.MethodInfo = swf.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static, Nothing, {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing)
-            Dim args As Object() = {Handle, [Enum].ToObject(msg, &H400), IntPtr.Zero, IntPtr.Zero}
-            PostMessage = Sub() post.Invoke(Nothing, args)
         End Sub
 
         Protected Overrides Sub WndProc(ByRef m As Message)
@@ -94,7 +88,7 @@ Public Module AppSession
     Public Sub Post(a As Action)
         Dim program As braleLix.frmTree = MainForm ' started on first use
         calls.Queue.Enqueue(a)
-        calls.PostMessage()
+        PostMessage(calls.Handle, &H400, IntPtr.Zero)
     End Sub
 
     ''' <summary>Waits until an open form of that name (or type name) is shown.</summary>
@@ -113,6 +107,19 @@ Public Module AppSession
             Thread.Sleep(100)
         Loop
     End Function
+
+    ''' <summary>Posts a window message to the window's thread, as the system posts one.</summary>
+    Public Sub PostMessage(window As IntPtr, message As Integer, wParam As IntPtr)
+        Dim swf As Reflection.Assembly = GetType(Control).Assembly
+        Dim msg As Type = swf.GetType("System.Windows.Forms.Msg")
+        swf.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static, Nothing, {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing).
+            Invoke(Nothing, {window, [Enum].ToObject(msg, message), wParam, IntPtr.Zero})
+    End Sub
+
+    ''' <summary>Raises an event of a control or menu item through its protected On... method.</summary>
+    Public Sub Raise(target As Object, method As String, args As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
+    End Sub
 
     ''' <summary>Lets the program's thread handle what is queued (timers, posted calls).</summary>
     Public Sub Settle(Optional ms As Integer = 300)

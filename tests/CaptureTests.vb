@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports braleLix
 Imports braleLix.modDatabase
 
@@ -137,12 +136,7 @@ Public Class CaptureTests
                     T.Hide()
                 End Sub)
             ' Alt+key: the system sends WM_HOTKEY to the hot key's window.
-            Run(Sub()
-                    Dim swf As Assembly = GetType(Control).Assembly
-                    Dim msg As Type = swf.GetType("System.Windows.Forms.Msg")
-                    swf.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", BindingFlags.NonPublic Or BindingFlags.Static, Nothing, {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing).
-                        Invoke(Nothing, {hk1.Handle, [Enum].ToObject(msg, &H312), New IntPtr(1), IntPtr.Zero})
-                End Sub)
+            Run(Sub() PostMessage(hk1.Handle, &H312, New IntPtr(1)))
             Settle()
             Run(Sub()
                     Assert.True(T.Visible)
@@ -214,6 +208,6 @@ Public Class CaptureTests
     End Function
 
     Private Shared Sub Mouse(c As Control, method As String, button As MouseButtons, x As Integer, y As Integer)
-        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(button, 1, x, y, 0)})
+        Raise(c, method, New MouseEventArgs(button, 1, x, y, 0))
     End Sub
 End Class

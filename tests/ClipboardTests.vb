@@ -113,7 +113,7 @@ Public Class ClipboardTests
                     f.mnaFindClipboardItem.ShowDropDown()
                     f.txtFindClipboard.Focus()
                     f.txtFindClipboard.Text = text.Substring(2)
-                    GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtFindClipboard.TextBox, {New KeyEventArgs(Keys.Enter)})
+                    Raise(f.txtFindClipboard.TextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                 End Sub)
             Dim found As Object() = Run(Function() f.cmbClipboardResults.Items.Cast(Of Object).ToArray())
             Assert.Equal({text, "View Items Found", "Clear Results"}, found.Select(Function(o) o.ToString()).ToArray())
@@ -179,7 +179,7 @@ Public Class ClipboardTests
                 modDatabase.maxClipItems = 2
                 ' What closing the main window runs; the connection and the log it closes are
                 ' opened again, as frmTree_Load opens them, for the tests after this one.
-                GetType(Form).GetMethod("OnFormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {New FormClosingEventArgs(CloseReason.UserClosing, False)})
+                Raise(f, "OnFormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False))
                 modDatabase.dbInit()
                 modDatabase.errLogFile = New StreamWriter(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "easyInfo", "errLogFile.txt"), True)
                 modDatabase.maxClipItems = saved

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports braleLix
 Imports braleLix.Tests.GroupNoteTests
 
@@ -10,10 +9,6 @@ Imports braleLix.Tests.GroupNoteTests
 ''' </summary>
 <Collection("Program")>
 Public Class DragDropTests
-
-    Private Shared Sub Raise(c As Control, method As String, e As EventArgs)
-        c.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-    End Sub
 
     ''' <summary>The screen point of a node (made visible), as a drop on it reports.</summary>
     Private Shared Function At(node As TreeNode) As Point
@@ -30,18 +25,11 @@ Public Class DragDropTests
                 f.BeginInvoke(Sub()
                                   Raise(target, "OnDragDrop", New DragEventArgs(New DataObject(node), 0, p.X, p.Y, DragDropEffects.All, DragDropEffects.Move))
                                   ' Escape (WM_KEYDOWN, VK_ESCAPE) posted to the source ends the drag loop.
-                                  Dim swf As Assembly = GetType(Control).Assembly
-                                  Dim msg As Type = swf.GetType("System.Windows.Forms.Msg")
-                                  swf.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", BindingFlags.NonPublic Or BindingFlags.Static, Nothing, {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing).
-                                      Invoke(Nothing, {source.Handle, [Enum].ToObject(msg, &H100), New IntPtr(27), IntPtr.Zero})
+                                  PostMessage(source.Handle, &H100, New IntPtr(27))
                               End Sub)
                 Raise(source, "OnItemDrag", New ItemDragEventArgs(MouseButtons.Left, node))
             End Sub)
     End Sub
-
-    Private Shared Function Children(name As String) As String()
-        Return Run(Function() Node(name).Nodes.Cast(Of TreeNode).Select(Function(n) n.Name).ToArray())
-    End Function
 
     <Fact>
     Public Sub ItemMovesToAnotherGroupAndTakesItsPlaceThere()
@@ -132,16 +120,7 @@ Public Class DragDropTests
     <Fact>
     Public Sub TreeItemDraggedOntoAFastFormButtonAndAProjectRowIsLinked()
         Dim id As Integer = AddNote("Dir0", Unique("link"), "linked")
-        ' Fast Form 7 opened as Form1ToolStripMenuItem_Click (frmTree.2.vb) does.
-        Run(Sub()
-                f.unCheckAll()
-                f.mnuForm7.Checked = True
-                modDatabase.tQuickForm = 7
-                f.loadQuickNames(7)
-                modDatabase.tQuickName = f.mnuForm7.Text
-                Global.braleLix.My.MyProject.Forms.frmQuickInfo.Show()
-            End Sub)
-        Dim fast = CType(WaitForm("frmQuickInfo"), frmQuickInfo)
+        Dim fast As frmQuickInfo = ScreensTests.OpenFastForm(7)
         Drag(Node("Fil" & id), fast.Button1, Run(Function() fast.Button1.PointToScreen(New Point(5, 5))))
         Run(Sub()
                 fast.mnuSave.PerformClick()
@@ -149,11 +128,10 @@ Public Class DragDropTests
             End Sub)
         Assert.Equal(id, CInt(Q("SELECT Slot1ID FROM QuickInfo WHERE ID = 7")))
 
-        Run(Sub() f.mnuProjectManager.PerformClick())
-        Dim p = CType(WaitForm("frmProject"), frmProject)
+        Dim p As frmProject = ScreensTests.OpenProject()
         Dim grid As DataGridView = Run(Function()
                                            p.mnuAddBox.PerformClick()
-                                           Return p.pnlContainer.Controls.OfType(Of GroupBox).Where(Function(b) b.Name <> "GroupBox0").OrderBy(Function(b) CInt(b.Tag)).Last().Controls.OfType(Of DataGridView).First()
+                                           Return ScreensTests.NewestBox(p).Controls.OfType(Of DataGridView).First()
                                        End Function)
         Dim row As Rectangle = Run(Function() grid.GetRowDisplayRectangle(0, False))
         Drag(Node("Fil" & id), grid, Run(Function() grid.PointToScreen(New Point(row.X + 100, row.Y + 5))))

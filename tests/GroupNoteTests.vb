@@ -29,6 +29,10 @@ Public Class GroupNoteTests
         Return Run(Function() f.trvMain.Nodes.Find(name, True).FirstOrDefault())
     End Function
 
+    Friend Shared Function Children(name As String) As String()
+        Return Run(Function() Node(name).Nodes.Cast(Of TreeNode).Select(Function(n) n.Name).ToArray())
+    End Function
+
     ''' <summary>Selects the node, starts the menu item (its dialog blocks) and returns the dialog.</summary>
     Friend Shared Function Open(Of T As Form)(nodeName As String, item As ToolStripItem) As T
         Run(Sub() f.trvMain.SelectedNode = f.trvMain.Nodes.Find(nodeName, True)(0))
@@ -50,6 +54,17 @@ Public Class GroupNoteTests
             End Sub)
         Done()
         Return CInt(Q("SELECT dirID FROM Dirs WHERE dirName = '" & name & "'"))
+    End Function
+
+    Friend Shared Function AddBasic(parent As String, name As String, value As String) As Integer
+        Dim ed = Open(Of frmManageItems)(parent, f.mnuMainSimple)
+        Run(Sub()
+                ed.txtName.Text = name
+                ed.txtValue.Text = value
+                ed.btnOK.PerformClick()
+            End Sub)
+        Done()
+        Return CInt(Q("SELECT filID FROM Fils WHERE filLabel = '" & name & "'"))
     End Function
 
     Friend Shared Function AddNote(parent As String, name As String, text As String) As Integer
@@ -184,21 +199,13 @@ Public Class GroupNoteTests
     <Fact>
     Public Sub FastFormsButtonEditsTheNote()
         Dim id As Integer = AddNote("Dir0", Unique("fast"), "before")
-        ' Fast Form 9 opened as Form1ToolStripMenuItem_Click (frmTree.2.vb) does.
         Run(Sub()
-                f.unCheckAll()
-                f.mnuForm9.Checked = True
-                modDatabase.tQuickForm = 9
-                f.loadQuickNames(9)
-                modDatabase.tQuickName = f.mnuForm9.Text
                 f.mySelectedNode = f.trvMain.Nodes.Find("Fil" & id, True)(0)
                 modDatabase.draggedFrom = tDragSource.Tree
-                Global.braleLix.My.MyProject.Forms.frmQuickInfo.Show()
             End Sub)
-        Dim fast = CType(WaitForm("frmQuickInfo"), frmQuickInfo)
+        Dim fast As frmQuickInfo = ScreensTests.OpenFastForm(9)
         ' The tree node dropped on the button, as trvMain's drag hands it on.
-        Run(Sub() GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                Invoke(fast.Button1, {New DragEventArgs(New DataObject(f.mySelectedNode), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)}))
+        Run(Sub() Raise(fast.Button1, "OnDragDrop", New DragEventArgs(New DataObject(f.mySelectedNode), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)))
         Post(Sub() fast.Button1.PerformClick())
         Dim n = CType(WaitForm("frmManageNotes"), frmManageNotes)
         Assert.Equal("before", Run(Function() n.txtValue.Text))

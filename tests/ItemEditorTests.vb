@@ -326,8 +326,4 @@ Public Class ItemEditorTests
         Dim p As Point = target.PointToScreen(New Point(5, 5))
         Return New DragEventArgs(data, 0, p.X, p.Y, DragDropEffects.Copy Or DragDropEffects.Move, DragDropEffects.Copy)
     End Function
-
-    Private Shared Sub Raise(target As Control, method As String, args As EventArgs)
-        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {args})
-    End Sub
 End Class

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports braleLix
 Imports braleLix.modDatabase
 Imports braleLix.Tests.GroupNoteTests
@@ -11,21 +10,6 @@ Imports braleLix.Tests.GroupNoteTests
 <Collection("Program")>
 Public Class MainWindowTests
 
-    Private Shared Function AddBasic(parent As String, name As String, value As String) As Integer
-        Dim ed = Open(Of frmManageItems)(parent, f.mnuMainSimple)
-        Run(Sub()
-                ed.txtName.Text = name
-                ed.txtValue.Text = value
-                ed.btnOK.PerformClick()
-            End Sub)
-        Done()
-        Return CInt(Q("SELECT filID FROM Fils WHERE filLabel = '" & name & "'"))
-    End Function
-
-    Private Shared Sub Raise(target As Object, method As String, args As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
-    End Sub
-
     ''' <summary>
     ''' Opens a list of Find > Lists as the pointer resting on it does and returns its entries (text, tag).
     ''' </summary>
@@ -37,10 +21,6 @@ Public Class MainWindowTests
                        Assert.True(menu.DropDown.Visible)
                        Return menu.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text & "|" & CStr(i.Tag)).ToArray()
                    End Function)
-    End Function
-
-    Private Shared Function Children(name As String) As String()
-        Return Run(Function() f.trvMain.Nodes.Find(name, True)(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Name).ToArray())
     End Function
 
     <Fact>
@@ -402,19 +382,10 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub ProjectManagerAndAFastFormOpen()
-        Run(Sub() f.mnuProjectManager.PerformClick())
-        Dim p As Form = WaitForm("frmProject")
+        Dim p As Form = ScreensTests.OpenProject()
         Run(Sub() p.Close())
         ' Fast Forms sit behind their licence: Form 2 opened as its menu handler opens it.
-        Run(Sub()
-                f.unCheckAll()
-                f.mnuForm2.Checked = True
-                tQuickForm = 2
-                f.loadQuickNames(2)
-                tQuickName = f.mnuForm2.Text
-                Global.braleLix.My.MyProject.Forms.frmQuickInfo.Show()
-            End Sub)
-        Dim q As Form = WaitForm("frmQuickInfo")
+        Dim q As Form = ScreensTests.OpenFastForm(2)
         Run(Sub() q.Close())
     End Sub
 

@@ -1,5 +1,6 @@
 Imports System.Reflection
 Imports braleLix
+Imports braleLix.Tests.GroupNoteTests
 
 ''' <summary>
 ''' Fast Forms (frmQuickInfo), the Project manager (frmProject) and Options (frmOptions), driven as a
@@ -13,8 +14,8 @@ Public Class ScreensTests
     <Fact>
     Public Sub FastFormButtonActsOnItsItemAndCountsTheUse()
         Dim id As String = Guid.NewGuid().ToString("N").Substring(0, 8)
-        Dim basic As TreeNode = AddItem(Function(w) w.mnuMainSimple, "frmManageItems", "ffBasic" & id, "ffValue" & id)
-        Dim note As TreeNode = AddItem(Function(w) w.mnuMainNote, "frmManageNotes", "ffNote" & id, "note text " & id)
+        Dim basic As TreeNode = Node("Fil" & AddBasic("Dir0", "ffBasic" & id, "ffValue" & id))
+        Dim note As TreeNode = Node("Fil" & AddNote("Dir0", "ffNote" & id, "note text " & id))
         Dim q As frmQuickInfo = OpenFastForm(4)
         Run(Sub()
                 DropNode(q.Button1, basic)
@@ -23,9 +24,9 @@ Public Class ScreensTests
                 Assert.Equal("ffValue" & id, Clipboard.GetText())
                 Assert.Same(basic, AppSession.MainForm.trvMain.SelectedNode)
             End Sub)
-        Dim used As Integer = CInt(Scalar("SELECT timesUsed FROM Fils WHERE filID = " & NodeID(basic)))
+        Dim used As Integer = CInt(GroupNoteTests.Q("SELECT timesUsed FROM Fils WHERE filID = " & NodeID(basic)))
         Run(Sub() q.Button1.PerformClick())
-        Assert.Equal(used + 1, CInt(Scalar("SELECT timesUsed FROM Fils WHERE filID = " & NodeID(basic))))
+        Assert.Equal(used + 1, CInt(GroupNoteTests.Q("SELECT timesUsed FROM Fils WHERE filID = " & NodeID(basic))))
 
         Post(Sub() q.Button2.PerformClick())
         Dim notes = CType(WaitForm("frmManageNotes"), frmManageNotes)
@@ -35,14 +36,14 @@ Public Class ScreensTests
                 notes.btnCancel.PerformClick()
             End Sub)
         Settle()
-        Assert.True(CInt(Scalar("SELECT timesUsed FROM Fils WHERE filID = " & NodeID(note))) > 0)
+        Assert.True(CInt(GroupNoteTests.Q("SELECT timesUsed FROM Fils WHERE filID = " & NodeID(note))) > 0)
         Run(Sub() q.mnuClose.PerformClick())
     End Sub
 
     <Fact>
     Public Sub FastFormSavesButtonsFormatAndLayoutAndShowsThemWhenOpenedAgain()
         Dim id As String = Guid.NewGuid().ToString("N").Substring(0, 8)
-        Dim basic As TreeNode = AddItem(Function(w) w.mnuMainSimple, "frmManageItems", "ffSaved" & id, "v" & id)
+        Dim basic As TreeNode = Node("Fil" & AddBasic("Dir0", "ffSaved" & id, "v" & id))
         Dim q As frmQuickInfo = OpenFastForm(5)
         Run(Sub()
                 DropNode(q.Button1, basic)
@@ -53,7 +54,7 @@ Public Class ScreensTests
                 q.txtLabel.Text = "Label" & id
                 q.mnuLabRen.PerformClick()
             End Sub)
-        Assert.Equal(0, CInt(Scalar("SELECT timesUsed FROM Fils WHERE filID = " & NodeID(basic))))
+        Assert.Equal(0, CInt(GroupNoteTests.Q("SELECT timesUsed FROM Fils WHERE filID = " & NodeID(basic))))
         PickInDialog(Sub() q.mnuBackColor.PerformClick(), Sub() q.ColorDialog1.Color = Color.FromArgb(255, 200, 30, 40))
         PickInDialog(Sub() q.mnuForeColor.PerformClick(), Sub() q.ColorDialog1.Color = Color.FromArgb(255, 10, 20, 250))
         PickInDialog(Sub() q.mnuFont.PerformClick(), Sub() q.FontDialog1.Font = New Font("DejaVu Sans", 14, FontStyle.Bold))
@@ -93,7 +94,7 @@ Public Class ScreensTests
     <Fact>
     Public Sub FastFormRenameNamesItsMenuItemAndClearAllEmptiesTheForm()
         Dim id As String = Guid.NewGuid().ToString("N").Substring(0, 8)
-        Dim basic As TreeNode = AddItem(Function(w) w.mnuMainSimple, "frmManageItems", "ffClear" & id, "v" & id)
+        Dim basic As TreeNode = Node("Fil" & AddBasic("Dir0", "ffClear" & id, "v" & id))
         Dim t = AppSession.MainForm
         Dim q As frmQuickInfo = OpenFastForm(6)
         Run(Sub()
@@ -112,7 +113,7 @@ Public Class ScreensTests
                  q.mnuRename.PerformClick()
              End Sub)
         ClickButton(WaitForm("MessageBoxForm"), "OK")
-        Assert.Equal("Name " & id, CStr(Scalar("SELECT QuickName FROM QuickInfo WHERE ID = 6")))
+        Assert.Equal("Name " & id, CStr(GroupNoteTests.Q("SELECT QuickName FROM QuickInfo WHERE ID = 6")))
 
         Run(Sub()
                 DropNode(q.Button3, basic)
@@ -127,14 +128,14 @@ Public Class ScreensTests
                 q.mnuSave.PerformClick()
                 q.mnuClose.PerformClick()
             End Sub)
-        Assert.Equal("Form 6", CStr(Scalar("SELECT QuickName FROM QuickInfo WHERE ID = 6")))
-        Assert.Equal(0, CInt(Scalar("SELECT Slot3ID FROM QuickInfo WHERE ID = 6")))
+        Assert.Equal("Form 6", CStr(GroupNoteTests.Q("SELECT QuickName FROM QuickInfo WHERE ID = 6")))
+        Assert.Equal(0, CInt(GroupNoteTests.Q("SELECT Slot3ID FROM QuickInfo WHERE ID = 6")))
     End Sub
 
     <Fact>
     Public Sub FastFormClearItemAndResetFormatTakeEffectWithoutSave()
         Dim id As String = Guid.NewGuid().ToString("N").Substring(0, 8)
-        Dim basic As TreeNode = AddItem(Function(w) w.mnuMainSimple, "frmManageItems", "ffReset" & id, "v" & id)
+        Dim basic As TreeNode = Node("Fil" & AddBasic("Dir0", "ffReset" & id, "v" & id))
         Dim q As frmQuickInfo = OpenFastForm(7)
         Run(Sub()
                 DropNode(q.Button4, basic)
@@ -163,7 +164,7 @@ Public Class ScreensTests
     End Sub
 
     ''' <summary>Opens Fast Form n as frmTree.2.vb Form1ToolStripMenuItem_Click does.</summary>
-    Private Function OpenFastForm(n As Integer) As frmQuickInfo
+    Friend Shared Function OpenFastForm(n As Integer) As frmQuickInfo
         Run(Sub()
                 Dim t = AppSession.MainForm
                 If Application.OpenForms.OfType(Of frmQuickInfo).Any Then Global.braleLix.My.MyProject.Forms.frmQuickInfo.Close()
@@ -261,28 +262,28 @@ Public Class ScreensTests
                 listID = CInt(box.Tag)
             End Sub)
         RowMenu(p, grid, 0, "Add Item")
-        Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM TDItems WHERE listID = " & listID)))
+        Assert.Equal(2, CInt(GroupNoteTests.Q("SELECT COUNT(*) FROM TDItems WHERE listID = " & listID)))
         RowMenu(p, grid, 1, "Remove Item")
         Assert.Equal(1, Run(Function() grid.Rows.Count))
         ' The last row stays.
         RowMenu(p, grid, 0, "Remove Item")
         Assert.Equal(1, Run(Function() grid.Rows.Count))
-        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM TDItems WHERE listID = " & listID)))
+        Assert.Equal(1, CInt(GroupNoteTests.Q("SELECT COUNT(*) FROM TDItems WHERE listID = " & listID)))
 
         Run(Sub()
                 Press(box, MouseButtons.Right, 60, 6)
                 p.mnuRemoveBox.PerformClick()
                 Assert.True(box.IsDisposed)
             End Sub)
-        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TDList WHERE listID = " & listID)))
-        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TDItems WHERE listID = " & listID)))
+        Assert.Equal(0, CInt(GroupNoteTests.Q("SELECT COUNT(*) FROM TDList WHERE listID = " & listID)))
+        Assert.Equal(0, CInt(GroupNoteTests.Q("SELECT COUNT(*) FROM TDItems WHERE listID = " & listID)))
         Run(Sub() p.mnuExit.PerformClick())
     End Sub
 
     <Fact>
     Public Sub ProjectRowLinkedToATreeItemSelectsIt()
         Dim id As String = Guid.NewGuid().ToString("N").Substring(0, 8)
-        Dim basic As TreeNode = AddItem(Function(w) w.mnuMainSimple, "frmManageItems", "prjLink" & id, "linked " & id)
+        Dim basic As TreeNode = Node("Fil" & AddBasic("Dir0", "prjLink" & id, "linked " & id))
         Dim p As frmProject = OpenProject()
         Dim grid As DataGridView = Nothing
         Run(Sub()
@@ -293,7 +294,7 @@ Public Class ScreensTests
                 AppSession.MainForm.trvMain.SelectedNode = AppSession.MainForm.trvMain.Nodes(0)
                 Raise(grid, "OnDragDrop", New DragEventArgs(New DataObject(basic), 0, target.X, target.Y, DragDropEffects.Copy, DragDropEffects.Copy))
             End Sub)
-        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM TDAccess WHERE tKey = '" & basic.Name & "'")))
+        Assert.Equal(1, CInt(GroupNoteTests.Q("SELECT COUNT(*) FROM TDAccess WHERE tKey = '" & basic.Name & "'")))
         RowMenu(p, grid, 0, "prjLink" & id)
         Run(Sub()
                 Assert.Same(basic, AppSession.MainForm.trvMain.SelectedNode)
@@ -302,13 +303,13 @@ Public Class ScreensTests
             End Sub)
     End Sub
 
-    Private Function OpenProject() As frmProject
+    Friend Shared Function OpenProject() As frmProject
         Run(Sub() AppSession.MainForm.mnuProjectManager.PerformClick())
         Return CType(WaitForm("frmProject"), frmProject)
     End Function
 
     ''' <summary>The box Add Box made last (the highest listID).</summary>
-    Private Function NewestBox(p As frmProject) As GroupBox
+    Friend Shared Function NewestBox(p As frmProject) As GroupBox
         Return p.pnlContainer.Controls.OfType(Of GroupBox).Where(Function(b) b.Name <> "GroupBox0").OrderBy(Function(b) CInt(b.Tag)).Last()
     End Function
 
@@ -436,20 +437,20 @@ Public Class ScreensTests
         Assert.True(File.Exists(backup))
         Run(Sub() o.btnCancel.PerformClick())
 
-        AddItem(Function(w) w.mnuMainSimple, "frmManageItems", "afterBackup" & id, "v")
-        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Fils WHERE filLabel = 'afterBackup" & id & "'")))
+        AddBasic("Dir0", "afterBackup" & id, "v")
+        Assert.Equal(1, CInt(GroupNoteTests.Q("SELECT COUNT(*) FROM Fils WHERE filLabel = 'afterBackup" & id & "'")))
         o = OpenOptions()
         Run(Sub() o.tbpOptions.SelectedTab = o.tbpBackups)
         Post(Sub() o.btnRestoreBackup.PerformClick())
         Assert.Equal("Backup restored.", CloseMessage())
-        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Fils WHERE filLabel = 'afterBackup" & id & "'")))
+        Assert.Equal(0, CInt(GroupNoteTests.Q("SELECT COUNT(*) FROM Fils WHERE filLabel = 'afterBackup" & id & "'")))
         Run(Sub() o.btnCancel.PerformClick())
     End Sub
 
     <Fact>
     Public Sub OptionsExportWritesEveryItemWithItsGroup()
         Dim id As String = Guid.NewGuid().ToString("N").Substring(0, 8)
-        AddItem(Function(w) w.mnuMainSimple, "frmManageItems", "exp" & id, "a,b""c")
+        AddBasic("Dir0", "exp" & id, "a,b""c")
         Dim o As frmOptions = OpenOptions()
         Run(Sub() o.tbpOptions.SelectedTab = o.tbpBackups)
         Post(Sub() o.btnExport.PerformClick())
@@ -457,7 +458,7 @@ Public Class ScreensTests
         Run(Sub() o.btnCancel.PerformClick())
         Dim lines As String() = File.ReadAllLines(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "easyInfo", "EasyAccess_Backup.csv"))
         Assert.Contains("""" & """,""exp" & id & """,""a{comma}b""""c"",""""", lines)
-        Assert.Equal(CInt(Scalar("SELECT COUNT(*) FROM Fils")), lines.Length)
+        Assert.Equal(CInt(GroupNoteTests.Q("SELECT COUNT(*) FROM Fils")), lines.Length)
     End Sub
 
     <Fact>
@@ -476,7 +477,7 @@ Public Class ScreensTests
             End Sub)
     End Sub
 
-    Private Function OpenOptions() As frmOptions
+    Friend Shared Function OpenOptions() As frmOptions
         ' An Options dialog closed just before leaves its modal loop only when the thread is free.
         Settle()
         Post(Sub() AppSession.MainForm.mnuOptions.PerformClick())
@@ -487,7 +488,7 @@ Public Class ScreensTests
 
     Private Function OptionsRow() As Object()
         Return Run(Function()
-                       Dim r = Command("SELECT " & optionColumns & " FROM Options WHERE ID = 1").Execute()
+                       Dim r = modDatabase.newCommand("SELECT " & optionColumns & " FROM Options WHERE ID = 1").Execute()
                        Return Enumerable.Range(0, 28).Select(Function(i) r.Fields(i).Value).ToArray()
                    End Function)
     End Function
@@ -496,7 +497,7 @@ Public Class ScreensTests
     Private Sub RestoreOptions(row As Object())
         Run(Sub()
                 Dim names As String() = optionColumns.Split({", "}, StringSplitOptions.None)
-                Dim cmd = Command("UPDATE Options SET " & String.Join(", ", names.Select(Function(n) n & " = ?")) & " WHERE ID = 1")
+                Dim cmd = modDatabase.newCommand("UPDATE Options SET " & String.Join(", ", names.Select(Function(n) n & " = ?")) & " WHERE ID = 1")
                 For i As Integer = 0 To 27
                     cmd.Parameters.Append(cmd.CreateParameter(names(i), Value:=row(i)))
                 Next
@@ -515,23 +516,6 @@ Public Class ScreensTests
 
 #Region "Helpers"
 
-    ''' <summary>Adds an item under the root with the main window's Add menu item and its dialog.</summary>
-    Private Function AddItem(menu As Func(Of frmTree, ToolStripMenuItem), dialog As String, name As String, value As String) As TreeNode
-        Post(Sub()
-                 Dim t = AppSession.MainForm
-                 t.trvMain.SelectedNode = t.trvMain.Nodes(0)
-                 menu(t).PerformClick()
-             End Sub)
-        Dim ed As Form = WaitForm(dialog)
-        Run(Sub()
-                ed.Controls.Find("txtName", True)(0).Text = name
-                ed.Controls.Find("txtValue", True)(0).Text = value
-                CType(ed.Controls.Find("btnOK", True)(0), Button).PerformClick()
-            End Sub)
-        Settle()
-        Return Run(Function() AppSession.MainForm.trvMain.Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = name))
-    End Function
-
     Private Function NodeID(node As TreeNode) As Integer
         Return CInt(Run(Function() node.Name.Substring(3)))
     End Function
@@ -547,10 +531,6 @@ Public Class ScreensTests
     Private Sub Press(c As Control, button As MouseButtons, x As Integer, y As Integer)
         Raise(c, "OnMouseDown", New MouseEventArgs(button, 1, x, y, 0))
         Raise(c, "OnMouseUp", New MouseEventArgs(button, 1, x, y, 0))
-    End Sub
-
-    Private Sub Raise(c As Control, method As String, e As EventArgs)
-        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
 
     ''' <summary>Opens a colour or font dialog, makes the choice in it and presses its OK.</summary>
@@ -577,18 +557,6 @@ Public Class ScreensTests
 
     Private Function AllControls(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
-    End Function
-
-    Private Function Command(sql As String) As ADODB.Command
-        Dim cmd As New ADODB.Command
-        cmd.ActiveConnection = modDatabase.myConn
-        cmd.CommandType = ADODB.CommandTypeEnum.adCmdText
-        cmd.CommandText = sql
-        Return cmd
-    End Function
-
-    Private Function Scalar(sql As String) As Object
-        Return Run(Function() Command(sql).Execute().Fields(0).Value)
     End Function
 
 #End Region

@@ -17,10 +17,10 @@ Public Class SlipTests
         Q("INSERT INTO Fils (ParentID, filLabel, filValue, longNote) VALUES (0, '" & big & "', '', '" & New String("x"c, 400000) & "')")
         Q("DELETE FROM Fils WHERE filLabel = '" & big & "'")
         Dim before As Long = New FileInfo(live).Length
-        Dim o As frmOptions = OpenOptions()
+        Dim o As frmOptions = ScreensTests.OpenOptions()
         Run(Sub()
                 ' The Designer keeps the Repair button hidden (Visible = False), so its Click is raised.
-                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o.btnRepairDB, {EventArgs.Empty})
+                Raise(o.btnRepairDB, "OnClick", EventArgs.Empty)
                 o.btnCancel.PerformClick()
             End Sub)
         Assert.True(New FileInfo(live).Length < before - 300000)
@@ -92,8 +92,7 @@ Public Class SlipTests
         Run(Sub()
                 f.trvMain.SelectedNode = f.trvMain.Nodes(0)
                 Dim node As TreeNode = f.trvMain.Nodes.Find("Dir" & folder, True)(0)
-                GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                    Invoke(f.trvMain, {New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 1, 0, 0)})
+                Raise(f.trvMain, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 1, 0, 0))
                 Assert.Same(node, f.trvMain.SelectedNode)
                 Assert.Equal(name, f.rtbText.Text)
             End Sub)
@@ -102,7 +101,7 @@ Public Class SlipTests
     <Fact>
     Public Sub BackslashPasswordSymbolIsStoredAsItsCharacterCode()
         Dim saved As String = Run(Function() tPasswordSymbols)
-        Dim o As frmOptions = OpenOptions()
+        Dim o As frmOptions = ScreensTests.OpenOptions()
         Try
             Run(Sub()
                     o.tbpOptions.SelectedTab = o.tbpPasswords
@@ -162,10 +161,4 @@ Public Class SlipTests
         Done()
         Assert.Equal(group, CInt(Q("SELECT ParentID FROM Fils WHERE filLabel = '" & name & "'")))
     End Sub
-
-    Private Function OpenOptions() As frmOptions
-        Settle()
-        Post(Sub() f.mnuOptions.PerformClick())
-        Return CType(WaitForm("frmOptions"), frmOptions)
-    End Function
 End Class

@@ -215,8 +215,7 @@ Public Class SmallFormsTests
             Run(Sub()
                     Dim clip As TreeNode = f.trvMain.Nodes.Cast(Of TreeNode).SelectMany(Function(g) g.Nodes.Cast(Of TreeNode)).First(Function(n) CStr(n.Tag(3)) = png)
                     f.trvMain.SelectedNode = clip
-                    GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                        Invoke(f.trvMain, {New TreeNodeMouseClickEventArgs(clip, MouseButtons.Left, 1, 0, 0)})
+                    Raise(f.trvMain, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(clip, MouseButtons.Left, 1, 0, 0))
                 End Sub)
             Post(Sub() f.mnuViewerView.PerformClick())
             viewer = CType(WaitForm("frmClipViewer"), frmClipViewer)

@@ -80,6 +80,7 @@ Public Class frmScreenArea
             tImage = New Bitmap(Bounds.Width, Bounds.Height)
             Dim g As Graphics = Graphics.FromImage(tImage)
             g.CopyFromScreen(New Point(0, 0), New Point(0, 0), Size)
+            g.Dispose()
             ' The frozen image sits behind the frame, so later drawing never changes what is under
             ' it.
             BackgroundImage = tImage
@@ -262,6 +263,7 @@ Public Class frmScreenArea
                     mOutlineDrawn = False
                 End If
         End Select
+        g.Dispose()
 
         ' The edge is picked only while the button is up, so it stays locked for the whole drag
         ' even when the pointer leaves the band.
@@ -309,7 +311,7 @@ Public Class frmScreenArea
 
             'These if statements remove the condition where the mouse pointer can remain an arrow at the corners of the shape
 
-            If e.X <= rctCutOut.Left + (mWidth * 2) And e.Y <= (rctCutOut.Top + (mWidth * 2)) Then
+            If e.X <= rctCutOut.Left + (mWidth * 2) And e.X >= rctCutOut.Left And e.Y <= (rctCutOut.Top + (mWidth * 2)) And e.Y >= rctCutOut.Top Then
                 ' Tests run in order, corners first, so a point inside both a corner band and an
                 ' edge band picks the corner.
                 rctCutOut.Cursor = Cursors.SizeAll

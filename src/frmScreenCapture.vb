@@ -34,10 +34,15 @@ Public Class frmScreenCapture
             ' Files go to easyInfo\Captures under the documents folder, named by getNowID with a
             ' .png extension.
             captureFileName = Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "/easyInfo/Captures/", getNowID() & ".png")
-            sc.CaptureScreen().Save(captureFileName, Imaging.ImageFormat.Png)
+            Using shot As Image = sc.CaptureScreen()
+                shot.Save(captureFileName, Imaging.ImageFormat.Png)
+            End Using
             frmViewCapture.Show()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            ' The toolbar, hidden by the tick, comes back so the user can try again.
+            Me.Cursor = Cursors.Default
+            Me.Show()
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
             errLogFile.WriteLine(ex.ToString)
@@ -49,10 +54,15 @@ Public Class frmScreenCapture
             ' The capture waits until this message box is dismissed.
             MsgBox("Choose window to capture")
             captureFileName = Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "/easyInfo/Captures/", getNowID() & ".png")
-            sc.captureActiveWindow().Save(captureFileName, Imaging.ImageFormat.Png)
+            Using shot As Image = sc.captureActiveWindow()
+                shot.Save(captureFileName, Imaging.ImageFormat.Png)
+            End Using
             frmViewCapture.Show()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            ' The toolbar, hidden by the tick, comes back so the user can try again.
+            Me.Cursor = Cursors.Default
+            Me.Show()
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
             errLogFile.WriteLine(ex.ToString)

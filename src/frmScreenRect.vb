@@ -38,6 +38,7 @@ Public Class frmScreenRect
             ' clipped.
             Dim r As New Rectangle(0, 0, Me.ClientSize.Width - 1, Me.ClientSize.Height - 1)
             e.Graphics.DrawRectangle(redPen, r)
+            redPen.Dispose()
 
         Catch ex As Exception
             Console.WriteLine(ex.ToString(), "Error")

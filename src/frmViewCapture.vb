@@ -126,6 +126,7 @@ Public Class frmViewCapture
             startDocument("""" & captureFileName & """")
             Cursor = Cursors.Default
         Catch ex As Exception
+            Cursor = Cursors.Default
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
 
@@ -222,32 +223,37 @@ Public Class frmViewCapture
     End Sub
 
     Private Sub mnaUpdate_DropDownOpening(sender As Object, e As EventArgs) Handles mnaUpdate.DropDownOpening
-        Dim tNode As TreeNode
+        Try
+            Dim tNode As TreeNode
 
-        'turn off autosave
-        cmbLoad = True
-        tMenu = sender
-        tMenu.DropDown.AutoClose = True
+            'turn off autosave
+            cmbLoad = True
+            tMenu = sender
+            tMenu.DropDown.AutoClose = True
 
-        ' A folder cannot be replaced, so Replace stays disabled until a non-folder item is
-        ' selected.
-        If getNodeType(frmTree.trvMain.SelectedNode.Name) = "D" Then
+            ' A folder cannot be replaced, so Replace stays disabled until a non-folder item is
+            ' selected.
+            If getNodeType(frmTree.trvMain.SelectedNode.Name) = "D" Then
 
-            tNode = frmTree.trvMain.SelectedNode
-            selectedGrpIndex = getNodeNumber(tNode.Name)
-            mnuSelectedItem.Text = "Select non folder item."
-            mnuUpdate.Enabled = False
-        Else
+                tNode = frmTree.trvMain.SelectedNode
+                selectedGrpIndex = getNodeNumber(tNode.Name)
+                mnuSelectedItem.Text = "Select non folder item."
+                mnuUpdate.Enabled = False
+            Else
 
-            tNode = frmTree.trvMain.SelectedNode
-            selectedGrpIndex = getNodeNumber(tNode.Parent.Name)
-            mnuSelectedItem.Text = tNode.Text
-            mnuUpdate.Enabled = True
-        End If
+                tNode = frmTree.trvMain.SelectedNode
+                selectedGrpIndex = getNodeNumber(tNode.Parent.Name)
+                mnuSelectedItem.Text = tNode.Text
+                mnuUpdate.Enabled = True
+            End If
 
-        inputAction = tAction.editItem
-        cmbLoad = False
+            inputAction = tAction.editItem
+            cmbLoad = False
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
 
+        End Try
     End Sub
 
 

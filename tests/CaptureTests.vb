@@ -14,6 +14,15 @@ Public Class CaptureTests
     Public Sub DesktopCaptureIsSavedAsPngAndShown()
         Dim before As String() = Directory.GetFiles(captures)
         Dim bar As frmScreenCapture = OpenCaptureBar(1)
+        ' With no Captures folder the save fails: the toolbar comes back for another try.
+        Directory.Move(captures, captures & "-away")
+        Try
+            Run(Sub() bar.btnTakeCapture.PerformClick())
+            Settle(1500)
+            Assert.True(Run(Function() bar.Visible))
+        Finally
+            Directory.Move(captures & "-away", captures)
+        End Try
         Run(Sub() bar.btnTakeCapture.PerformClick())
         Dim view = CType(WaitForm("frmViewCapture"), frmViewCapture)
         Dim saved As String = Directory.GetFiles(captures).Except(before).Single()
@@ -22,7 +31,14 @@ Public Class CaptureTests
             Assert.Equal(Screen.PrimaryScreen.Bounds.Size, img.Size)
         End Using
         Assert.Equal(Screen.PrimaryScreen.Bounds.Size, Run(Function() view.pctCapture.Image.Size))
-        Run(Sub() view.mnuExit.PerformClick())
+        ' Replace with no item selected in the tree: the menu opens and asks for an item.
+        Run(Sub()
+                T.trvMain.SelectedNode = Nothing
+                view.mnaUpdate.ShowDropDown()
+                view.mnaUpdate.HideDropDown()
+                T.trvMain.SelectedNode = T.trvMain.Nodes(0)
+                view.mnuExit.PerformClick()
+            End Sub)
     End Sub
 
     <Fact>

@@ -112,10 +112,10 @@ Partial Public Class frmQuickInfo
                 ' Tag holds five Chr(187)-separated fields from Fils, with filID first.
                 ' getSplit(Tag, 0) reads that first field back when the panel is saved.
                 tButton.Tag = getButtonData(CInt(myRst.Fields("Slot" & i & "ID").Value))
-                ' Split keeps at most 6 fields and drops empty ones. Entries 4 and 5 are read as
+                ' Split keeps at most 6 fields, empty ones in their place. Entries 4 and 5 are read as
                 ' font size and style, and entry 3 as the font name; any that are missing fall
                 ' back below.
-                Dim tArray() As String = myRst.Fields("Custom" & i).Value.ToString().Split({Chr(187)}, 6, StringSplitOptions.RemoveEmptyEntries)
+                Dim tArray() As String = myRst.Fields("Custom" & i).Value.ToString().Split({Chr(187)}, 6, StringSplitOptions.None)
 
                 tButton.Text = tArray(0)
                 tButton.BackColor = Color.FromArgb(CInt(tArray(1)))

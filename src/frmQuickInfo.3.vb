@@ -187,6 +187,7 @@ Partial Public Class frmQuickInfo
             frmTree.updateStatistics(getSplit(sTag, 0))
             Cursor = Cursors.Default
         Catch ex As Exception
+            Cursor = Cursors.Default
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
             errLogFile.WriteLineAsync(ex.ToString)
@@ -446,6 +447,8 @@ Partial Public Class frmQuickInfo
                 myRst = myCmd.Execute
                 ' The fast-forms menu is zero-based, and window ID n is its entry n - 1.
                 frmTree.mnuFastForms.DropDownItems(tQuickForm - 1).Text = tName
+                formName = tName
+                Me.Text = formName
                 For n = 1 To 25
                     ' With searchAllChildren False, Button1 to Button25 must be direct children of
                     ' TableLayoutPanel1, or Find returns nothing and indexing it throws.

@@ -71,10 +71,11 @@ Partial Public Class frmQuickInfo
     Private Sub mnuBackColor_Click(sender As Object, e As EventArgs) Handles mnuBackColor.Click
 
         Try
-            ColorDialog1.ShowDialog()
-            ColorDialog1.AllowFullOpen = True
-            fromButton.BackColor = ColorDialog1.Color
-            tUpdate = True
+            If ColorDialog1.ShowDialog() = DialogResult.OK Then
+                ColorDialog1.AllowFullOpen = True
+                fromButton.BackColor = ColorDialog1.Color
+                tUpdate = True
+            End If
 
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
@@ -86,10 +87,11 @@ Partial Public Class frmQuickInfo
     Private Sub mnuForeColor_Click(sender As Object, e As EventArgs) Handles mnuForeColor.Click
 
         Try
-            ColorDialog1.ShowDialog()
-            ColorDialog1.AllowFullOpen = True
-            fromButton.ForeColor = ColorDialog1.Color
-            tUpdate = True
+            If ColorDialog1.ShowDialog() = DialogResult.OK Then
+                ColorDialog1.AllowFullOpen = True
+                fromButton.ForeColor = ColorDialog1.Color
+                tUpdate = True
+            End If
 
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
@@ -225,17 +227,22 @@ Partial Public Class frmQuickInfo
 
     Private Sub mnuCopyFormat_Click(sender As Object, e As EventArgs) Handles mnuCopyFormat.Click
         ' Only a reference is kept, so paste applies the source button's format as it is at paste
-        ' time. Paste needs a copy first, since tempButton is Nothing until then.
+        ' time. Before a copy tempButton is Nothing and paste changes nothing.
         tempButton = fromButton
 
     End Sub
 
     Private Sub mnuPasteFormat_Click(sender As Object, e As EventArgs) Handles mnuPasteFormat.Click
-        fromButton.BackColor = tempButton.BackColor
-        fromButton.ForeColor = tempButton.ForeColor
-        ' Both buttons then share one Font object.
-        fromButton.Font = tempButton.Font
-
+        Try
+            fromButton.BackColor = tempButton.BackColor
+            fromButton.ForeColor = tempButton.ForeColor
+            ' Both buttons then share one Font object.
+            fromButton.Font = tempButton.Font
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("---------------------")
+            errLogFile.WriteLineAsync(ex.ToString)
+        End Try
     End Sub
 
     Private Sub ContextMenuStrip_1_Closing(sender As Object, e As ToolStripDropDownClosingEventArgs) Handles ContextMenuStrip_1.Closing

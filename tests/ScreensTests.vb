@@ -56,7 +56,12 @@ Public Class ScreensTests
             End Sub)
         Assert.Equal(0, CInt(GroupNoteTests.Q("SELECT timesUsed FROM Fils WHERE filID = " & NodeID(basic))))
         PickInDialog(Sub() q.mnuBackColor.PerformClick(), Sub() q.ColorDialog1.Color = Color.FromArgb(255, 200, 30, 40))
+        ' Cancel leaves the colour as it was (the dialog still holds the last colour picked).
+        Dim fore As Integer = Run(Function() q.Button1.ForeColor.ToArgb())
+        CancelDialog(Sub() q.mnuForeColor.PerformClick())
+        Assert.Equal(fore, Run(Function() q.Button1.ForeColor.ToArgb()))
         PickInDialog(Sub() q.mnuForeColor.PerformClick(), Sub() q.ColorDialog1.Color = Color.FromArgb(255, 10, 20, 250))
+        CancelDialog(Sub() q.mnuBackColor.PerformClick())
         PickInDialog(Sub() q.mnuFont.PerformClick(), Sub() q.FontDialog1.Font = New Font("DejaVu Sans", 14, FontStyle.Bold))
         Run(Sub()
                 q.mnuCopyFormat.PerformClick()
@@ -64,6 +69,8 @@ Public Class ScreensTests
                 q.mnuPasteFormat.PerformClick()
                 q.mnuR3.PerformClick()
                 q.mnuC2.PerformClick()
+                ' A button whose label is empty keeps its place in the saved fields.
+                q.Button3.Text = ""
                 q.mnuSave.PerformClick()
                 Assert.False(q.mnuFormatMode.Checked)
                 q.mnuClose.PerformClick()
@@ -81,6 +88,8 @@ Public Class ScreensTests
                     Assert.True(b.Font.Bold)
                 Next
                 Assert.Equal("2", q2.Button2.Text)
+                Assert.Equal("", q2.Button3.Text)
+                Assert.Equal(q2.Button4.BackColor, q2.Button3.BackColor)
                 Assert.True(q2.mnuR3.Checked)
                 Assert.True(q2.mnuC2.Checked)
                 Assert.Equal(1.0F, q2.TableLayoutPanel1.RowStyles(3).Height)
@@ -147,6 +156,8 @@ Public Class ScreensTests
                 q.mnuClearItem.PerformClick()
                 Assert.Equal("4", q.Button4.Text)
                 q.Button5.PerformClick()
+                ' Paste Format before any Copy Format changes nothing.
+                q.mnuPasteFormat.PerformClick()
                 q.mnuResetFormat.PerformClick()
                 Assert.Equal(Color.FromArgb(-986896).ToArgb(), q.Button5.BackColor.ToArgb())
                 q.mnuFormatMode.PerformClick()
@@ -540,6 +551,11 @@ Public Class ScreensTests
         Run(choose)
         ClickButton(dlg, "OK")
         Settle()
+    End Sub
+
+    Private Sub CancelDialog(open As Action)
+        Post(open)
+        ClickButton(WaitForm("DialogForm"), "Cancel")
     End Sub
 
     ''' <summary>Closes the message box that is open and returns its text.</summary>

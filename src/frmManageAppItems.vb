@@ -122,6 +122,7 @@ Public Class frmManageAppItems
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
+            Throw
         End Try
     End Sub
 
@@ -147,6 +148,7 @@ Public Class frmManageAppItems
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
+            Throw
         End Try
 
     End Sub
@@ -164,6 +166,7 @@ Public Class frmManageAppItems
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
 
+            Throw
         End Try
     End Sub
 
@@ -347,8 +350,8 @@ Public Class frmManageAppItems
     Private Sub btnLocation_Click(sender As Object, e As EventArgs) Handles btnLocation.Click
         Try
             Dim MyFileFolderDialog As New FileFolderDialog
-            ' The location text is replaced with SelectedPath once the dialog closes.
-            MyFileFolderDialog.ShowDialog()
+            ' The location text is replaced with SelectedPath once the dialog closes with OK.
+            If MyFileFolderDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim SelectedFile As String = MyFileFolderDialog.SelectedPath
             txtValue.Text = SelectedFile
 

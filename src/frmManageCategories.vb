@@ -202,6 +202,8 @@ Public Class frmManageCategories
     Private Sub deleteItem(tRowIndex As Integer, catID As Integer)
 
         Try
+            ' Folders move category, so the tree is loaded again when the form closes.
+            qChanged = True
             dgvCategories.Rows.RemoveAt(tRowIndex)
             ' Folders are moved to category 13 before the category row is deleted, so no Dirs row
             ' is left pointing at a removed category.
@@ -269,6 +271,8 @@ Public Class frmManageCategories
     Private Sub mnuNewCategory_DropDownOpening(sender As Object, e As EventArgs) Handles mnuNewCategory.DropDownOpening
         Try
             txtNewName.Text = "Enter new category..."
+            ' OK waits for a name typed in place of the placeholder.
+            mnuOK.Enabled = False
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
@@ -278,7 +282,7 @@ Public Class frmManageCategories
     Private Sub mnuSetFont_Click(sender As Object, e As EventArgs) Handles mnuSetFont.Click
         Try
             FontDialog.FontMustExist = True
-            FontDialog.ShowDialog()
+            If FontDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim myFont As Font = FontDialog.Font
             For Each ctrl As Control In TableLayoutPanel1.Controls
                 If TypeOf ctrl Is TextBox Or TypeOf ctrl Is Button Then

@@ -82,13 +82,14 @@ Public Class frmManageEmails
 
             myCmd.CommandText = SQL
 
-            ' If Execute throws, the error only reaches the console, and btnOK_Click still goes on
-            ' to update the tree.
+            ' If Execute throws, the error is logged and passed on, so btnOK_Click leaves the tree
+            ' as it was and the dialog open.
             myRst = myCmd.Execute
 
         Catch ex As Exception
             System.Console.WriteLine(ex.ToString, "Error")
             System.Console.WriteLine("---------------------")
+            Throw
         End Try
     End Sub
 
@@ -117,6 +118,7 @@ Public Class frmManageEmails
         Catch ex As Exception
             System.Console.WriteLine(ex.ToString, "Error")
             System.Console.WriteLine("---------------------")
+            Throw
         End Try
     End Sub
 
@@ -133,6 +135,7 @@ Public Class frmManageEmails
         Catch ex As Exception
             System.Console.WriteLine(ex.ToString, "Error")
             System.Console.WriteLine("---------------------")
+            Throw
         End Try
     End Sub
 
@@ -201,7 +204,7 @@ Public Class frmManageEmails
     Private Function IsEmail(ByVal email As String) As Boolean
         ' As a Static local, the Regex is built once per form instance and reused on later calls.
         Static emailExpression As Regex = _
-                New Regex("^[_a-z0-9-]+(\.[a-z0-9-]+)*@[a-z0-9-]+(\.[a-z0-9-]+)*(\.[a-z]{2,4})$")
+                New Regex("^[_a-z0-9-]+(\.[a-z0-9-]+)*@[a-z0-9-]+(\.[a-z0-9-]+)*(\.[a-z]{2,})$", RegexOptions.IgnoreCase)
         Return emailExpression.IsMatch(email)
     End Function
 

@@ -84,6 +84,7 @@ Public Class frmManageGroups
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
             errLogFile.WriteLine(ex.ToString())
+            Throw
         End Try
     End Sub
 
@@ -100,6 +101,7 @@ Public Class frmManageGroups
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
             errLogFile.WriteLine(ex.ToString())
+            Throw
         End Try
     End Sub
 
@@ -113,6 +115,7 @@ Public Class frmManageGroups
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
             errLogFile.WriteLine(ex.ToString())
+            Throw
         End Try
     End Sub
 

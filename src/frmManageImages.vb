@@ -96,7 +96,7 @@ Public Class frmManageImages
     End Sub
     Private Sub PictureBox_DragLeave(sender As Object, e As EventArgs) Handles tPictureBox.DragLeave
         Try
-            tPictureBox.BorderStyle = BorderStyle.FixedSingle
+            tPictureBox.BorderStyle = BorderStyle.None
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
@@ -224,6 +224,7 @@ Public Class frmManageImages
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
+            Throw
         End Try
     End Sub
     Private Sub editImageDB(tPath As String)
@@ -240,6 +241,7 @@ Public Class frmManageImages
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
+            Throw
         End Try
     End Sub
 

@@ -87,6 +87,7 @@ Public Class frmManageItems
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
+            Throw
         End Try
 
     End Sub
@@ -113,6 +114,7 @@ Public Class frmManageItems
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
+            Throw
         End Try
 
     End Sub
@@ -128,6 +130,7 @@ Public Class frmManageItems
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
+            Throw
         End Try
 
     End Sub

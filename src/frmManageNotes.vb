@@ -68,6 +68,7 @@ Public Class frmManageNotes
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
             errLogFile.WriteLine(ex.ToString())
+            Throw
         End Try
     End Sub
 
@@ -86,6 +87,7 @@ Public Class frmManageNotes
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
             errLogFile.WriteLine(ex.ToString())
+            Throw
         End Try
     End Sub
 
@@ -98,6 +100,7 @@ Public Class frmManageNotes
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
             errLogFile.WriteLine(ex.ToString())
+            Throw
         End Try
     End Sub
 

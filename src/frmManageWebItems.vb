@@ -82,6 +82,7 @@ Public Class frmManageWebItems
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
+            Throw
         End Try
     End Sub
 
@@ -105,6 +106,7 @@ Public Class frmManageWebItems
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
+            Throw
         End Try
     End Sub
 
@@ -121,6 +123,7 @@ Public Class frmManageWebItems
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
+            Throw
         End Try
     End Sub
 

@@ -130,6 +130,41 @@ Public Class GroupNoteTests
     End Sub
 
     <Fact>
+    Public Sub CategoryIsAddedAndItsDeleteMovesItsFoldersAndReloadsTheTree()
+        Dim id As Integer = AddGroup("Dir0", Unique("catdir"))
+        Dim category As String = Unique("cat")
+        Dim c = Open(Of frmManageCategories)("Dir0", f.mnuCategories)
+        ' Right-click > New: type the name, Enter. Opened again, OK waits for a new name.
+        Run(Sub()
+                c.ContextMenuCategory.Show(c.dgvCategories, New Point(10, 10))
+                c.mnuNewCategory.ShowDropDown()
+                c.txtNewName.Text = category
+                Raise(c.txtNewName, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                c.mnuNewCategory.HideDropDown()
+                c.mnuNewCategory.ShowDropDown()
+                Assert.False(c.mnuOK.Enabled)
+                c.ContextMenuCategory.Close()
+                c.btnCancel.PerformClick()
+            End Sub)
+        Done()
+        Dim catID As Integer = CInt(Q("SELECT catID FROM Categories WHERE CategoryName = '" & category & "'"))
+        Q("UPDATE Dirs SET Category = " & catID & " WHERE dirID = " & id)
+        Dim folder As TreeNode = Node("Dir" & id)
+        ' Delete, with no other change, then close.
+        c = Open(Of frmManageCategories)("Dir0", f.mnuCategories)
+        Run(Sub()
+                c.dgvCategories.CurrentCell = c.dgvCategories.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells(0).Value) = catID).Cells(2)
+                c.mnuDelete.PerformClick()
+                c.btnCancel.PerformClick()
+            End Sub)
+        Done()
+        Assert.Null(Q("SELECT catID FROM Categories WHERE catID = " & catID))
+        Assert.Equal(13, CInt(Q("SELECT Category FROM Dirs WHERE dirID = " & id)))
+        ' The tree was loaded again on close.
+        Assert.Null(Run(Function() folder.TreeView))
+    End Sub
+
+    <Fact>
     Public Sub DeletedFolderGoesToTheBinAndComesBack()
         Dim id As Integer = AddGroup("Dir0", Unique("bin"))
         Dim g = Open(Of frmManageGroups)("Dir" & id, f.mnuDeleteMain)

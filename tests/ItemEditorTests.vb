@@ -91,10 +91,10 @@ Public Class ItemEditorTests
             End Sub)
         Assert.Equal("Enter valid email.", Refused(ed.btnOK))
         Assert.True(Run(Function() ed.Visible))
-        ' A two-letter mailbox is a valid address.
-        Run(Sub() ed.txtValue.Text = "me@example.com")
+        ' A two-letter mailbox, capitals and a long top-level domain make a valid address.
+        Run(Sub() ed.txtValue.Text = "Me@Example.museum")
         Ok(ed)
-        Assert.Equal({CObj(7), "me@example.com"}, FilRow(ItemNode(name).Name.Substring(3), "itemType, filValue"))
+        Assert.Equal({CObj(7), "Me@Example.museum"}, FilRow(ItemNode(name).Name.Substring(3), "itemType, filValue"))
     End Sub
 
     <Fact>

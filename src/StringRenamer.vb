@@ -114,9 +114,9 @@ Public Class StringRenamer
             Case StringCase.Toggle
                 output = String.Empty
                 For Each w As String In Text.Split
-                    ' Consecutive spaces yield an empty word, and First() throws on it.
+                    ' Consecutive spaces yield an empty word, which stays empty.
                     ' Example: "hello" becomes "hELLO ".
-                    output &= CChar(Char.ToLower(w.First)) & w.Substring(1).ToUpper & " "
+                    output &= If(w = "", "", CChar(Char.ToLower(w.First)) & w.Substring(1).ToUpper) & " "
                 Next
 
                 Return output

@@ -115,6 +115,7 @@ Public Class frmOptions
       objWriter.Close()
       MessageBox.Show(Me, "Data Exported.", "Data Exported.", MessageBoxButtons.OK, MessageBoxIcon.Information)
     Catch ex As Exception
+      objWriter.Close()
       MessageBox.Show(Me, "Data not exported.", "Data not exported.", MessageBoxButtons.OK, MessageBoxIcon.Information)
       Console.WriteLine(ex.ToString, "Error")
       Console.WriteLine("---------------------")
@@ -177,10 +178,10 @@ Public Class frmOptions
   End Sub
 
   ''' <summary>
-  ''' A click clears the box whether it holds the placeholder or typed text.
+  ''' A click clears the placeholder; typed text stays.
   ''' </summary>
   Private Sub txtMessage_Click(sender As Object, e As EventArgs) Handles txtMessage.Click
-    txtMessage.Text = ""
+    If txtMessage.Text = "Add message here..." Or txtMessage.Text = "Add personal message here..." Then txtMessage.Text = ""
   End Sub
 
   Private Sub txtMessage_Leave(sender As Object, e As EventArgs) Handles txtMessage.Leave
@@ -338,6 +339,7 @@ Public Class frmOptions
       End If
 
       maxClipItems = txtClipItems.Text
+      nFavorites = txtnFavorites.Text
       ' The tooltip setting is True only when "Yes", index 1, is selected.
       tShowToolTip = (cmbShowToolTip.SelectedIndex = 0) = False
       frmTree.trvMain.ShowNodeToolTips = tShowToolTip
@@ -450,8 +452,8 @@ Public Class frmOptions
 
   ''' <summary>
   ''' Closes the shared connection before copying, so the database file can be copied and compacted.
-  ''' The copy in tmp1.mdb is the compact source and the original path is the target. The temporary
-  ''' copy is deleted afterwards.
+  ''' The copy in tmp1.mdb is the compact source and the original path, deleted first, is the target.
+  ''' The temporary copy is deleted afterwards.
   ''' </summary>
   Private Sub btnRepairDB_Click(sender As Object, e As EventArgs) Handles btnRepairDB.Click
     Try
@@ -463,6 +465,8 @@ Public Class frmOptions
       Dim ldbfile As New IO.FileInfo(strSource.Replace(".mdb", ".ldb"))
       strExist = (ldbfile).Exists
       My.Computer.FileSystem.CopyFile(strSource, strDestination, True)
+      ' The engine compacts only into a file that does not exist yet.
+      System.IO.File.Delete(strSource)
 
       Dim objJet As New JRO.JetEngine
       'tmp1.mdb

@@ -55,7 +55,7 @@ Public Class frmPreDragDrop
             ' it and leaves this dialog open.
             Me.Close()
         Catch ex As System.Exception
-            System.Console.WriteLine(ex.ToString, "Error")
+            System.Console.WriteLine("Error: " & ex.ToString)
             System.Console.WriteLine("---------------------")
             errLogFile.WriteLine(ex.ToString)
         End Try

@@ -216,7 +216,9 @@ Public Class frmProject
             e.UseDefaultCursors = False
             Dim bmp As Bitmap = CType(ImageList.Images(0), Bitmap)
             If (e.Effect And DragDropEffects.Move) = DragDropEffects.Move Then
-                Cursor.Current = New Cursor(bmp.GetHicon())
+                ' One cursor serves every feedback event of this window.
+                Static dragCursor As New Cursor(bmp.GetHicon())
+                Cursor.Current = dragCursor
             Else
                 Cursor.Current = Cursors.Default
             End If
@@ -315,10 +317,10 @@ Public Class frmProject
 
             ElseIf e.Effect = DragDropEffects.Move And allDragIndex >= 0 Then
                 Dim row As DataGridViewRow = DirectCast(e.Data.GetData(GetType(DataGridViewRow)), DataGridViewRow)
-                ' The row is removed before it is inserted again, because a DataGridViewRow that
-                ' still belongs to a grid cannot be inserted into one. The new order reaches
-                ' TDItems.rowPosition only when the user saves.
-                grid.Rows.RemoveAt(allIndex)
+                ' The row is removed from its own grid (this one or another list's) before it is
+                ' inserted, because a DataGridViewRow that still belongs to a grid cannot be inserted
+                ' into one. The new order and list reach TDItems only when the user saves.
+                row.DataGridView.Rows.RemoveAt(allIndex)
                 grid.Rows.Insert(allDragIndex, row)
             End If
 

@@ -47,7 +47,7 @@ Module mainModule
             Return ntExit
         Catch ex As Exception
             Main = 1
-            Console.WriteLine(ex.ToString, "Error")
+            Console.WriteLine("Error: " & ex.ToString)
             Console.WriteLine("---------------------")
         End Try
 

@@ -134,60 +134,66 @@ Module modDatabase
 
     Private Sub hk2_Press(ByVal s As Object, ByVal e As shortCut.HotKeyEventArgs) _
         Handles hk2.Press
-        ' The foreground handle is taken before anything else so that focus can be handed back to
-        ' the program the user was typing in.
-        currentWindowHandle = GetForegroundWindow()
-        ' When the clipboard view is active, every node's Tag(3) text is pasted, whatever its
-        ' type.
-        If Not frmTree.mnuClipboard.Checked Then
-            ' The Tag layout matches getFilTag: Tag(3) is the value, Tag(4) the item type and
-            ' Tag(6) the long note. This handler has no Try, so it assumes a node is selected.
-            ' Folders and the root ("Dir" names) hold a level in Tag(4), not a type: they type nothing.
-            If Mid(frmTree.trvMain.SelectedNode.Name, 1, 1) = "D" Then Exit Sub
-            Select Case CType(frmTree.trvMain.SelectedNode.Tag(4).ToString(), Integer)
-                Case 5, 6
-                    'do nothing for groups
-                Case 0, 1, 3, 7
-                    'for basic, website, file, email => use clipboard
-                    Clipboard.SetText(frmTree.trvMain.SelectedNode.Tag(3).ToString())
-                    Console.WriteLine("0,1,3,7 text is " & frmTree.trvMain.SelectedNode.Tag(3).ToString())
-                    SetActiveWindow(currentWindowHandle)
-                    SetForegroundWindow(currentWindowHandle)
-                    ' The pause gives the target window time to take focus before the keystrokes
-                    ' are sent.
-                    Thread.Sleep(500)
-                    ' Text items are typed as keystrokes through SendKeys rather than pasted with
-                    ' Ctrl+V.
-                    SendKeys.SendWait(Clipboard.GetText())
-                    ' The clipboard is cleared after each paste, so whatever it held before the
-                    ' hotkey is not restored.
-                    Clipboard.Clear()
-                Case 4
-                    'for notes
-                    Clipboard.SetText(frmTree.trvMain.SelectedNode.Tag(6).ToString())
-                    SetActiveWindow(currentWindowHandle)
-                    SetForegroundWindow(currentWindowHandle)
-                    Thread.Sleep(500)
-                    SendKeys.SendWait("^v")
-                    Clipboard.Clear()
-                Case 2
-                    'for image
-                    Clipboard.SetImage(Image.FromFile(frmTree.trvMain.SelectedNode.Tag(3).ToString()))
-                    SetActiveWindow(currentWindowHandle)
-                    SetForegroundWindow(currentWindowHandle)
-                    Thread.Sleep(500)
-                    SendKeys.SendWait("^v")
-                    Clipboard.Clear()
-            End Select
-        Else
-            'use it from clipboard manager
-            Clipboard.SetText(frmTree.trvMain.SelectedNode.Tag(3).ToString())
-            SetActiveWindow(currentWindowHandle)
-            SetForegroundWindow(currentWindowHandle)
-            Thread.Sleep(500)
-            SendKeys.SendWait("^v")
-            Clipboard.Clear()
-        End If
+        Try
+            ' The foreground handle is taken before anything else so that focus can be handed back to
+            ' the program the user was typing in.
+            currentWindowHandle = GetForegroundWindow()
+            ' When the clipboard view is active, every node's Tag(3) text is pasted, whatever its
+            ' type.
+            If Not frmTree.mnuClipboard.Checked Then
+                ' The Tag layout matches getFilTag: Tag(3) is the value, Tag(4) the item type and
+                ' Tag(6) the long note. With no node selected the error is logged.
+                ' Folders and the root ("Dir" names) hold a level in Tag(4), not a type: they type nothing.
+                If Mid(frmTree.trvMain.SelectedNode.Name, 1, 1) = "D" Then Exit Sub
+                Select Case CType(frmTree.trvMain.SelectedNode.Tag(4).ToString(), Integer)
+                    Case 5, 6
+                        'do nothing for groups
+                    Case 0, 1, 3, 7
+                        'for basic, website, file, email => use clipboard
+                        Clipboard.SetText(frmTree.trvMain.SelectedNode.Tag(3).ToString())
+                        Console.WriteLine("0,1,3,7 text is " & frmTree.trvMain.SelectedNode.Tag(3).ToString())
+                        SetActiveWindow(currentWindowHandle)
+                        SetForegroundWindow(currentWindowHandle)
+                        ' The pause gives the target window time to take focus before the keystrokes
+                        ' are sent.
+                        Thread.Sleep(500)
+                        ' Text items are typed as keystrokes through SendKeys rather than pasted with
+                        ' Ctrl+V.
+                        SendKeys.SendWait(RegularExpressions.Regex.Replace(Clipboard.GetText(), "[+^%~(){}\[\]]", "{$0}"))
+                        ' The clipboard is cleared after each paste, so whatever it held before the
+                        ' hotkey is not restored.
+                        Clipboard.Clear()
+                    Case 4
+                        'for notes
+                        Clipboard.SetText(frmTree.trvMain.SelectedNode.Tag(6).ToString())
+                        SetActiveWindow(currentWindowHandle)
+                        SetForegroundWindow(currentWindowHandle)
+                        Thread.Sleep(500)
+                        SendKeys.SendWait("^v")
+                        Clipboard.Clear()
+                    Case 2
+                        'for image
+                        Clipboard.SetImage(Image.FromFile(frmTree.trvMain.SelectedNode.Tag(3).ToString()))
+                        SetActiveWindow(currentWindowHandle)
+                        SetForegroundWindow(currentWindowHandle)
+                        Thread.Sleep(500)
+                        SendKeys.SendWait("^v")
+                        Clipboard.Clear()
+                End Select
+            Else
+                'use it from clipboard manager
+                Clipboard.SetText(frmTree.trvMain.SelectedNode.Tag(3).ToString())
+                SetActiveWindow(currentWindowHandle)
+                SetForegroundWindow(currentWindowHandle)
+                Thread.Sleep(500)
+                SendKeys.SendWait("^v")
+                Clipboard.Clear()
+            End If
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString(), "Error")
+            Console.WriteLine("---------------------")
+            errLogFile.WriteLine(ex.ToString())
+        End Try
     End Sub
 
     Public Sub dbInit()
@@ -295,13 +301,13 @@ Module modDatabase
                 nFavorites = myRst.Fields(8).Value
             End If
             If IsDBNull(myRst.Fields(9).Value) Then
-                updateNewField("bShowFavorites", "Int", "0")
+                updateNewField("bShowFavorite", "Int", "0")
                 bShowFavorites = 0
             Else
                 bShowFavorites = myRst.Fields(9).Value
             End If
             If IsDBNull(myRst.Fields(10).Value) Then
-                updateNewField("screenClipMode", "Int", "0")
+                updateNewField("screenClip", "Int", "0")
                 screenClipMode = 0
             Else
                 screenClipMode = myRst.Fields(10).Value
@@ -784,7 +790,7 @@ Module modDatabase
             Dim Now As DateTime = Microsoft.VisualBasic.Now
             ' In Jet, True is stored as -1, so this selects only appointments with the alarm set,
             ' from today onward, in date and time order.
-            Dim tSQL As String = "SELECT tDate, tTime, filID FROM APPOINTMENTS WHERE (tAlarm = -1) AND (tDate >= #" & Today & "#)  ORDER BY tDate, tTime ASC"
+            Dim tSQL As String = "SELECT tDate, tTime, filID FROM APPOINTMENTS WHERE (tAlarm = -1) AND (tDate >= #" & Today.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "#)  ORDER BY tDate, tTime ASC"
 
             myCmd.CommandText = tSQL
             myRst = myCmd.Execute

@@ -28,14 +28,14 @@ Module modSendLog
             request.ContentLength = data.Length
             request.Credentials = New NetworkCredential("<ftp-user>", "<ftp-password>")
 
-            Dim stream As Stream = request.GetRequestStream
-            stream.Write(data, 0, data.Length)
-            stream.Close()
+            Using stream As Stream = request.GetRequestStream
+                stream.Write(data, 0, data.Length)
+            End Using
 
             ' The server's reply is read here, after the upload stream is closed; any failure ends
             ' in the catch block.
             Dim r As FtpWebResponse = request.GetResponse
-            MsgBox("Upload File Complete, status {0} - " + r.StatusDescription.ToString)
+            MsgBox(String.Format("Upload File Complete, status {0}", r.StatusDescription.ToString))
             r.Close()
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")

@@ -292,6 +292,33 @@ Public Class ScreensTests
     End Sub
 
     <Fact>
+    Public Sub ProjectRowDraggedOntoAnotherListMovesThere()
+        Dim p As frmProject = OpenProject()
+        Dim moved As String = Guid.NewGuid().ToString("N")
+        Dim itemID As Integer, listA As Integer
+        Run(Sub()
+                p.mnuAddBox.PerformClick()
+                Dim gridA As DataGridView = NewestBox(p).Controls.OfType(Of DataGridView).First()
+                listA = CInt(gridA.Tag)
+                p.mnuAddBox.PerformClick()
+                Dim gridB As DataGridView = NewestBox(p).Controls.OfType(Of DataGridView).First()
+                gridB.Rows(0).Cells(1).Value = moved
+                itemID = CInt(gridB.Rows(0).Cells(3).Value)
+                Dim rB As Rectangle = gridB.GetRowDisplayRectangle(0, False)
+                Press(gridB, MouseButtons.Left, rB.X + 100, rB.Y + 5)
+                Dim rA As Rectangle = gridA.GetRowDisplayRectangle(0, False)
+                Dim target As Point = gridA.PointToScreen(New Point(rA.X + 100, rA.Y + 5))
+                Raise(gridA, "OnDragDrop", New DragEventArgs(New DataObject(gridB.Rows(0)), 0, target.X, target.Y, DragDropEffects.Move, DragDropEffects.Move))
+                Assert.Equal(2, gridA.Rows.Count)
+                Assert.Equal(moved, gridA.Rows(0).Cells(1).Value)
+                Assert.Equal(0, gridB.Rows.Count)
+                p.mnuSave.PerformClick()
+                p.mnuExit.PerformClick()
+            End Sub)
+        Assert.Equal(listA, CInt(GroupNoteTests.Q("SELECT listID FROM TDItems WHERE itemID = " & itemID)))
+    End Sub
+
+    <Fact>
     Public Sub ProjectRowLinkedToATreeItemSelectsIt()
         Dim id As String = Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim basic As TreeNode = Node("Fil" & AddBasic("Dir0", "prjLink" & id, "linked " & id))
@@ -391,6 +418,8 @@ Public Class ScreensTests
                     o.btnApply.PerformClick()
                     Assert.False(o.Visible)
                     Assert.Equal("Root" & id, AppSession.MainForm.trvMain.Nodes(0).Text)
+                    ' The favourites count is in use at once.
+                    Assert.Equal(7, CInt(modDatabase.nFavorites))
                     ' What the next start reads.
                     modDatabase.getHotKey()
                     Assert.Equal("F9", modDatabase.thotKey1)

@@ -14,9 +14,13 @@ Public Class SendLogTests
             Run(Sub() braleLix.modDatabase.errLogFile.WriteLine(marker))
             Post(Sub() AppSession.MainForm.mnuOptions.PerformClick())
             options = CType(WaitForm("frmOptions"), braleLix.frmOptions)
+            ' A click clears the placeholder, the user types, and a click to edit keeps the text.
             Run(Sub()
                     options.tbpOptions.SelectedTab = options.tbpErrors
+                    Raise(options.txtMessage, "OnClick", EventArgs.Empty)
+                    Assert.Equal("", options.txtMessage.Text)
                     options.txtMessage.Text = "message from the user"
+                    Raise(options.txtMessage, "OnClick", EventArgs.Empty)
                 End Sub)
             Post(Sub() options.btnSend.PerformClick())
             Dim box As Form = WaitForm("MessageBoxForm")

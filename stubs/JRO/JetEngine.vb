@@ -1,14 +1,13 @@
 ' Stand-in for JRO.JetEngine of Microsoft Jet and Replication Objects (JRO), which compacts a Jet
 ' database into a new file. Here the database is an SQLite file (see stubs/ADODB), compacted with
-' VACUUM INTO. Jet refuses an existing destination; here it is replaced, since Options > Repair
-' compacts its copy back onto the live database file.
+' VACUUM INTO. As Jet does, it refuses a destination that exists.
 Imports Mono.Data.Sqlite
 
 Public Class JetEngine
     Public Sub CompactDatabase(SourceConnection As String, DestConnection As String)
         Using tConn As New SqliteConnection("Data Source=" & getDataSource(SourceConnection) & ";FailIfMissing=True")
             tConn.Open()
-            IO.File.Delete(getDataSource(DestConnection))
+            If IO.File.Exists(getDataSource(DestConnection)) Then Throw New IO.IOException("Database already exists.")
             Using cmd As New SqliteCommand("VACUUM INTO ?", tConn)
                 cmd.Parameters.Add(New SqliteParameter With {.Value = getDataSource(DestConnection)})
                 cmd.ExecuteNonQuery()

@@ -92,9 +92,11 @@ Public Class frmCutPaste
     Private Sub loneNodes(ByVal tnode As TreeNode)
         If tnode.Checked Then
             If getNodeType(tnode.Name) = "F" Then
-                ' Level is at least 1 here, so Parent is never Nothing. Only the direct parent is
-                ' tested, since a checked parent's clone already holds this node.
-                If Not tnode.Parent.Checked Then
+                ' Level is at least 1 here, so Parent is never Nothing. A checked folder anywhere
+                ' above already holds this node in its clone.
+                Dim tP As TreeNode = tnode.Parent
+                Do While tP IsNot Nothing AndAlso Not tP.Checked : tP = tP.Parent : Loop
+                If tP Is Nothing Then
                     trvFinal.Nodes.Item(0).Nodes.Add(tnode.Clone)
                 End If
             End If

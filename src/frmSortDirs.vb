@@ -31,8 +31,7 @@ Public Class frmSortDirs
             If formSort Then
                 Me.Text = "Sort Folders"
             Else
-                ' The caller reads nodeClipboardToTarget after the dialog closes, also after Cancel,
-                ' so it starts at the root.
+                ' The caller reads nodeClipboardToTarget after OK, so it starts at the root.
                 frmTree.nodeClipboardToTarget = trvDirs.Nodes(0)
             End If
         Catch ex As Exception
@@ -74,7 +73,7 @@ Public Class frmSortDirs
                 ' Only the Name ("Dir" & dirID) is read by the caller.
                 frmTree.nodeClipboardToTarget = trvDirs.SelectedNode
             End If
-            Me.Close()
+            Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             Console.WriteLine(ex.ToString(), "Error")
             Console.WriteLine("---------------------")

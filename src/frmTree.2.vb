@@ -233,6 +233,7 @@ Partial Public Class frmTree
                     Dim st As New StackTrace(True)
                     Dim st1 As New StackTrace(IndexOutOfRangeException, True)
                     Console.WriteLine(IndexOutOfRangeException.ToString & " Line: " & st1.GetFrame(0).GetFileLineNumber.ToString, "Error")
+                    myRst.MoveNext()
                 End Try
 
 
@@ -401,6 +402,7 @@ Partial Public Class frmTree
                     tFreezeTooltip = False
                     lblFreezeStatus.Text = "Ctrl + Click to Freeze"
                     lblFreezeStatus.ForeColor = Color.DimGray
+                    lblFreezeStatus.Font = New Font(lblFreezeStatus.Font, FontStyle.Regular)
 
                 End If
 

@@ -30,12 +30,6 @@ Partial Public Class frmTree
 
         Dim tTest As clipNodeSorter = New clipNodeSorter
 
-        tTest.groupBy = groupBy
-        tTest.sortASC = sortASC
-        ' The sorter is attached before loadGroup and loadItems so nodes are ordered as they are
-        ' inserted, not re-sorted afterwards.
-        trvMain.TreeViewNodeSorter = tTest
-
         ' Image 3 marks sortASC = 1 and image 4 marks sortASC = -1. A direction other than 0 or 1,
         ' or a parameter outside 0 to 2, leaves the previous groupBy or sortASC in place with no
         ' arrow.
@@ -67,6 +61,12 @@ Partial Public Class frmTree
                 mnuSortByType.Image = ImageList1.Images(4)
             End If
         End If
+
+        tTest.groupBy = groupBy
+        tTest.sortASC = sortASC
+        ' The sorter is attached before loadGroup and loadItems so nodes are ordered as they are
+        ' inserted, not re-sorted afterwards.
+        trvMain.TreeViewNodeSorter = tTest
 
         loadGroup()
         loadItems()
@@ -276,6 +276,7 @@ Partial Public Class frmTree
                     Dim st As New StackTrace(True)
                     st = New StackTrace(ex, True)
                     Console.WriteLine(ex.ToString & " Line: " & st.GetFrame(0).GetFileLineNumber.ToString, "Error")
+                    myRst.MoveNext()
                 End Try
             Loop
         Catch ex As Exception

@@ -180,6 +180,7 @@ Partial Public Class frmTree
                           & "\easyInfo\Captures\")
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
             errLogFile.WriteLine(ex.ToString)
@@ -378,6 +379,8 @@ Partial Public Class frmTree
         End Try
     End Sub
     Private Sub mnuMainPasteItem_Click(sender As System.Object, e As System.EventArgs) Handles mnuMainPasteItem.Click
+        ' With nothing selected, the paste goes into the root.
+        If trvMain.SelectedNode Is Nothing Then trvMain.SelectedNode = trvMain.Nodes.Item(0)
         If getNodeType(trvMain.SelectedNode.Name) = "D" Then
             selectedGrpIndex = getNodeNumber(trvMain.SelectedNode.Name)
         Else

@@ -54,10 +54,10 @@ Partial Public Class frmTree
 
         frmSortDirs.formSort = False
         frmSortDirs.Text = "Choose Destination Folder"
-        frmSortDirs.ShowDialog()
+        If frmSortDirs.ShowDialog() <> DialogResult.OK Then Exit Sub
 
-        ' The destination dialog has to leave nodeClipboardToTarget set before it closes, because
-        ' its Name gives the target group index.
+        ' The destination dialog leaves nodeClipboardToTarget set on OK; its Name gives the target
+        ' group index.
         selectedGrpIndex = getNodeNumber(nodeClipboardToTarget.Name)
 
         inputAction = tAction.addClip
@@ -225,17 +225,17 @@ Partial Public Class frmTree
         If TableLayoutPanel1.RowStyles(1).Height <= 0.0 Then
             Exit Sub
         End If
-        ' Each click shrinks row 1 by 20. Shrinking stops once the height reaches 0 or below.
-        TableLayoutPanel1.RowStyles(1).Height = TableLayoutPanel1.RowStyles(1).Height - ScrollRegion
+        ' Each click shrinks row 1 by 20, down to 0.
+        TableLayoutPanel1.RowStyles(1).Height = Math.Max(0, TableLayoutPanel1.RowStyles(1).Height - ScrollRegion)
 
 
     End Sub
 
     Private Sub lblViewerDown_Click(sender As Object, e As EventArgs) Handles lblViewerDown.Click
 
-        ' Row 1 grows only while rows 0, 1 and 3 together still fit the panel. For example,
+        ' Row 1 grows only while rows 0, 1 and 3 together still fit the panel after it. For example,
         ' 100+50+200 in a 400 panel passes and row 1 becomes 70, making the total 370.
-        If (TableLayoutPanel1.RowStyles(0).Height + TableLayoutPanel1.RowStyles(3).Height + TableLayoutPanel1.RowStyles(1).Height > TableLayoutPanel1.Height) Then    ' buttons
+        If (TableLayoutPanel1.RowStyles(0).Height + TableLayoutPanel1.RowStyles(3).Height + TableLayoutPanel1.RowStyles(1).Height + ScrollRegion > TableLayoutPanel1.Height) Then    ' buttons
             Console.WriteLine("Exit sub")
             Exit Sub
         End If
@@ -259,10 +259,15 @@ Partial Public Class frmTree
             Dim ty As TreeNode = TryCast(y, TreeNode)
             Dim result As Integer
 
-            ' All three sort choices use this same comparer, which orders only by the type string
-            ' in Tag(2). Assigning a new sorter makes the TreeView sort again.
-            result = CStr(tx.Tag(2)).CompareTo(CStr(ty.Tag(2)))       ' v2.4.106    changed from index 1 (name) to (2) for type.
-            'alphabetizing vs organizing by type. (this clause works for both ascending and descending sorts)
+            ' Name sorts by the node text, Custom by customSort in Tag(5), Type by Tag(2).
+            ' Assigning a new sorter makes the TreeView sort again.
+            If tTreeSort = TreeSort.Name Then
+                result = tx.Text.CompareTo(ty.Text)
+            ElseIf tTreeSort = TreeSort.Custom Then
+                result = CInt(tx.Tag(5)).CompareTo(CInt(ty.Tag(5)))
+            Else
+                result = CStr(tx.Tag(2)).CompareTo(CStr(ty.Tag(2)))       ' v2.4.106    changed from index 1 (name) to (2) for type.
+            End If
 
             Return result
 

@@ -62,8 +62,8 @@ Partial Public Class frmTree
                 trvMain.Nodes("D" & clipGroup(myStringArray(4), myStringArray(3), myStringArray(2))).Nodes.Add(newNode)
                 tRst.MoveNext()
             Loop
-            ' Callers attach a sorter made before groupBy changed, or none at all, and a TreeView that
-            ' was sorted once inserts later nodes by text; sorting once here gives the chosen order.
+            ' The sort handlers attach no sorter, and a TreeView that was sorted once inserts later
+            ' nodes by text; sorting once here gives the chosen order.
             ' Sorted is cleared after, or the main tree, loaded on leaving the view, comes back in
             ' text order instead of its own.
             Dim tSorter As New clipNodeSorter

@@ -114,12 +114,13 @@ Public Class frmViewRecycle
                 Else
                     tNotes = myRst.Fields("longNote").Value
                 End If
+                Dim tValue As String = ""
                 If Not IsDBNull(myRst.Fields("filValue").Value) Then
-                    Dim tValue As String = myRst.Fields("filValue").Value
+                    tValue = myRst.Fields("filValue").Value
                 End If
 
                 Dim dataNode As String()
-                dataNode = {CStr(myRst.Fields("filID").Value), CStr(myRst.Fields("parentID").Value), CStr(myRst.Fields("filLabel").Value), CStr(myRst.Fields("filValue").Value),
+                dataNode = {CStr(myRst.Fields("filID").Value), CStr(myRst.Fields("parentID").Value), CStr(myRst.Fields("filLabel").Value), tValue,
                         CStr(myRst.Fields("itemType").Value), CStr(myRst.Fields("customSort").Value), tNotes}
                 trvFil.Tag = dataNode
 

@@ -150,7 +150,8 @@ Module modCutPaste
                 ' and ends the copy of this subtree.
                 Dim altCat As Integer = tNode.Tag(2).ToString
                 parentID = getNodeNumber(frmTree.trvMain.SelectedNode.Name)
-                Dim nodeLevel As Integer = frmTree.trvMain.SelectedNode.Level
+                ' The depth below the folder pasted into (tNode.Level in the pasted branch, 1 at its top).
+                Dim nodeLevel As Integer = frmTree.trvMain.SelectedNode.Level + tNode.Level
                 Dim nodeSort As Integer = tNode.Tag(5).ToString
                 Dim tFilter As Boolean = False
                 Dim tFavorite As Integer = 0
@@ -214,7 +215,7 @@ Module modCutPaste
             If nodetype = "D" Then
                 Dim altName As String = n.Tag(1).ToString
                 Dim altCat As Integer = n.Tag(2).ToString
-                Dim nodeLevel As Integer = frmTree.trvMain.SelectedNode.Level
+                Dim nodeLevel As Integer = frmTree.trvMain.SelectedNode.Level + n.Level
                 Dim nodeSort As Integer = n.Tag(5).ToString
                 Dim tFilter As Boolean = False
                 Dim tFavorite As Integer = 0
@@ -276,7 +277,8 @@ Module modCutPaste
                 Dim altName As String = tNode.Tag(1).ToString
                 Dim altCat As Integer = tNode.Tag(2).ToString
                 newtNode = getNodeNumber(frmTree.trvMain.SelectedNode.Name)
-                Dim nodeLevel As Integer = frmTree.trvMain.SelectedNode.Level
+                ' The depth below the folder pasted into (tNode.Level in the pasted branch, 1 at its top).
+                Dim nodeLevel As Integer = frmTree.trvMain.SelectedNode.Level + tNode.Level
                 Dim nodeSort As Integer = tNode.Tag(5).ToString
                 Dim tFilter As Boolean = False
                 Dim tFavorite As Integer = 0
@@ -328,7 +330,7 @@ Module modCutPaste
                 Dim tempDir As Integer = n.Tag(0).ToString
                 Dim altName As String = n.Tag(1).ToString
                 Dim altCat As Integer = n.Tag(2).ToString
-                Dim nodeLevel As Integer = frmTree.trvMain.SelectedNode.Level
+                Dim nodeLevel As Integer = frmTree.trvMain.SelectedNode.Level + n.Level
                 Dim nodeSort As Integer = n.Tag(5).ToString
                 Dim tFilter As Boolean = False
                 Dim tFavorite As Integer = 0

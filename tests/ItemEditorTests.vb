@@ -197,9 +197,10 @@ Public Class ItemEditorTests
     <Fact>
     Public Sub PasteNewInPlaceMakesTheChosenKindOfItem()
         Dim url As String = "https://example.org/" & Guid.NewGuid().ToString("N")
+        ' With nothing selected the paste goes into the root.
         Run(Sub()
                 Clipboard.SetText(url)
-                T.trvMain.SelectedNode = T.trvMain.Nodes(0)
+                T.trvMain.SelectedNode = Nothing
             End Sub)
         Dim pre = CType(Open("frmPreDragDrop", Sub() T.mnuMainPasteItem.PerformClick()), frmPreDragDrop)
         Dim ed = CType(Open("frmManageWebItems", Sub()

@@ -217,6 +217,11 @@ Public Class MainWindowTests
         Dim group As Integer = AddGroup("Dir0", Unique("sort"))
         Dim b As Integer = AddBasic("Dir" & group, Unique("b "), "v")
         Dim a As Integer = AddBasic("Dir" & group, Unique("a "), "v")
+        ' Their own order (customSort) puts b before a.
+        Run(Sub()
+                Node("Fil" & b).Tag(5) = "1"
+                Node("Fil" & a).Tag(5) = "2"
+            End Sub)
         Try
             Assert.Equal({"Fil" & b, "Fil" & a}, Children("Dir" & group))
             Run(Sub() f.mnuByText.PerformClick())
@@ -225,6 +230,7 @@ Public Class MainWindowTests
             Run(Sub() f.mnuType.PerformClick())
             Assert.Equal({False, True, False}, Run(Function() {f.mnuByText.Checked, f.mnuType.Checked, f.mnuCustom.Checked}))
             Run(Sub() f.mnuCustom.PerformClick())
+            Assert.Equal({"Fil" & b, "Fil" & a}, Children("Dir" & group))
             Assert.Equal({False, False, True}, Run(Function() {f.mnuByText.Checked, f.mnuType.Checked, f.mnuCustom.Checked}))
             Assert.Equal(TreeSort.Custom, Run(Function() tTreeSort))
         Finally
@@ -297,6 +303,48 @@ Public Class MainWindowTests
         ' The pasted copy stands for its new row.
         Dim copyID As Integer = CInt(Q("SELECT MAX(filID) FROM Fils WHERE filLabel = '" & copied & "'"))
         Assert.Equal({"Fil" & copyID, "Fil" & movedID}, Children("Dir" & target))
+    End Sub
+
+    <Fact>
+    Public Sub PastedFolderKeepsTheDepthOfItsFoldersAndATickedItemInsideOnce()
+        Dim source As Integer = AddGroup("Dir0", Unique("srcdir"))
+        Dim inner As String = Unique("inner")
+        Dim innerID As Integer = AddGroup("Dir" & source, inner)
+        Dim item As String = Unique("item")
+        Dim itemID As Integer = AddBasic("Dir" & innerID, item, "v")
+        Dim target As Integer = AddGroup("Dir0", Unique("dest"))
+        Dim depths = Function(a As Integer, b As Integer) {CInt(Q("SELECT tLevel FROM Dirs WHERE dirID = " & a)), CInt(Q("SELECT tLevel FROM Dirs WHERE dirID = " & b))}
+        ' Copy: the folder ticked, the folder inside it not, the item inside that ticked again.
+        For Each job In {f.mnuCopy, f.mnuCut}
+            Run(Sub()
+                    f.mnuSelectItems.PerformClick()
+                    Node("Dir" & source).Checked = True
+                    Node("Dir" & innerID).Checked = False
+                    Node("Fil" & itemID).Checked = True
+                    job.PerformClick()
+                    f.trvMain.SelectedNode = Node("Dir" & target)
+                    f.mnuPaste.PerformClick()
+                    f.mnuSelectItems.PerformClick()
+                End Sub)
+            If job Is f.mnuCopy Then
+                Assert.Equal(2, CInt(Q("SELECT COUNT(*) FROM Fils WHERE filLabel = '" & item & "'")))
+                Assert.Equal({2, 3}, depths(CInt(Q("SELECT MAX(dirID) FROM Dirs WHERE ParentID = " & target)), CInt(Q("SELECT MAX(dirID) FROM Dirs WHERE dirName = '" & inner & "'"))))
+            End If
+        Next
+        ' Cut moved the folder itself one level down.
+        Assert.Equal({2, 3}, depths(source, innerID))
+    End Sub
+
+    <Fact>
+    Public Sub ViewerUpShrinksTheViewerDownToNothing()
+        Run(Sub()
+                Dim row As RowStyle = f.TableLayoutPanel1.RowStyles(1)
+                Dim saved As Single = row.Height
+                row.Height = 10
+                Raise(f.lblViewerUp, "OnClick", EventArgs.Empty)
+                Assert.Equal(0.0F, row.Height)
+                row.Height = saved
+            End Sub)
     End Sub
 
     <Fact>

@@ -68,6 +68,8 @@ Public Class SlipTests
     Public Sub DeletedGroupHoldsItsItemsInTheBinAndTakesThemAlong()
         Dim group As Integer = AddGroup("Dir0", Unique("binGroup"))
         Dim note As Integer = AddNote("Dir" & group, Unique("binNote"), "t")
+        ' A row with no value (NULL) is listed like the others.
+        Q("UPDATE Fils SET filValue = NULL WHERE filID = " & note)
         Run(Sub()
                 f.mnuSelectItems.PerformClick()
                 f.trvMain.Nodes.Find("Dir" & group, True)(0).Checked = True

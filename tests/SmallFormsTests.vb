@@ -169,6 +169,12 @@ Public Class SmallFormsTests
         ToggleClipboardView()
         Try
             Run(Sub() f.trvMain.SelectedNode = f.trvMain.Nodes.Cast(Of TreeNode).SelectMany(Function(g) g.Nodes.Cast(Of TreeNode)).First(Function(n) CStr(n.Tag(3)) = text))
+            ' Cancel in the destination dialog saves nothing.
+            Post(Sub() f.mnuSaveCliptoMain.PerformClick())
+            Dim cancelled = CType(WaitForm("frmSortDirs"), frmSortDirs)
+            Run(Sub() cancelled.btnCancel.PerformClick())
+            Settle()
+            Assert.False(Run(Function() Application.OpenForms.OfType(Of frmPreDragDrop).Any(Function(p) p.Visible)))
             Post(Sub() f.mnuSaveCliptoMain.PerformClick())
             Dim chooser = CType(WaitForm("frmSortDirs"), frmSortDirs)
             Assert.Equal("Choose Destination Folder", Run(Function() chooser.Text))

@@ -134,12 +134,13 @@ Public Class GroupNoteTests
         Dim id As Integer = AddGroup("Dir0", Unique("catdir"))
         Dim category As String = Unique("cat")
         Dim c = Open(Of frmManageCategories)("Dir0", f.mnuCategories)
-        ' Right-click > New: type the name, Enter. Opened again, OK waits for a new name.
+        ' Right-click > New: type the name (its last key), OK. Opened again, OK waits for a new name.
         Run(Sub()
                 c.ContextMenuCategory.Show(c.dgvCategories, New Point(10, 10))
                 c.mnuNewCategory.ShowDropDown()
                 c.txtNewName.Text = category
-                Raise(c.txtNewName, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                Raise(c.txtNewName, "OnKeyDown", New KeyEventArgs(Keys.A))
+                c.mnuOK.PerformClick()
                 c.mnuNewCategory.HideDropDown()
                 c.mnuNewCategory.ShowDropDown()
                 Assert.False(c.mnuOK.Enabled)

@@ -314,7 +314,7 @@ Public Class MainWindowTests
         Dim itemID As Integer = AddBasic("Dir" & innerID, item, "v")
         Dim target As Integer = AddGroup("Dir0", Unique("dest"))
         Dim depths = Function(a As Integer, b As Integer) {CInt(Q("SELECT tLevel FROM Dirs WHERE dirID = " & a)), CInt(Q("SELECT tLevel FROM Dirs WHERE dirID = " & b))}
-        ' Copy: the folder ticked, the folder inside it not, the item inside that ticked again.
+        ' Copy, then cut: the folder ticked, the folder inside it not, the item inside that ticked again.
         For Each job In {f.mnuCopy, f.mnuCut}
             Run(Sub()
                     f.mnuSelectItems.PerformClick()

@@ -231,11 +231,7 @@ Public Class ScreensTests
         Assert.Equal(New Rectangle(before.X + 30, before.Y + 20, before.Width + 25, before.Height + 15), after)
         ' The second row is dragged above the first.
         Run(Sub()
-                Dim r1 As Rectangle = grid.GetRowDisplayRectangle(1, False)
-                Press(grid, MouseButtons.Left, r1.X + 100, r1.Y + 5)
-                Dim r0 As Rectangle = grid.GetRowDisplayRectangle(0, False)
-                Dim target As Point = grid.PointToScreen(New Point(r0.X + 100, r0.Y + 5))
-                Raise(grid, "OnDragDrop", New DragEventArgs(New DataObject(grid.Rows(1)), 0, target.X, target.Y, DragDropEffects.Move, DragDropEffects.Move))
+                DragRow(grid, 1, grid, 0)
                 Assert.Equal("second " & id, grid.Rows(0).Cells(1).Value)
                 p.Width += 40
                 p.mnuSave.PerformClick()
@@ -304,11 +300,7 @@ Public Class ScreensTests
                 Dim gridB As DataGridView = NewestBox(p).Controls.OfType(Of DataGridView).First()
                 gridB.Rows(0).Cells(1).Value = moved
                 itemID = CInt(gridB.Rows(0).Cells(3).Value)
-                Dim rB As Rectangle = gridB.GetRowDisplayRectangle(0, False)
-                Press(gridB, MouseButtons.Left, rB.X + 100, rB.Y + 5)
-                Dim rA As Rectangle = gridA.GetRowDisplayRectangle(0, False)
-                Dim target As Point = gridA.PointToScreen(New Point(rA.X + 100, rA.Y + 5))
-                Raise(gridA, "OnDragDrop", New DragEventArgs(New DataObject(gridB.Rows(0)), 0, target.X, target.Y, DragDropEffects.Move, DragDropEffects.Move))
+                DragRow(gridB, 0, gridA, 0)
                 Assert.Equal(2, gridA.Rows.Count)
                 Assert.Equal(moved, gridA.Rows(0).Cells(1).Value)
                 Assert.Equal(0, gridB.Rows.Count)
@@ -350,6 +342,15 @@ Public Class ScreensTests
     Friend Shared Function NewestBox(p As frmProject) As GroupBox
         Return p.pnlContainer.Controls.OfType(Of GroupBox).Where(Function(b) b.Name <> "GroupBox0").OrderBy(Function(b) CInt(b.Tag)).Last()
     End Function
+
+    ''' <summary>Presses on a row and drops it on a row of the same or another list.</summary>
+    Private Sub DragRow(from As DataGridView, row As Integer, onto As DataGridView, ontoRow As Integer)
+        Dim r As Rectangle = from.GetRowDisplayRectangle(row, False)
+        Press(from, MouseButtons.Left, r.X + 100, r.Y + 5)
+        r = onto.GetRowDisplayRectangle(ontoRow, False)
+        Dim target As Point = onto.PointToScreen(New Point(r.X + 100, r.Y + 5))
+        Raise(onto, "OnDragDrop", New DragEventArgs(New DataObject(from.Rows(row)), 0, target.X, target.Y, DragDropEffects.Move, DragDropEffects.Move))
+    End Sub
 
     ''' <summary>Right-clicks a row and clicks the item of that caption in the menu that opens.</summary>
     Private Sub RowMenu(p As frmProject, grid As DataGridView, row As Integer, caption As String)

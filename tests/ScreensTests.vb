@@ -174,7 +174,7 @@ Public Class ScreensTests
             End Sub)
     End Sub
 
-    ''' <summary>Opens Fast Form n as frmTree.2.vb Form1ToolStripMenuItem_Click does.</summary>
+    ''' <summary>Opens Fast Form n as frmTree.Categories.vb Form1ToolStripMenuItem_Click does.</summary>
     Friend Shared Function OpenFastForm(n As Integer) As frmQuickInfo
         Run(Sub()
                 Dim t = AppSession.MainForm

@@ -35,7 +35,7 @@ Public Class SmallFormsTests
 
     <Fact>
     Public Sub AreaCaptureStartsWithTheCaptureInstructions()
-        ' Screen Capture opened as mnuArea_Click (frmTree.4.vb) does, then Take Capture in area mode.
+        ' Screen Capture opened as mnuArea_Click (frmTree.Favorites.vb) does, then Take Capture in area mode.
         Run(Sub() modDatabase.screenClipMode = 0)
         Post(Sub()
                  Forms.frmScreenCapture.Show()

@@ -201,28 +201,28 @@ Partial Public Class frmTree
                         Select Case myRst.Fields("itemType").Value
                             ' Item type n uses image pair 2n+3 and 2n+4; for example type 5 gives
                             ' 13 and 14. Types outside 0 to 7 keep the default image.
-                            Case 0
+                            Case tItemGroupType.GeneralItem
                                 newNode.ImageIndex = 3
                                 newNode.SelectedImageIndex = 4
-                            Case 1
+                            Case tItemGroupType.WebAddressItem
                                 newNode.ImageIndex = 5
                                 newNode.SelectedImageIndex = 6
-                            Case 2
+                            Case tItemGroupType.Photo
                                 newNode.ImageIndex = 7
                                 newNode.SelectedImageIndex = 8
-                            Case 3
+                            Case tItemGroupType.App
                                 newNode.ImageIndex = 9
                                 newNode.SelectedImageIndex = 10
-                            Case 4
+                            Case tItemGroupType.NoteItem
                                 newNode.ImageIndex = 11
                                 newNode.SelectedImageIndex = 12
-                            Case 5
+                            Case tItemGroupType.ToDoItem
                                 newNode.ImageIndex = 13
                                 newNode.SelectedImageIndex = 14
-                            Case 6
+                            Case tItemGroupType.AccountItem
                                 newNode.ImageIndex = 15
                                 newNode.SelectedImageIndex = 16
-                            Case 7
+                            Case tItemGroupType.EmailItem
                                 newNode.ImageIndex = 17
                                 newNode.SelectedImageIndex = 18
                         End Select

@@ -115,8 +115,8 @@ Partial Public Class frmTree
             nNode.Name = "Fil" & tTag(0).ToString
             nNode.Text = itemName
             nNode.Tag = tTag
-            nNode.ImageIndex = 7
-            nNode.SelectedImageIndex = 8
+            nNode.ImageIndex = tImageIndex.Img
+            nNode.SelectedImageIndex = tImageIndex.Img + 1
             trvMain.Nodes.Find("Dir" & selectedGrpIndex, True)(0).Nodes.Add(nNode)
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
@@ -151,19 +151,19 @@ Partial Public Class frmTree
                 ' The icon index is the item type: 3 item, 5 web, 7 image, 9 app, 11 note, 17
                 ' e-mail. Any other index opens nothing.
                 Select Case trvMain.SelectedNode.ImageIndex
-                    Case 3
+                    Case tImageIndex.Item
                         frmManageItems.ShowDialog()
-                    Case 5
+                    Case tImageIndex.WebItem
                         frmManageWebItems.ShowDialog()
-                    Case 7
+                    Case tImageIndex.Img
                         ' The image form is modeless, so this returns at once while every other
                         ' editor blocks until closed.
                         frmManageImages.Show()
-                    Case 9
+                    Case tImageIndex.App
                         frmManageAppItems.ShowDialog()
-                    Case 11
+                    Case tImageIndex.Note
                         frmManageNotes.ShowDialog()
-                    Case 17
+                    Case tImageIndex.Email
                         frmManageEmails.ShowDialog()
                     Case Else
 
@@ -219,17 +219,17 @@ Partial Public Class frmTree
                 selectedGrpIndex = getNodeNumber(trvMain.SelectedNode.Parent.Name)
                 selectedItemIndex = getNodeNumber(trvMain.SelectedNode.Name)
                 Select Case trvMain.SelectedNode.ImageIndex
-                    Case 3  'items
+                    Case tImageIndex.Item
                         frmManageItems.ShowDialog()
-                    Case 5  'web
+                    Case tImageIndex.WebItem
                         frmManageWebItems.ShowDialog()
-                    Case 7  'image
+                    Case tImageIndex.Img
                         frmManageImages.Show()
-                    Case 9  'apps
+                    Case tImageIndex.App
                         frmManageAppItems.ShowDialog()
-                    Case 11 'notes
+                    Case tImageIndex.Note
                         frmManageNotes.ShowDialog()
-                    Case 17 'emails
+                    Case tImageIndex.Email
                         frmManageEmails.ShowDialog()
                     Case Else
 
@@ -484,7 +484,7 @@ Partial Public Class frmTree
                 selectedGrpIndex = getNodeNumber(trvMain.SelectedNode.Parent.Name)
                 selectedItemIndex = getNodeNumber(trvMain.SelectedNode.Name)
                 Select Case tNode.ImageIndex
-                    Case 3 'items
+                    Case tImageIndex.Item
                         pasteNode = tNode
                         ' 19 marks this node as the one whose password is on the clipboard;
                         ' resetPaste puts it back to 4, the normal selected image of an item (3 +
@@ -496,15 +496,15 @@ Partial Public Class frmTree
                         ' and the clipboard stays cleared.
                         Clipboard.Clear()
                         Clipboard.SetText(mypassword)
-                    Case 5, 9 'web, apps
+                    Case tImageIndex.WebItem, tImageIndex.App
                         ' Tag(3) holds the URL or program path; the shell opens it with the
                         ' associated handler.
                         startDocument(tNode.Tag(3).ToString)
-                    Case 7 'image
+                    Case tImageIndex.Img
                         frmManageImages.Show()
-                    Case 11 'notes
+                    Case tImageIndex.Note
                         frmManageNotes.ShowDialog()
-                    Case 17   'email
+                    Case tImageIndex.Email
                         ' The mailto: prefix hands the address to the default mail program.
                         startDocument(String.Format("mailto:{0}", tNode.Tag(3).ToString))
                     Case Else

@@ -18,7 +18,7 @@ Partial Public Class frmTree
     Friend WithEvents mnaItemType As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents pctClipImage As System.Windows.Forms.PictureBox
 
-    Private Sub mnuFilterGroup_Click(sender As Object, e As EventArgs) Handles mnuFilterClose.Click
+    Private Sub mnuFilterClose_Click(sender As Object, e As EventArgs) Handles mnuFilterClose.Click
         Try
             mnaGroup.DropDown.Close()
         Catch ex As Exception
@@ -338,7 +338,7 @@ Partial Public Class frmTree
         End Try
     End Sub
 
-    Private Sub mnaTerm_DropDownOpening(sender As Object, e As EventArgs) Handles mnaLists.DropDownOpening
+    Private Sub mnaLists_DropDownOpening(sender As Object, e As EventArgs) Handles mnaLists.DropDownOpening
         ' Only the menu being opened stays open; every other filter menu is closed.
         tMenu = sender
         closeotherMenus(tMenu.Name)

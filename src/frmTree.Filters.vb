@@ -1,7 +1,7 @@
 Partial Public Class frmTree
     Inherits System.Windows.Forms.Form
 
-    Dim targetIndex As Integer
+    Dim filterType As Integer
 
     Friend WithEvents ImageList As System.Windows.Forms.ImageList
     Friend WithEvents ContextMenuStrip As System.Windows.Forms.ContextMenuStrip
@@ -28,7 +28,7 @@ Partial Public Class frmTree
         mnuSortByDate.Image = Nothing
         mnuSortByType.Image = Nothing
 
-        Dim tTest As clipNodeSorter = New clipNodeSorter
+        Dim tSorter As clipNodeSorter = New clipNodeSorter
 
         ' Image 3 marks sortASC = 1 and image 4 marks sortASC = -1. A direction other than 0 or 1,
         ' or a parameter outside 0 to 2, leaves the previous groupBy or sortASC in place with no
@@ -62,11 +62,11 @@ Partial Public Class frmTree
             End If
         End If
 
-        tTest.groupBy = groupBy
-        tTest.sortASC = sortASC
+        tSorter.groupBy = groupBy
+        tSorter.sortASC = sortASC
         ' The sorter is attached before loadGroup and loadItems so nodes are ordered as they are
         ' inserted, not re-sorted afterwards.
-        trvMain.TreeViewNodeSorter = tTest
+        trvMain.TreeViewNodeSorter = tSorter
 
         loadGroup()
         loadItems()
@@ -199,7 +199,7 @@ Partial Public Class frmTree
     End Sub
     Private Sub loadFilsFilter(ByVal tSQL As String)
         Try
-            Dim objCol As Object
+            Dim tItemType As Object
             Dim tValue As String = ""
             Dim tMemo As String = ""
 
@@ -238,12 +238,12 @@ Partial Public Class frmTree
                     CStr(myRst.Fields("itemType").Value), CStr(myRst.Fields("customSort").Value), tMemo}
                     nNode.Tag = tFil
 
-                    objCol = myRst.Fields("itemType").Value
+                    tItemType = myRst.Fields("itemType").Value
 
                     ' Each item type uses an image pair: 3 + 2 * type, and that plus one when
                     ' selected. For example, type 4 gives 11 and 12. Other types keep the tree's
                     ' default image.
-                    Select Case objCol
+                    Select Case tItemType
                         Case tItemGroupType.GeneralItem
                             nNode.ImageIndex = 3
                             nNode.SelectedImageIndex = 4
@@ -328,7 +328,7 @@ Partial Public Class frmTree
     ''' <summary>
     ''' Starts at the children of the given node, so the root itself is never flagged.
     ''' </summary>
-    Private Sub gtCheckedNodes(ByVal tNode As TreeNode)
+    Private Sub flagCheckedNodes(ByVal tNode As TreeNode)
         Try
             Dim n As TreeNode
 
@@ -345,7 +345,7 @@ Partial Public Class frmTree
         Try
             ' The filter flags must be written before the reload, because loadTreeByFilter selects
             ' rows by filter = True.
-            gtCheckedNodes(trvMain.Nodes.Item(0))
+            flagCheckedNodes(trvMain.Nodes.Item(0))
             loadTreeByFilter()
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
@@ -398,16 +398,16 @@ Partial Public Class frmTree
             If formLoad Then
             Else
                 ' SelectedItem is typed Object, so reading tID is late-bound.
-                targetIndex = cmbType.SelectedItem.tID
+                filterType = cmbType.SelectedItem.tID
 
                 ' -1 is the "All Types" entry from loadType and restores the full tree.
-                If targetIndex = -1 Then
+                If filterType = -1 Then
                     loadFullTree()
                     trvMain.Nodes.Item(0).Expand()
                     Exit Sub
                 End If
 
-                Dim tSQL As String = "SELECT * FROM Fils WHERE itemType = " & targetIndex & "AND (qDELETED = 0) "
+                Dim tSQL As String = "SELECT * FROM Fils WHERE itemType = " & filterType & "AND (qDELETED = 0) "
                 myCmd.CommandText = tSQL
                 myRst = myCmd.Execute
 
@@ -444,7 +444,7 @@ Partial Public Class frmTree
                     CStr(myRst.Fields("itemType").Value), CStr(myRst.Fields("customSort").Value), tMemo}
                     nNode.Tag = tFil
 
-                    Select Case targetIndex
+                    Select Case filterType
                         Case tItemGroupType.GeneralItem
                             nNode.ImageIndex = 3
                             nNode.SelectedImageIndex = 4
@@ -477,7 +477,7 @@ Partial Public Class frmTree
                     myRst.MoveNext()
                 Loop
 
-                tSQL = "SELECT COUNT(filID) FROM Fils WHERE itemType = " & targetIndex & "AND (qDELETED = 0) "
+                tSQL = "SELECT COUNT(filID) FROM Fils WHERE itemType = " & filterType & "AND (qDELETED = 0) "
                 myCmd.CommandText = tSQL
                 myRst = myCmd.Execute
                 ' The status label shows the database count for this type, not the number of nodes

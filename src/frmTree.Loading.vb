@@ -143,7 +143,7 @@ Partial Public Class frmTree
     ''' </summary>
     Private Sub restoreNode(tNode As TreeNode)
         Try
-            recycleNode(tNode)
+            undeleteNode(tNode)
             loadFullTree()
             trvMain.Nodes(0).Expand()
             ' The entry shows again only if its group is in the tree.

@@ -57,9 +57,9 @@ Partial Public Class frmTree
     ''' searches every level, and nothing changes when there is no match.
     ''' </summary>
     Private Sub mnaMainFavorites_DropDownItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles mnaMainFavorites.DropDownItemClicked, mnaMainFrequent.DropDownItemClicked, mnaMainRecent.DropDownItemClicked
-        Dim mySQL As String = e.ClickedItem.Tag
-        If trvMain.Nodes.Find(mySQL, True).Count > 0 Then
-            trvMain.SelectedNode = trvMain.Nodes.Find(mySQL, True)(0)
+        Dim tKey As String = e.ClickedItem.Tag
+        If trvMain.Nodes.Find(tKey, True).Count > 0 Then
+            trvMain.SelectedNode = trvMain.Nodes.Find(tKey, True)(0)
         End If
     End Sub
 
@@ -167,7 +167,7 @@ Partial Public Class frmTree
         mnaItemType.DropDown.Close()
     End Sub
 
-    Private Sub mnuFindKeyword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuKeywordClose.Click
+    Private Sub mnuKeywordClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuKeywordClose.Click
         mnaKeyWord.DropDown.Close()
     End Sub
 

@@ -142,7 +142,7 @@ Partial Public Class frmTree
     ''' <summary>
     ''' A checked node ends the search for its branch, so the nodes below it are not visited.
     ''' </summary>
-    Private Sub PrintRecursiveSelected(ByVal n As TreeNode)
+    Private Sub FindRecursiveSelected(ByVal n As TreeNode)
         Try
             Dim tn As TreeNode
             If n.Checked = True Then
@@ -150,7 +150,7 @@ Partial Public Class frmTree
                 Exit Sub
             Else
                 For Each tn In n.Nodes
-                    PrintRecursiveSelected(tn)
+                    FindRecursiveSelected(tn)
                 Next
             End If
         Catch ex As Exception
@@ -174,7 +174,7 @@ Partial Public Class frmTree
             End If
             For Each tn In tNode.Nodes
 
-                PrintRecursiveSelected(tn)
+                FindRecursiveSelected(tn)
 
             Next
         Catch ex As Exception

@@ -14,7 +14,7 @@ Partial Public Class frmTree
     ''' <summary>
     ''' Sets qDELETED back to 0 for the group or file behind tNode.
     ''' </summary>
-    Private Sub recycleNode(tNode As TreeNode)
+    Private Sub undeleteNode(tNode As TreeNode)
         Try
             Dim mySQL As String = ""
             ' Node names are "Dir" or "Fil" followed by the row id; the prefix chooses the table

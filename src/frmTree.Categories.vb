@@ -30,8 +30,8 @@ Partial Public Class frmTree
 
             ' The IDs 1 and 2 must match the ones used when the hot keys were registered. The
             ' results are not checked.
-            Dim value As Int32 = UnregisterHotKey(Me.Handle, 1)
-            Dim value1 As Int32 = UnregisterHotKey(Me.Handle, 2)
+            UnregisterHotKey(Me.Handle, 1)
+            UnregisterHotKey(Me.Handle, 2)
 
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
@@ -229,10 +229,9 @@ Partial Public Class frmTree
                         currParent.Nodes.Add(newNode)
                     End If
                     myRst.MoveNext()
-                Catch IndexOutOfRangeException As IndexOutOfRangeException
-                    Dim st As New StackTrace(True)
-                    Dim st1 As New StackTrace(IndexOutOfRangeException, True)
-                    Console.WriteLine(IndexOutOfRangeException.ToString & " Line: " & st1.GetFrame(0).GetFileLineNumber.ToString, "Error")
+                Catch ex As IndexOutOfRangeException
+                    Dim st As New StackTrace(ex, True)
+                    Console.WriteLine(ex.ToString & " Line: " & st.GetFrame(0).GetFileLineNumber.ToString, "Error")
                     myRst.MoveNext()
                 End Try
 

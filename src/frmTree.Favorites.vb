@@ -159,12 +159,10 @@ Partial Public Class frmTree
     End Sub
     Private Function getNowID() As String
         Try
-            Dim i As String
             ' Fields are not zero-padded, so the result length varies: month 3 and day 7
             ' contribute "37", month 11 and day 12 contribute "1112".
-            i = Now.Year.ToString & Now.Month.ToString & Now.Day.ToString _
+            getNowID = Now.Year.ToString & Now.Month.ToString & Now.Day.ToString _
                 & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString
-            getNowID = i
         Catch ex As Exception
             ' On failure a fixed string of nine zeros is returned instead of a time-based one.
             getNowID = "000000000"
@@ -415,7 +413,6 @@ Partial Public Class frmTree
         End Try
     End Sub
     Private Sub getToolTipData(thisNode As TreeNode)
-        Dim betterTooltip As Boolean = True
         Select Case mnuClipboard.Checked
             Case False
                 If getNodeType(thisNode.Name) = "D" OrElse thisNode.Tag(4).ToString <> itemTypes.image Then

@@ -273,8 +273,7 @@ Partial Public Class frmTree
 
                     myRst.MoveNext()
                 Catch ex As System.IndexOutOfRangeException
-                    Dim st As New StackTrace(True)
-                    st = New StackTrace(ex, True)
+                    Dim st As New StackTrace(ex, True)
                     Console.WriteLine(ex.ToString & " Line: " & st.GetFrame(0).GetFileLineNumber.ToString, "Error")
                     myRst.MoveNext()
                 End Try
@@ -473,7 +472,7 @@ Partial Public Class frmTree
 
                     ' In the type view every file goes directly under the root. parentID is kept
                     ' only in the Tag, and the archive and filter flags are not applied.
-                    trvMain.Nodes.Find("Dir" & 0, False)(0).Nodes.Add(nNode)
+                    trvMain.Nodes.Find("Dir0", False)(0).Nodes.Add(nNode)
                     myRst.MoveNext()
                 Loop
 

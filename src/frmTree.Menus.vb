@@ -209,14 +209,13 @@ Partial Public Class frmTree
     End Sub
 
     Private Sub makeOnTop()
-        Dim ret As Long
         ' NOMOVE and NOSIZE make SetWindowPos ignore the zero position and size, so only the
         ' Z-order changes.
         Dim wFlags As Integer = SWP_NOMOVE Or SWP_NOSIZE
         ' Where user32 or its entry point is missing the call throws; TopMost alone then keeps
         ' the window on top.
         Try
-            ret = SetWindowPos(Me.Handle, HWND_TOPMOST, 0, 0, 0, 0, wFlags)
+            SetWindowPos(Me.Handle, HWND_TOPMOST, 0, 0, 0, 0, wFlags)
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
@@ -225,12 +224,11 @@ Partial Public Class frmTree
     End Sub
 
     Private Sub undoOnTop()
-        Dim ret As Long
         Dim wFlags As Integer = SWP_NOMOVE Or SWP_NOSIZE
 
         Me.TopMost = False
         Try
-            ret = SetWindowPos(Me.Handle, HWND_NOTOPMOST, 0, 0, 0, 0, wFlags)
+            SetWindowPos(Me.Handle, HWND_NOTOPMOST, 0, 0, 0, 0, wFlags)
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
             Console.WriteLine("---------------------")
@@ -536,8 +534,7 @@ Partial Public Class frmTree
                         ' written to the console only; the loop still moves on.
                         cmbClipboardResults.Items.Add(New tDirEntries(CType(myRst.Fields("clipValue25").Value, String), CType(myRst.Fields("clipID").Value, String)))
                     Catch ex As InvalidCastException
-                        Dim st As New StackTrace(True)
-                        st = New StackTrace(ex, True)
+                        Dim st As New StackTrace(ex, True)
                         Console.WriteLine(ex.ToString & " Line: " & st.GetFrame(0).GetFileLineNumber().ToString, "Error")
                     End Try
                     myRst.MoveNext()

@@ -491,7 +491,6 @@ Partial Public Class frmTree
                         ' 1).
                         pasteNode.SelectedImageIndex = 19
                         Dim mypassword As String = tNode.Tag(3).ToString
-                        Dim myNode As String = tNode.Name
                         ' Clipboard.SetText throws on an empty password; the Catch below takes it,
                         ' and the clipboard stays cleared.
                         Clipboard.Clear()

@@ -143,8 +143,7 @@ Public Class frmCutPaste
         ' * if a dir is checked the object need only be moved up one time
         ' * check each prior node back for Checked
         '
-        Dim tP As New TreeNode
-        tP = tnode
+        Dim tP As TreeNode = tnode
         Dim P As Boolean = False
         ' Relies on the root being named "Dir0". If no ancestor has that name, Parent becomes
         ' Nothing and the caller's catch ends the pass. The walk starts at the parent, so tnode's

@@ -34,8 +34,7 @@ Public Class frmPreDragDrop
                     generalDragDropImage = Image.FromFile(tNode.Tag(3).ToString)
                 Else
                     If tdata.GetDataPresent(DataFormats.Bitmap) Then
-                        Dim newImage As Image = CType(tdata.GetData(DataFormats.Bitmap), Image)
-                        generalDragDropImage = newImage
+                        generalDragDropImage = CType(tdata.GetData(DataFormats.Bitmap), Image)
                     ElseIf tdata.GetDataPresent(DataFormats.FileDrop) Then
                         Dim filenames As String() = CType(tdata.GetData(DataFormats.FileDrop), String())
                         ' Each matching file overwrites the previous one, so the last image file

@@ -16,9 +16,7 @@ Module modDirCombo
         ''' A combo box shows this text, so only the name appears.
         ''' </summary>
         Public Overrides Function ToString() As String
-            Dim vReturn As String = Me.tName
-
-            Return vReturn
+            Return Me.tName
         End Function
     End Class
 

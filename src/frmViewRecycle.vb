@@ -205,17 +205,17 @@ Public Class frmViewRecycle
             Select Case trvRecycle.SelectedNode.ImageIndex
                 Case 1 'Group
                     frmManageGroups.ShowDialog()
-                Case 3 'general item
+                Case tImageIndex.Item
                     frmManageItems.ShowDialog()
-                Case 5 'web item
+                Case tImageIndex.WebItem
                     frmManageWebItems.ShowDialog()
-                Case 7 'photo
+                Case tImageIndex.Img
                     frmManageImages.Show()
-                Case 9 'app
+                Case tImageIndex.App
                     frmManageAppItems.ShowDialog()
-                Case 11 'Note
+                Case tImageIndex.Note
                     frmManageNotes.ShowDialog()
-                Case 17 'Email item 
+                Case tImageIndex.Email
                     frmManageEmails.ShowDialog()
 
             End Select

@@ -256,7 +256,7 @@ Public Class frmViewRecycle
     ''' Deletes this node's row first, then every descendant, depth first. Only rows with a node in
     ''' this tree are touched.
     ''' </summary>
-    Private Sub PrintRecursive(ByVal n As TreeNode)
+    Private Sub deleteRecursive(ByVal n As TreeNode)
         Dim tSQL As String
         Try
             If Mid(n.Name, 1, 1) = "D" Then
@@ -271,7 +271,7 @@ Public Class frmViewRecycle
             End If
 
             For Each subNode As TreeNode In n.Nodes
-                PrintRecursive(subNode)
+                deleteRecursive(subNode)
             Next
 
         Catch ex As Exception
@@ -288,7 +288,7 @@ Public Class frmViewRecycle
 
         Try
             For Each n As TreeNode In tNode.Nodes
-                PrintRecursive(n)
+                deleteRecursive(n)
             Next
 
             If Mid(tNode.Name, 1, 1) = "D" Then

@@ -11,7 +11,7 @@ Module modCutPaste
 
     Private listofchildren As String
 
-    Public Sub subRecursive(ByVal n As TreeNode)
+    Public Sub subGreyoutNode(ByVal n As TreeNode)
         Try
             If n.Checked Then
                 If opType = "Cut" Then
@@ -23,7 +23,7 @@ Module modCutPaste
                 End If
             End If
             For Each tNode As TreeNode In n.Nodes
-                subRecursive(tNode)
+                subGreyoutNode(tNode)
             Next
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")
@@ -47,7 +47,7 @@ Module modCutPaste
                 End If
             End If
             For Each chNode As TreeNode In tNode.Nodes
-                subRecursive(chNode)
+                subGreyoutNode(chNode)
             Next
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")

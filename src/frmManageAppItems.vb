@@ -175,7 +175,7 @@ Public Class frmManageAppItems
 #Region "Form Load and Closing"
 
     'Things to do when Form is closing
-    Private Sub frmManageItems_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
+    Private Sub frmManageAppItems_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
         Try
             ' Disposing on Closing means this instance is never shown again. Cancel's Close also
             ' ends here.
@@ -190,7 +190,7 @@ Public Class frmManageAppItems
     End Sub
 
     'Things to do when form is loading
-    Private Sub frmManageItems_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmManageAppItems_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' The dialog is positioned relative to frmTree before initVars fills the fields.
             setInitLocation(Me, frmTree, 80, 100)

@@ -142,7 +142,7 @@ Public Class frmManageEmails
     ''' <summary>
     ''' The form is disposed on closing, so an instance is never shown twice.
     ''' </summary>
-    Private Sub frmManageItems_Closing( sender As Object,  e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub frmManageEmails_Closing( sender As Object,  e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Try
             ' Disposed once the dialog's message loop has ended: Mono never leaves the loop of a
             ' form disposed while it closes.
@@ -153,7 +153,7 @@ Public Class frmManageEmails
         End Try
     End Sub
 
-    Private Sub frmManageItems_Load( sender As Object,  e As EventArgs) Handles MyBase.Load
+    Private Sub frmManageEmails_Load( sender As Object,  e As EventArgs) Handles MyBase.Load
         Try
             setInitLocation(Me, frmTree, 80, 100)
             initVars()

@@ -127,7 +127,7 @@ Public Class frmManageWebItems
         End Try
     End Sub
 
-    Private Sub frmManageItems_Closing(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
+    Private Sub frmManageWebItems_Closing(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
         Try
             ' Closing the form disposes it, so a closed instance cannot be shown again.
             ' Disposed once the dialog's message loop has ended: Mono never leaves the loop of a
@@ -139,7 +139,7 @@ Public Class frmManageWebItems
         End Try
     End Sub
 
-    Private Sub frmManageItems_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmManageWebItems_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             setInitLocation(Me, frmTree, 80, 100)
             initVars()

@@ -28,7 +28,7 @@ Partial Class frmManageAppItems
         Me.txtValue = New System.Windows.Forms.TextBox()
         Me.txtName = New System.Windows.Forms.TextBox()
         Me.lblName = New System.Windows.Forms.Label()
-        Me.lblCategory = New System.Windows.Forms.Label()
+        Me.lblValue = New System.Windows.Forms.Label()
         Me.btnOK = New System.Windows.Forms.Button()
         Me.btnLocation = New System.Windows.Forms.Button()
         Me.OpenFileDialog = New System.Windows.Forms.OpenFileDialog()
@@ -49,7 +49,7 @@ Partial Class frmManageAppItems
         Me.TableLayoutPanel1.Controls.Add(Me.txtValue, 3, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.txtName, 3, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.lblName, 1, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.lblCategory, 1, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblValue, 1, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.btnOK, 1, 2)
         Me.TableLayoutPanel1.Controls.Add(Me.btnLocation, 5, 1)
         Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Top
@@ -114,17 +114,17 @@ Partial Class frmManageAppItems
         Me.lblName.TabIndex = 1
         Me.lblName.Text = "Name"
         '
-        'lblCategory
+        'lblValue
         '
-        Me.lblCategory.AutoSize = True
-        Me.TableLayoutPanel1.SetColumnSpan(Me.lblCategory, 2)
-        Me.lblCategory.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.lblCategory.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
-        Me.lblCategory.Location = New System.Drawing.Point(23, 44)
-        Me.lblCategory.Name = "lblCategory"
-        Me.lblCategory.Size = New System.Drawing.Size(74, 34)
-        Me.lblCategory.TabIndex = 3
-        Me.lblCategory.Text = "Location"
+        Me.lblValue.AutoSize = True
+        Me.TableLayoutPanel1.SetColumnSpan(Me.lblValue, 2)
+        Me.lblValue.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblValue.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
+        Me.lblValue.Location = New System.Drawing.Point(23, 44)
+        Me.lblValue.Name = "lblValue"
+        Me.lblValue.Size = New System.Drawing.Size(74, 34)
+        Me.lblValue.TabIndex = 3
+        Me.lblValue.Text = "Location"
         '
         'btnOK
         '
@@ -176,7 +176,7 @@ Partial Class frmManageAppItems
 
     End Sub
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents lblCategory As System.Windows.Forms.Label
+    Friend WithEvents lblValue As System.Windows.Forms.Label
     Friend WithEvents txtName As System.Windows.Forms.TextBox
     Friend WithEvents lblName As System.Windows.Forms.Label
     Friend WithEvents btnOK As System.Windows.Forms.Button

@@ -28,7 +28,7 @@ Partial Class frmManageEmails
         Me.txtValue = New System.Windows.Forms.TextBox()
         Me.txtName = New System.Windows.Forms.TextBox()
         Me.lblName = New System.Windows.Forms.Label()
-        Me.lblCategory = New System.Windows.Forms.Label()
+        Me.lblValue = New System.Windows.Forms.Label()
         Me.btnOK = New System.Windows.Forms.Button()
         Me.TableLayoutPanel1.SuspendLayout()
         Me.SuspendLayout()
@@ -45,7 +45,7 @@ Partial Class frmManageEmails
         Me.TableLayoutPanel1.Controls.Add(Me.txtValue, 2, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.txtName, 2, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.lblName, 1, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.lblCategory, 1, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblValue, 1, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.btnOK, 1, 2)
         Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Top
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 0)
@@ -106,15 +106,15 @@ Partial Class frmManageEmails
         Me.lblName.TabIndex = 1
         Me.lblName.Text = "Name"
         '
-        'lblCategory
+        'lblValue
         '
-        Me.lblCategory.AutoSize = True
-        Me.lblCategory.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
-        Me.lblCategory.Location = New System.Drawing.Point(23, 44)
-        Me.lblCategory.Name = "lblCategory"
-        Me.lblCategory.Size = New System.Drawing.Size(39, 17)
-        Me.lblCategory.TabIndex = 3
-        Me.lblCategory.Text = "Email"
+        Me.lblValue.AutoSize = True
+        Me.lblValue.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
+        Me.lblValue.Location = New System.Drawing.Point(23, 44)
+        Me.lblValue.Name = "lblValue"
+        Me.lblValue.Size = New System.Drawing.Size(39, 17)
+        Me.lblValue.TabIndex = 3
+        Me.lblValue.Text = "Email"
         '
         'btnOK
         '
@@ -151,6 +151,6 @@ Partial Class frmManageEmails
     Friend WithEvents txtValue As TextBox
     Friend WithEvents txtName As TextBox
     Friend WithEvents lblName As Label
-    Friend WithEvents lblCategory As Label
+    Friend WithEvents lblValue As Label
     Friend WithEvents btnOK As Button
 End Class

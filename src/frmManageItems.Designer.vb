@@ -24,7 +24,7 @@ Partial Class frmManageItems
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmManageItems))
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
-        Me.lblCategory = New System.Windows.Forms.Label()
+        Me.lblValue = New System.Windows.Forms.Label()
         Me.btnOK = New System.Windows.Forms.Button()
         Me.txtValue = New System.Windows.Forms.TextBox()
         Me.txtName = New System.Windows.Forms.TextBox()
@@ -42,7 +42,7 @@ Partial Class frmManageItems
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 21.78388!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 28.05048!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 13.0!))
-        Me.TableLayoutPanel1.Controls.Add(Me.lblCategory, 1, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblValue, 1, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.btnOK, 1, 3)
         Me.TableLayoutPanel1.Controls.Add(Me.txtValue, 2, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.txtName, 2, 0)
@@ -61,15 +61,15 @@ Partial Class frmManageItems
         Me.TableLayoutPanel1.Size = New System.Drawing.Size(364, 161)
         Me.TableLayoutPanel1.TabIndex = 3
         '
-        'lblCategory
+        'lblValue
         '
-        Me.lblCategory.AutoSize = True
-        Me.lblCategory.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
-        Me.lblCategory.Location = New System.Drawing.Point(23, 47)
-        Me.lblCategory.Name = "lblCategory"
-        Me.lblCategory.Size = New System.Drawing.Size(39, 17)
-        Me.lblCategory.TabIndex = 12
-        Me.lblCategory.Text = "Value"
+        Me.lblValue.AutoSize = True
+        Me.lblValue.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
+        Me.lblValue.Location = New System.Drawing.Point(23, 47)
+        Me.lblValue.Name = "lblValue"
+        Me.lblValue.Size = New System.Drawing.Size(39, 17)
+        Me.lblValue.TabIndex = 12
+        Me.lblValue.Text = "Value"
         '
         'btnOK
         '
@@ -164,5 +164,5 @@ Partial Class frmManageItems
     Friend WithEvents btnCancel As Button
     Friend WithEvents btnOK As Button
     Friend WithEvents txtName As TextBox
-    Friend WithEvents lblCategory As Label
+    Friend WithEvents lblValue As Label
 End Class

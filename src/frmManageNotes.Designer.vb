@@ -23,7 +23,7 @@ Partial Class frmManageNotes
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
-        Me.lblCategory = New System.Windows.Forms.Label()
+        Me.lblValue = New System.Windows.Forms.Label()
         Me.btnOK = New System.Windows.Forms.Button()
         Me.txtValue = New System.Windows.Forms.TextBox()
         Me.txtName = New System.Windows.Forms.TextBox()
@@ -41,7 +41,7 @@ Partial Class frmManageNotes
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 21.78388!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 28.05048!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 13.0!))
-        Me.TableLayoutPanel1.Controls.Add(Me.lblCategory, 1, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblValue, 1, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.btnOK, 1, 3)
         Me.TableLayoutPanel1.Controls.Add(Me.txtValue, 2, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.txtName, 2, 0)
@@ -60,15 +60,15 @@ Partial Class frmManageNotes
         Me.TableLayoutPanel1.Size = New System.Drawing.Size(364, 281)
         Me.TableLayoutPanel1.TabIndex = 3
         '
-        'lblCategory
+        'lblValue
         '
-        Me.lblCategory.AutoSize = True
-        Me.lblCategory.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
-        Me.lblCategory.Location = New System.Drawing.Point(23, 47)
-        Me.lblCategory.Name = "lblCategory"
-        Me.lblCategory.Size = New System.Drawing.Size(36, 17)
-        Me.lblCategory.TabIndex = 12
-        Me.lblCategory.Text = "Note"
+        Me.lblValue.AutoSize = True
+        Me.lblValue.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
+        Me.lblValue.Location = New System.Drawing.Point(23, 47)
+        Me.lblValue.Name = "lblValue"
+        Me.lblValue.Size = New System.Drawing.Size(36, 17)
+        Me.lblValue.TabIndex = 12
+        Me.lblValue.Text = "Note"
         '
         'btnOK
         '
@@ -160,5 +160,5 @@ Partial Class frmManageNotes
     Friend WithEvents btnCancel As Button
     Friend WithEvents btnOK As Button
     Friend WithEvents txtName As TextBox
-    Friend WithEvents lblCategory As Label
+    Friend WithEvents lblValue As Label
 End Class

@@ -26,7 +26,7 @@ Partial Class frmManageWebItems
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmManageWebItems))
         Me.lblName = New System.Windows.Forms.Label()
-        Me.lblCategory = New System.Windows.Forms.Label()
+        Me.lblValue = New System.Windows.Forms.Label()
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
         Me.txtValue = New System.Windows.Forms.TextBox()
         Me.btnCancel = New System.Windows.Forms.Button()
@@ -45,15 +45,15 @@ Partial Class frmManageWebItems
         Me.lblName.TabIndex = 1
         Me.lblName.Text = "Name"
         '
-        'lblCategory
+        'lblValue
         '
-        Me.lblCategory.AutoSize = True
-        Me.lblCategory.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
-        Me.lblCategory.Location = New System.Drawing.Point(23, 45)
-        Me.lblCategory.Name = "lblCategory"
-        Me.lblCategory.Size = New System.Drawing.Size(56, 17)
-        Me.lblCategory.TabIndex = 3
-        Me.lblCategory.Text = "Address"
+        Me.lblValue.AutoSize = True
+        Me.lblValue.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
+        Me.lblValue.Location = New System.Drawing.Point(23, 45)
+        Me.lblValue.Name = "lblValue"
+        Me.lblValue.Size = New System.Drawing.Size(56, 17)
+        Me.lblValue.TabIndex = 3
+        Me.lblValue.Text = "Address"
         '
         'TableLayoutPanel1
         '
@@ -69,7 +69,7 @@ Partial Class frmManageWebItems
         Me.TableLayoutPanel1.Controls.Add(Me.btnOK, 1, 2)
         Me.TableLayoutPanel1.Controls.Add(Me.txtName, 2, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.lblName, 1, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.lblCategory, 1, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblValue, 1, 1)
         Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Top
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 0)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
@@ -150,7 +150,7 @@ Partial Class frmManageWebItems
 
     End Sub
 
-    Friend WithEvents lblCategory As Label
+    Friend WithEvents lblValue As Label
     Friend WithEvents lblName As Label
     Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
     Friend WithEvents txtValue As TextBox

@@ -78,7 +78,7 @@ Public Class frmManageEmails
             inputAction = tAction.addItem
 
             Dim SQL As String = "INSERT INTO Fils (parentID, filLabel, filValue, itemType) VALUES ( " &
-               selectedGrpIndex & ",'" & Replace(itemName, "'", "''") & "','" & itemValue & "' , " & 7 & ")"
+               selectedGrpIndex & ",'" & Replace(itemName, "'", "''") & "','" & itemValue & "' , " & itemTypes.email & ")"
 
             myCmd.CommandText = SQL
 

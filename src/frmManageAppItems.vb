@@ -352,8 +352,7 @@ Public Class frmManageAppItems
             Dim MyFileFolderDialog As New FileFolderDialog
             ' The location text is replaced with SelectedPath once the dialog closes with OK.
             If MyFileFolderDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
-            Dim SelectedFile As String = MyFileFolderDialog.SelectedPath
-            txtValue.Text = SelectedFile
+            txtValue.Text = MyFileFolderDialog.SelectedPath
 
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")

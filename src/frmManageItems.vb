@@ -38,10 +38,10 @@ Public Class frmManageItems
                 Select Case inputAction
                     Case tAction.addItem
                         addItemDB()
-                        frmTree.addToTree(3) 'Node level
+                        frmTree.addToTree(3) 'Basic item image
                     Case tAction.addClip
                         addItemDB()
-                        frmTree.addToTree(3) 'Node level 
+                        frmTree.addToTree(3) 'Basic item image
                     Case tAction.editItem
                         editItemDB()
                         frmTree.editTree()

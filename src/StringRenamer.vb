@@ -53,7 +53,7 @@ Public Class StringRenamer
             Case StringCase.Title
                 ' An empty Text makes First() throw InvalidOperationException. Example: "hELLO
                 ' wORLD" becomes "Hello world".
-                Return CChar(Char.ToUpper(Text.First())) & Text.Substring(1).ToLower
+                Return Char.ToUpper(Text.First()) & Text.Substring(1).ToLower
 
             Case StringCase.Word
                 ' ToTitleCase leaves all-uppercase words unchanged, so the text is lowered
@@ -63,11 +63,11 @@ Public Class StringRenamer
             Case StringCase.Camel_Lower
                 ' Spaces are removed after title-casing, and the first character is then
                 ' forced lower. Example: "hello world" becomes "helloWorld".
-                Return CChar(Char.ToLower(Text.First())) & _
+                Return Char.ToLower(Text.First()) & _
                 Globalization.CultureInfo.InvariantCulture.TextInfo.ToTitleCase(Text.ToLower).Replace(" ", String.Empty).Substring(1)
 
             Case StringCase.Camel_Upper
-                Return CChar(Char.ToUpper(Text.First())) & _
+                Return Char.ToUpper(Text.First()) & _
                 Globalization.CultureInfo.InvariantCulture.TextInfo.ToTitleCase(Text.ToLower).Replace(" ", String.Empty).Substring(1)
 
             Case StringCase.Mixed_TitleLower
@@ -75,8 +75,8 @@ Public Class StringRenamer
                 ' Characters are handled in pairs. On an odd length, Text(i + 1) throws, and
                 ' the catch appends only the last character. Example: "abc" becomes "aBc".
                 For i As Integer = 0 To Text.Length - 1 Step 2
-                    Try : output &= CChar(Char.ToLower(Text(i))) & CChar(Char.ToUpper(Text(i + 1)))
-                    Catch ex As IndexOutOfRangeException : output &= CChar(Char.ToLower(Text(i)))
+                    Try : output &= Char.ToLower(Text(i)) & Char.ToUpper(Text(i + 1))
+                    Catch ex As IndexOutOfRangeException : output &= Char.ToLower(Text(i))
                     End Try
                 Next
 
@@ -86,8 +86,8 @@ Public Class StringRenamer
                 output = String.Empty
                 ' Example: "abc" becomes "AbC".
                 For i As Integer = 0 To Text.Length - 1 Step 2
-                    Try : output &= CChar(Char.ToUpper(Text(i))) & CChar(Char.ToLower(Text(i + 1)))
-                    Catch ex As IndexOutOfRangeException : output &= CChar(Char.ToUpper(Text(i)))
+                    Try : output &= Char.ToUpper(Text(i)) & Char.ToLower(Text(i + 1))
+                    Catch ex As IndexOutOfRangeException : output &= Char.ToUpper(Text(i))
                     End Try
                 Next
 
@@ -116,7 +116,7 @@ Public Class StringRenamer
                 For Each w As String In Text.Split
                     ' Consecutive spaces yield an empty word, which stays empty.
                     ' Example: "hello" becomes "hELLO ".
-                    output &= If(w = "", "", CChar(Char.ToLower(w.First)) & w.Substring(1).ToUpper) & " "
+                    output &= If(w = "", "", Char.ToLower(w.First) & w.Substring(1).ToUpper) & " "
                 Next
 
                 Return output

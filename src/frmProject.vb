@@ -604,7 +604,7 @@ Public Class frmProject
             Dim gridBox As DataGridView = CType(sender, DataGridView)
             Dim inew As Font
             Dim cell As DataGridViewCell
-            inew = CType(gridBox.DefaultCellStyle.Font, Font)
+            inew = gridBox.DefaultCellStyle.Font
             Dim currentStyle As System.Drawing.FontStyle
 
             ' Only the done column (index 0) changes the font of the name cell.

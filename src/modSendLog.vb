@@ -22,7 +22,7 @@ Module modSendLog
             Dim data() As Byte = encoder.GetBytes(contents)
 
             ' The remote name joins the computer ID and getNowID().
-            Dim request As FtpWebRequest = FtpWebRequest.Create("ftp://logs.example/errlog" + CStr(frmAbout.GetComputerID) + "-" + getNowID() + ".txt")
+            Dim request As FtpWebRequest = FtpWebRequest.Create("ftp://logs.example/errlog" + frmAbout.GetComputerID + "-" + getNowID() + ".txt")
             request.Method = WebRequestMethods.Ftp.UploadFile
             ' ContentLength must equal the byte count written to the stream below.
             request.ContentLength = data.Length

@@ -17,8 +17,8 @@ Imports System.Threading
 ''' </summary>
 Module modDatabase
     ''' <summary>
-    ''' hk2_Press compares item types as raw numbers (0 to 4 and 7, with 5 and 6 treated as groups),
-    ''' so these values must not be renumbered.
+    ''' The values are the stored Fils.itemType numbers (hk2_Press treats 5 and 6 as groups), so
+    ''' they must not be renumbered.
     ''' </summary>
     Enum itemTypes
         root = -2
@@ -148,7 +148,7 @@ Module modDatabase
                 Select Case CType(frmTree.trvMain.SelectedNode.Tag(4).ToString(), Integer)
                     Case 5, 6
                         'do nothing for groups
-                    Case 0, 1, 3, 7
+                    Case itemTypes.basic, itemTypes.website, itemTypes.file, itemTypes.email
                         'for basic, website, file, email => use clipboard
                         Clipboard.SetText(frmTree.trvMain.SelectedNode.Tag(3).ToString())
                         Console.WriteLine("0,1,3,7 text is " & frmTree.trvMain.SelectedNode.Tag(3).ToString())
@@ -163,7 +163,7 @@ Module modDatabase
                         ' The clipboard is cleared after each paste, so whatever it held before the
                         ' hotkey is not restored.
                         Clipboard.Clear()
-                    Case 4
+                    Case itemTypes.note
                         'for notes
                         Clipboard.SetText(frmTree.trvMain.SelectedNode.Tag(6).ToString())
                         SetActiveWindow(currentWindowHandle)
@@ -171,7 +171,7 @@ Module modDatabase
                         Thread.Sleep(500)
                         SendKeys.SendWait("^v")
                         Clipboard.Clear()
-                    Case 2
+                    Case itemTypes.image
                         'for image
                         Clipboard.SetImage(Image.FromFile(frmTree.trvMain.SelectedNode.Tag(3).ToString()))
                         SetActiveWindow(currentWindowHandle)
@@ -667,7 +667,7 @@ Module modDatabase
             ' deleted.
             tSQL = "Select TOP " & CType(maxClipItems, String) & " * FROM Clipboard ORDER BY clipID DESC"
             myCmd.CommandText = tSQL
-            myRst.Open(tSQL, myConn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly, 1)
+            myRst.Open(tSQL, myConn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly, ADODB.CommandTypeEnum.adCmdText)
 
             myRst.MoveLast()
             i = myRst.Fields(0).Value

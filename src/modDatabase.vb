@@ -688,12 +688,11 @@ Module modDatabase
         End Try
     End Sub
     ''' <summary>
-    ''' The parameter hides the module-level selectedItemIndex of the same name. Single quotes are
-    ''' doubled for the Jet string literals.
+    ''' Single quotes are doubled for the Jet string literals.
     ''' </summary>
-    Public Sub updateFavoriteLabel(ByVal tName As String, ByVal tType As String, ByVal selectedItemIndex As Integer)
+    Public Sub updateFavoriteLabel(ByVal tName As String, ByVal tType As String, ByVal tID As Integer)
         Try
-            Dim tSQL As String = "UPDATE Favorites SET tLabel = '" & Replace(tName, "'", "''") & "' WHERE tID = " & selectedItemIndex & " AND tType = '" & Replace(tType, "'", "''") & "'"
+            Dim tSQL As String = "UPDATE Favorites SET tLabel = '" & Replace(tName, "'", "''") & "' WHERE tID = " & tID & " AND tType = '" & Replace(tType, "'", "''") & "'"
             myCmd.CommandText = tSQL
             myRst = myCmd.Execute
         Catch ex As Exception
@@ -819,7 +818,7 @@ Module modDatabase
             errLogFile.WriteLine(ex.ToString())
         End Try
     End Sub
-    Private Sub PrintSortRecursive(ByVal n As TreeNode)
+    Private Sub saveSortRecursive(ByVal n As TreeNode)
         Try
             Dim tSQL As String
             '---------------------------------------------------------------------------------
@@ -836,7 +835,7 @@ Module modDatabase
             End If
 
             For Each child As TreeNode In n.Nodes
-                PrintSortRecursive(child)
+                saveSortRecursive(child)
             Next
         Catch ex As Exception
             Console.WriteLine(ex.ToString(), "Error")
@@ -870,7 +869,7 @@ Module modDatabase
         Try
             ' The starting node's own customSort is not written, only those of its descendants.
             For Each n As TreeNode In tNode.Nodes
-                PrintSortRecursive(n)
+                saveSortRecursive(n)
             Next
         Catch ex As Exception
             Console.WriteLine(ex.ToString(), "Error")

@@ -198,8 +198,6 @@ Module modDatabase
 
     Public Sub dbInit()
         Try
-            Dim tPath As String = Application.StartupPath
-
             ' The -1 option opens the connection synchronously. myCmd is then bound to it for
             ' every text command in this module.
             myConn.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source= " & Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Easy Keep Lite.mdb", "", "", -1)

@@ -4,19 +4,19 @@ Module modFolderSize
     ''' Only files directly in the folder are summed. If the folder can't be read, the result is 0.
     ''' </summary>
     Public Function getFolderSize(ByVal tDirectory As String) As Double
-        Dim tDirectorySize As Double = 0, d As FileInfo
-        Dim tImageSize As Double
+        Dim tDirectorySize As Double = 0, tFile As FileInfo
+        Dim tBytes As Double
         Try
             Dim DirInfo As New DirectoryInfo(tDirectory)
-            For Each d In DirInfo.GetFiles
+            For Each tFile In DirInfo.GetFiles
 
-                    tImageSize = tImageSize + d.Length
+                    tBytes = tBytes + tFile.Length
 
 
             Next
             ' Converts bytes to megabytes rounded to two places; for example, 3,670,016 bytes
             ' gives 3.5.
-            tDirectorySize = Math.Round(tImageSize / 1024 ^ 2, 2)
+            tDirectorySize = Math.Round(tBytes / 1024 ^ 2, 2)
 
         Catch ex As Exception
             Console.WriteLine(ex.ToString, "Error")

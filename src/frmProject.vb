@@ -11,14 +11,14 @@ Public Class frmProject
     Dim nGroupbox As GroupBox
     Dim nDataGrid As DataGridView
     Dim tDataGrid As DataGridView
-    Dim nRsizeControl As ResizeableControl
+    Dim nResizeControl As ResizeableControl
     Dim tGroupbox As GroupBox
     Dim nStatusStrip As StatusStrip
 
     ''' <summary>
     ''' Counter for boxes added in this session. It names new boxes and the columns of every grid.
     ''' </summary>
-    Dim tName As Integer = 0
+    Dim boxCount As Integer = 0
     ''' <summary>
     ''' Numeric suffix of the box last clicked. It is used to find that box's grid.
     ''' </summary>
@@ -40,12 +40,12 @@ Public Class frmProject
 
         Try
             pnlContainer.SuspendLayout()
-            tName += 1
+            boxCount += 1
 
             nDataGrid = New DataGridView ' create new data gridview for groupbox
             'SUB:-      new gridview name
             If qNew = True Then
-                nDataGrid.Name = "DataGrid" & Convert.ToString(tName)
+                nDataGrid.Name = "DataGrid" & Convert.ToString(boxCount)
             Else
                 ' Reuses the number of the saved box name (myRst(2), e.g. "GroupBox3" gives "3")
                 ' so grid, box and status strip keep matching suffixes across restarts.
@@ -67,7 +67,7 @@ Public Class frmProject
             ' Column order is fixed: 0 done flag, 1 name, 2 listID, 3 itemID. Code throughout this
             ' form reads cells by these indexes.
             Dim chkDoneCol As New DataGridViewCheckBoxColumn
-            chkDoneCol.Name = "chkDone" & Convert.ToString(tName)
+            chkDoneCol.Name = "chkDone" & Convert.ToString(boxCount)
             chkDoneCol.HeaderText = "Done"
             chkDoneCol.Width = 80
             chkDoneCol.FalseValue = False
@@ -77,7 +77,7 @@ Public Class frmProject
             nDataGrid.Columns.Add(chkDoneCol)
 
             Dim txtValueCol As New DataGridViewTextBoxColumn
-            txtValueCol.Name = "txtValue" & Convert.ToString(tName)
+            txtValueCol.Name = "txtValue" & Convert.ToString(boxCount)
             txtValueCol.HeaderText = "Name"
             txtValueCol.MaxInputLength = 50 ' limit input to 50
             If qNew = True Then
@@ -92,13 +92,13 @@ Public Class frmProject
             nDataGrid.Columns.Add(txtValueCol)
 
             Dim listIDCol As New DataGridViewTextBoxColumn
-            listIDCol.Name = "listID" & Convert.ToString(tName)
+            listIDCol.Name = "listID" & Convert.ToString(boxCount)
             listIDCol.Width = tempWidth
             listIDCol.Visible = False
             nDataGrid.Columns.Add(listIDCol)
 
             Dim itemIDCol As New DataGridViewTextBoxColumn
-            itemIDCol.Name = "itemID" & Convert.ToString(tName)
+            itemIDCol.Name = "itemID" & Convert.ToString(boxCount)
             itemIDCol.Width = tempWidth
             itemIDCol.Visible = False
             nDataGrid.Columns.Add(itemIDCol)
@@ -117,8 +117,8 @@ Public Class frmProject
             nGroupbox.ContextMenuStrip = cmsGroupBox
 
             If qNew = True Then
-                nGroupbox.Name = "GroupBox" & Convert.ToString(tName)
-                nGroupbox.Text = "List " & Convert.ToString(tName)
+                nGroupbox.Name = "GroupBox" & Convert.ToString(boxCount)
+                nGroupbox.Text = "List " & Convert.ToString(boxCount)
                 nGroupbox.Left = 10
                 nGroupbox.Top = 50
                 nGroupbox.Height = GroupBox0.Height
@@ -150,13 +150,13 @@ Public Class frmProject
 
             nStatusStrip = New StatusStrip
             If qNew = True Then
-                nStatusStrip.Name = "StatusStrip" & Convert.ToString(tName)
+                nStatusStrip.Name = "StatusStrip" & Convert.ToString(boxCount)
             Else
                 nStatusStrip.Name = "StatusStrip" & Mid(myRst(2).Value, 9)
             End If
 
             Dim lblRows = New ToolStripStatusLabel()
-            lblRows.Name = "lblNotify" & Convert.ToString(tName)
+            lblRows.Name = "lblNotify" & Convert.ToString(boxCount)
             lblRows.Text = ""
             lblRows.Image = ImageList.Images(1)
 
@@ -171,7 +171,7 @@ Public Class frmProject
             nGroupbox.Visible = True
             AddHandler nGroupbox.MouseDown, AddressOf toFront
 
-            nRsizeControl = New ResizeableControl(nGroupbox)
+            nResizeControl = New ResizeableControl(nGroupbox)
             pnlContainer.Controls.Add(nGroupbox)
             nGroupbox.Controls.Add(nDataGrid)
             nGroupbox.Controls.Add(nStatusStrip)
@@ -183,7 +183,7 @@ Public Class frmProject
             ' box added last.
             tGroupbox = nGroupbox
             ' A new list starts with one row, stored by Add Item so that Save finds its itemID.
-            If qNew = True Then activeBox = tName : AddListItem()
+            If qNew = True Then activeBox = boxCount : AddListItem()
 
             pnlContainer.ResumeLayout()
 

@@ -1,6 +1,6 @@
 Public Class frmOptions
   Dim formLoad As Boolean = False, hotkeyChanged As Boolean = False, spaceCalculated As Boolean = False
-  Dim lSymbols As Object = New List(Of String)
+  Dim lSymbols As New List(Of String)
 
   ''' <summary>
   ''' Shows or hides the favourites menu at once as a preview. Exit restores the saved setting.
@@ -330,10 +330,10 @@ Public Class frmOptions
       If thotKey1 <> cmbKey1.Text Then
         hk1.Dispose()
         hk2.Dispose()
-        Dim myHotKey As KeysConverter = New KeysConverter()
+        Dim converter As KeysConverter = New KeysConverter()
         thotKey1 = cmbKey1.Text
         ' KeysConverter turns the combo text, for example "F5", into the matching Keys value.
-        Dim hkey1 As Keys = myHotKey.ConvertFrom(thotKey1)
+        Dim hkey1 As Keys = converter.ConvertFrom(thotKey1)
         hk1 = shortCut.Create(shortCut.Modifier.Alt, hkey1)
         hk2 = shortCut.Create(shortCut.Modifier.Ctrl, hkey1)
       End If

@@ -10,9 +10,9 @@ Partial Public Class frmQuickInfo
     'API Calls to this programme
 
     Private Sub makeOnTop()
-        ' Flags 3 are SWP_NOSIZE and SWP_NOMOVE together (1 + 2), so only the z-order is touched
-        ' and the bounds from loadValues stay as they are.
-        Dim bolAddingResult As Long = SetWindowPos(Me.Handle, HWND_TOPMOST, 0, 0, 0, 0, 3)
+        ' With SWP_NOSIZE and SWP_NOMOVE only the z-order is touched, so the bounds from
+        ' loadValues stay as they are.
+        SetWindowPos(Me.Handle, HWND_TOPMOST, 0, 0, 0, 0, SWP_NOSIZE Or SWP_NOMOVE)
         Me.TopMost = True
     End Sub
 

@@ -5,7 +5,7 @@ Partial Class frmQuickInfo
     Friend WithEvents Button17 As System.Windows.Forms.Button
     Friend WithEvents Button21 As System.Windows.Forms.Button
     Friend WithEvents ContextMenuStrip_1 As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents mnoRename As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnaRename As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents txtRename As System.Windows.Forms.ToolStripTextBox
     Friend WithEvents mnuRename As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Tips As System.Windows.Forms.ToolTip

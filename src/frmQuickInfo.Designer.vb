@@ -26,7 +26,7 @@ Partial Class frmQuickInfo
         Me.mnuC3 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuC4 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuC5 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnoRename = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnaRename = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnulabelRename = New System.Windows.Forms.ToolStripMenuItem()
         Me.Separator14 = New System.Windows.Forms.ToolStripSeparator()
         Me.txtRename = New System.Windows.Forms.ToolStripTextBox()
@@ -104,7 +104,7 @@ Partial Class frmQuickInfo
         '
         'ContextMenuStrip_1
         '
-        Me.ContextMenuStrip_1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FormToolStripMenuItem, Me.ToolStripSeparator4, Me.mnuMove, Me.FormSizeToolStripMenuItem, Me.mnoRename, Me.mnuClear, Me.ToolStripSeparator6, Me.ITEMToolStripMenuItem, Me.ToolStripSeparator5, Me.mnuFormatMode, Me.mnaCustomize, Me.mnuClearItem, Me.Separator3, Me.mnuSave, Me.ToolStripSeparator9, Me.mnuClose})
+        Me.ContextMenuStrip_1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FormToolStripMenuItem, Me.ToolStripSeparator4, Me.mnuMove, Me.FormSizeToolStripMenuItem, Me.mnaRename, Me.mnuClear, Me.ToolStripSeparator6, Me.ITEMToolStripMenuItem, Me.ToolStripSeparator5, Me.mnuFormatMode, Me.mnaCustomize, Me.mnuClearItem, Me.Separator3, Me.mnuSave, Me.ToolStripSeparator9, Me.mnuClose})
         Me.ContextMenuStrip_1.Name = "ContextMenuStrip"
         Me.ContextMenuStrip_1.Size = New System.Drawing.Size(181, 350)
         '
@@ -229,14 +229,14 @@ Partial Class frmQuickInfo
         Me.mnuC5.Tag = "5"
         Me.mnuC5.Text = "5"
         '
-        'mnoRename
+        'mnaRename
         '
-        Me.mnoRename.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnulabelRename, Me.Separator14, Me.txtRename, Me.Separator15, Me.mnuRename, Me.ToolStripSeparator1, Me.mnuRenClose})
-        Me.mnoRename.Font = New System.Drawing.Font("Segoe UI", 9.75!)
-        Me.mnoRename.Margin = New System.Windows.Forms.Padding(0, 2, 0, 0)
-        Me.mnoRename.Name = "mnoRename"
-        Me.mnoRename.Size = New System.Drawing.Size(180, 22)
-        Me.mnoRename.Text = "Rename"
+        Me.mnaRename.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnulabelRename, Me.Separator14, Me.txtRename, Me.Separator15, Me.mnuRename, Me.ToolStripSeparator1, Me.mnuRenClose})
+        Me.mnaRename.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.mnaRename.Margin = New System.Windows.Forms.Padding(0, 2, 0, 0)
+        Me.mnaRename.Name = "mnaRename"
+        Me.mnaRename.Size = New System.Drawing.Size(180, 22)
+        Me.mnaRename.Text = "Rename"
         '
         'mnulabelRename
         '

@@ -134,7 +134,7 @@ Partial Public Class frmQuickInfo
         End Try
     End Sub
 
-    Private Sub mnoRename_DropDownOpened(sender As Object, e As EventArgs) Handles mnoRename.DropDownOpened
+    Private Sub mnaRename_DropDownOpened(sender As Object, e As EventArgs) Handles mnaRename.DropDownOpened
         Try
             txtRename.Text = formName
 
@@ -171,7 +171,7 @@ Partial Public Class frmQuickInfo
         End Try
     End Sub
 
-    Private Sub mnoRename_DropDownOpening(sender As Object, e As EventArgs) Handles mnoRename.DropDownOpening
+    Private Sub mnaRename_DropDownOpening(sender As Object, e As EventArgs) Handles mnaRename.DropDownOpening
         Try
             tMenu = sender
             tMenu.DropDown.AutoClose = True
@@ -189,7 +189,7 @@ Partial Public Class frmQuickInfo
     End Sub
 
     Private Sub mnuRenClose_Click(sender As Object, e As EventArgs) Handles mnuRenClose.Click
-        mnoRename.DropDown.Close()
+        mnaRename.DropDown.Close()
     End Sub
 
     Private Sub txtLabel_Click(sender As Object, e As EventArgs) Handles txtLabel.Click

@@ -24,12 +24,12 @@ Partial Public Class frmQuickInfo
             ' Custom fields are joined by Chr(187): caption, back colour, fore colour, font name,
             ' trailing 0. -986896 is ARGB 0xFFF0F0F0 (opaque light grey) and -16777216 is
             ' 0xFF000000 (opaque black).
-            Dim iCust As String = sText.ToString & Chr(187) & "-986896" & Chr(187) & "-16777216" & Chr(187) & "Arial" & Chr(187) & "0"
+            Dim sCustom As String = sText & Chr(187) & "-986896" & Chr(187) & "-16777216" & Chr(187) & "Arial" & Chr(187) & "0"
             ' Both column names come from the slot number, e.g. slot 12 writes Slot12ID and
             ' Custom12. Setting the ID to 0 unlinks the slot.
-            Dim Stext2 As String = "UPDATE QuickInfo Set Slot" & CInt(sText.ToString) & "ID = " & 0 & ", Custom" & CInt(sText.ToString) & " = '" & iCust & "' WHERE (QuickInfo.ID = " & tQuickForm & ")"
+            Dim strSQL As String = "UPDATE QuickInfo Set Slot" & CInt(sText) & "ID = " & 0 & ", Custom" & CInt(sText) & " = '" & sCustom & "' WHERE (QuickInfo.ID = " & tQuickForm & ")"
 
-            myCmd.CommandText = Stext2
+            myCmd.CommandText = strSQL
             ' The database update runs first, so if it throws, the button keeps its current look.
             myRst = myCmd.Execute()
 
@@ -156,10 +156,10 @@ Partial Public Class frmQuickInfo
             ' This record has six fields (the button's caption, colours, font name, size 10, 0),
             ' one more than the cleared record. Quotes in the caption and the font name are doubled
             ' to keep the SQL literal intact.
-            Dim iCust As String = Replace(fromButton.Text, "'", "''") & Chr(187) & CStr(-986896) & Chr(187) & CStr(-16777216) & Chr(187) & Replace(tFont, "'", "''") & Chr(187) & CStr(10) & Chr(187) & CStr(0)
+            Dim sCustom As String = Replace(fromButton.Text, "'", "''") & Chr(187) & CStr(-986896) & Chr(187) & CStr(-16777216) & Chr(187) & Replace(tFont, "'", "''") & Chr(187) & CStr(10) & Chr(187) & CStr(0)
             Dim mySQL As String
             ' Only the Custom column changes, so the slot stays linked, unlike a clear.
-            mySQL = "Update QuickInfo Set QuickInfo.Custom" & index & " = '" & iCust & "' WHERE(((QuickInfo.ID) = " & tQuickForm & "))"
+            mySQL = "Update QuickInfo Set QuickInfo.Custom" & index & " = '" & sCustom & "' WHERE(((QuickInfo.ID) = " & tQuickForm & "))"
 
             myCmd.CommandText = mySQL
             myRst = myCmd.Execute()

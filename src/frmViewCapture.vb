@@ -105,8 +105,7 @@ Public Class frmViewCapture
     Private Sub txtName_KeyDown(sender As Object, e As KeyEventArgs)
         Try
 
-            Dim keyEntered As KeyEventArgs = e
-            If keyEntered.KeyCode = Keys.Enter Then
+            If e.KeyCode = Keys.Enter Then
                 mnuSave.PerformClick()
             End If
         Catch ex As Exception

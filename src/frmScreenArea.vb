@@ -30,8 +30,7 @@ Public Class frmScreenArea
       ByVal cx As Integer,
       ByVal cy As Integer,
       ByVal uFlags As Integer) As Boolean
-        Dim success As Boolean = False
-        Return success
+        Return False
     End Function
 
     Public Function MakeTopMost()
@@ -231,7 +230,6 @@ Public Class frmScreenArea
     ''' are drawn through CreateGraphics, so they last only until the next Refresh.
     ''' </summary>
     Private Sub rctCutout_MouseMove(ByVal sender As System.Object, ByVal e As MouseEventArgs) Handles ShapeContainer1.MouseMove
-        Dim ctrl As ShapeContainer = DirectCast(sender, ShapeContainer)
         Dim g As System.Drawing.Graphics = Me.ShapeContainer1.CreateGraphics
         Dim wid As Integer = 0
         Dim hgt As Integer = 0

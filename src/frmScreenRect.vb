@@ -155,7 +155,7 @@ Public Class frmScreenRect
         End Try
     End Sub
 
-    Private Sub mnuMove_MouseDown(sender As Object, e As MouseEventArgs) Handles sstMove.MouseDown
+    Private Sub sstMove_MouseDown(sender As Object, e As MouseEventArgs) Handles sstMove.MouseDown
         Try
             drag = True
             ' The cursor's offset from the form corner stays fixed during the drag so the form
@@ -172,7 +172,7 @@ Public Class frmScreenRect
 
     End Sub
 
-    Private Sub mnuMove_MouseMove(sender As Object, e As MouseEventArgs) Handles sstMove.MouseMove
+    Private Sub sstMove_MouseMove(sender As Object, e As MouseEventArgs) Handles sstMove.MouseMove
         Try
             If drag = True Then
                 Thread.Sleep(10)
@@ -188,7 +188,7 @@ Public Class frmScreenRect
 
     End Sub
 
-    Private Sub mnuMove_MouseUp(sender As Object, e As MouseEventArgs) Handles sstMove.MouseUp
+    Private Sub sstMove_MouseUp(sender As Object, e As MouseEventArgs) Handles sstMove.MouseUp
         Try
             drag = False
             btnOptions.Focus()

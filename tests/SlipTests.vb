@@ -3,8 +3,8 @@ Imports braleLix.modDatabase
 Imports braleLix.Tests.GroupNoteTests
 
 ''' <summary>
-''' Jobs that plain slips of the first commit broke: Repair, cut/copy and paste of notes, the
-''' recycle bin's groups, a clicked folder, the "\" password symbol and a saved capture.
+''' Repair, cut/copy and paste of notes, the recycle bin's groups, a clicked folder, the "\"
+''' password symbol and a saved capture.
 ''' </summary>
 <Collection("Program")>
 Public Class SlipTests

@@ -178,7 +178,7 @@ Module modCutPaste
                 Dim itemType As Integer = tNode.Tag(4).ToString
                 Dim longNote As String
                 ' Note items carry their note text (Tag(6)) into longNote.
-                If itemType = tItemGroupType.NoteItem Then
+                If itemType = itemTypes.note Then
                     longNote = tNode.Tag(6).ToString
                 Else
                     longNote = ""
@@ -236,7 +236,7 @@ Module modCutPaste
                 Dim tPath As String = n.Tag(3).ToString
                 Dim itemType As Integer = n.Tag(4).ToString
                 Dim longNote As String
-                If itemType = tItemGroupType.NoteItem Then
+                If itemType = itemTypes.note Then
                     longNote = n.Tag(6).ToString
                 Else
                     longNote = ""
@@ -296,7 +296,7 @@ Module modCutPaste
                 Dim tPath As String = tNode.Tag(3).ToString
                 Dim itemType As Integer = tNode.Tag(4).ToString()
                 Dim longNote As String
-                If itemType = tItemGroupType.NoteItem Then
+                If itemType = itemTypes.note Then
                     longNote = tNode.Tag(6).ToString
                 Else
                     longNote = ""
@@ -352,7 +352,7 @@ Module modCutPaste
                 Dim tPath As String = n.Tag(3).ToString
                 Dim itemType As Integer = n.Tag(4).ToString
                 Dim longNote As String
-                If itemType = tItemGroupType.NoteItem Then
+                If itemType = itemTypes.note Then
                     longNote = n.Tag(6).ToString
                 Else
                     longNote = ""
